@@ -1,0 +1,91 @@
+''' <summary>
+''' One message to send. Each instance gets its own ID and its own SendOptions object.
+''' </summary>
+Public Class OutGoingSMS
+
+    '发信记录ID,每个对象一个GUID
+    Public Property ID() As String
+
+    '向服务器发送时的流水号
+
+    Public Property Msg_id() As String = ""
+
+    '向服务器返回时的流水号，只有直发NORMAL消息时可以使用,
+    '它与Msg_ID不同的地方在于Msg_ID是发信端产生的,而Seq_ID是
+    '由服务器产生的
+
+    Public Property Seq_id() As String = ""
+
+    Public Property BillCredit() As String = ""
+
+    '发布的名字,最长19位
+
+    Public Property SenderId() As String = ""
+
+
+    '指定短信的标记
+
+    Public Enum SendLevel
+        '不指定为普通信件
+        Normal
+        '指定为预约信件
+        Prior
+    End Enum
+
+    '实际发送的短信内容
+
+    Private _SMSData As String
+
+    '实际发送的短信内容
+
+    Public Property SMSData() As String
+        Get
+            Dim tem As String
+            ' Reading before a value is set throws, because Replace is then called on Nothing.
+            tem = _SMSData
+            '把特殊字符转化过来,
+            tem = tem.Replace("%", "%25")
+            ' The "%" replacement must stay first so the percent signs added here are not escaped
+            ' again: "a&b" gives "a%26b", not "a%2526b".
+            tem = tem.Replace("&", "%26")
+            tem = tem.Replace("+", "%2B")
+            tem = tem.Replace("#", "%23")
+            tem = tem.Replace("=", "%3D")
+            tem = tem.Replace("^", "%5E")
+            tem = tem.Replace("~", "%7E")
+
+            ' Every read escapes the text again, so passing the result back to the setter
+            ' double-escapes it: "5%" becomes "5%25", then "5%2525".
+            Return tem
+        End Get
+        Set(ByVal value As String)
+            _SMSData = value
+        End Set
+    End Property
+
+    '目标期号,最长16位,前面有发子区号,就是区号加手机号
+    Public Property DestNo() As String
+
+
+    '目地的名称
+    Public Property DestName() As String = ""
+
+    '主题,最长30位
+
+    Public Property Subject() As String = ""
+
+    '信息发送的等级
+
+    Public Property Level() As SendLevel = SendLevel.Normal
+
+    '发信时的选项
+
+    Public SendOptions As New SMSOption
+
+
+    Sub New()
+
+        ' Sets the backing field of ID to a new GUID string.
+        _ID = Guid.NewGuid().ToString
+    End Sub
+End Class

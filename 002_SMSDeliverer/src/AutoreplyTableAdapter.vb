@@ -1,0 +1,2 @@
+Class AutoreplyTableAdapter
+End Class

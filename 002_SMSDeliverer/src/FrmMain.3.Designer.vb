@@ -1,0 +1,51 @@
+Partial Class FrmMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ToolStrip4 As System.Windows.Forms.ToolStrip
+    Friend WithEvents TBtn_Sent_Forward As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TBtn_Sent_Delete As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TBtn_Sent_Resent As System.Windows.Forms.ToolStripButton
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents ToolStrip5 As System.Windows.Forms.ToolStrip
+    Friend WithEvents TBtn_Draft_Delete As System.Windows.Forms.ToolStripButton
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents ToolStrip6 As System.Windows.Forms.ToolStrip
+    Friend WithEvents TBtn_Sch_Edit As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TBtn_Sch_Delete As System.Windows.Forms.ToolStripButton
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents DGridInbox As System.Windows.Forms.DataGridView
+    Friend WithEvents TBtnOption As System.Windows.Forms.ToolStripButton
+    Friend WithEvents DGridOutbox As System.Windows.Forms.DataGridView
+    Friend WithEvents ToolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents TbtnReport As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TBtn_Out_Resent As System.Windows.Forms.ToolStripButton
+    Friend WithEvents OutID As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents OutFrom As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents OutSubject As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents OutMessage As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents OutCreateTime As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents OutStatus As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents outoption As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ConMInbox As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents TM_In_Forward As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TM_In_Reply As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TM_In_Delete As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents TM_In_SelAll As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DGridSent As System.Windows.Forms.DataGridView
+    Friend WithEvents CMOutbox As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents TM_Out_Forward As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TM_Out_Resend As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TM_Out_Delete As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents TM_Out_SelectAll As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CMSent As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents TM_Sent_Forward As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TM_Sent_Resend As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TM_Sent_Delete As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator6 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents TM_Sent_Selectall As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DGridDraft As System.Windows.Forms.DataGridView
+    Friend WithEvents TBtn_Draft_Edit As System.Windows.Forms.ToolStripButton
+    Friend WithEvents DraftID As System.Windows.Forms.DataGridViewTextBoxColumn
+End Class

@@ -1,0 +1,582 @@
+Option Explicit On
+
+Imports System.ComponentModel
+Imports GSMModem
+Imports RemoteWeb
+Imports SMSDeliverer.Modpublic
+Imports System.IO
+
+Partial Public Class FrmMain
+    Inherits System.Windows.Forms.Form
+
+#Region "电话相关"
+    ''' <summary>
+    ''' Raised from another thread, so it is re-posted to the UI thread with BeginInvoke, which
+    ''' does not wait. A lost connection shows a timestamped error in the phone's tooltip.
+    ''' </summary>
+    Private Sub OnPhonedisconnect(ByVal ComportName As String, ByVal ErrMsg As String, ByVal ConStat As Boolean)
+        If Me.InvokeRequired Then
+            Dim d As New Deg_PhonConStateChange(AddressOf OnPhonedisconnect)
+            Me.BeginInvoke(d, New Object() {ComportName, ErrMsg, ConStat})
+        Else
+            If ConStat = True Then
+                ChangePhoneStatus(ComportName, PhoneStatus.Active, "Ready")
+            Else
+                ChangePhoneStatus(ComportName, PhoneStatus.ErrInfo, Format(Now, "yyyy-MM-dd HH:mm:ss") & "-" & ErrMsg)
+            End If
+
+        End If
+    End Sub
+
+
+    Private Sub TBtnPhoneInfo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TBtnPhoneInfo.Click
+        FrmDeviceList.Show(Me)
+    End Sub
+#End Region
+
+#Region "TreeFolder--改变视图 及设置相关信息--重要"
+    Private Sub Treefolder_AfterSelect(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles Treefolder.AfterSelect
+        ' Only folder nodes at level 1 switch tabs, and the detail pane is cleared first.
+        If e.Node.Level = 1 Then
+            LblFrom.Text = ""
+            Lblcharacter.Text = ""
+            Lbloiptions.Text = ""
+            Lblsubject.Text = ""
+            Txtdetail.Text = ""
+            PelRightBottom.Visible = True
+            Select Case e.Node.Name
+                Case "Inbox"
+                    TabControl1.SelectedTab = TabInbox
+                Case "Outbox"
+                    TabControl1.SelectedTab = TabOutbox
+                Case "Sent"
+                    TabControl1.SelectedTab = TabSentbox
+                Case "Draft"
+                    TabControl1.SelectedTab = TabDraft
+                Case "Schedule"
+                    TabControl1.SelectedTab = TabSchedule
+                Case "Auto Reply"
+                    TabControl1.SelectedTab = TabAutoReply
+                    ' Auto Reply has no message detail, so the bottom panel is hidden and the
+                    ' tab control is resized to the top panel's height plus 5.
+                    PelRightBottom.Visible = False
+                    TabControl1.Height = PelrightTop.Height + 5
+            End Select
+        End If
+    End Sub
+#End Region
+
+#Region "操作文件夹DataGrid--事件"
+    Private Sub DGridInbox_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DGridInbox.CellDoubleClick
+        If DGridInbox.SelectedRows.Count > 0 Then
+            TBtn_In_Forwards_Click(sender, e)
+        End If
+    End Sub
+
+    Private Sub DGridInbox_ColumnHeaderMouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles DGridInbox.ColumnHeaderMouseClick
+        ' Column 0 is sorted through the "read" column. Its glyph is set by hand here and
+        ' serves as the state for the next toggle.
+        If e.ColumnIndex = 0 Then
+            If DGridInbox.Columns(e.ColumnIndex).HeaderCell.SortGlyphDirection = Windows.Forms.SortOrder.Ascending Then
+                DGridInbox.Sort(DGridInbox.Columns("read"), ListSortDirection.Descending)
+                DGridInbox.Columns(e.ColumnIndex).HeaderCell.SortGlyphDirection = Windows.Forms.SortOrder.Descending
+            Else
+                DGridInbox.Sort(DGridInbox.Columns("read"), ListSortDirection.Ascending)
+                DGridInbox.Columns(e.ColumnIndex).HeaderCell.SortGlyphDirection = Windows.Forms.SortOrder.Ascending
+            End If
+        End If
+    End Sub
+#End Region
+
+#Region "上方按钮设置"
+
+
+    Private Sub TBtnOption_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TBtnOption.Click
+        FrmOptions.Show(Me)
+    End Sub
+
+    Private Sub TBtncompose_ButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TBtncompose.ButtonClick
+        Dim newSmsForm As New FrmNewSMS(FrmNewSMS.OperateType.NewSMS)
+        newSmsForm.Show()
+    End Sub
+
+    Private Sub TBtnAddress_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TBtnAddress.Click
+        FrmAddress.Show()
+        ' Brings the shared address form to the front and restores it if it was minimised.
+        FrmAddress.Activate()
+        FrmAddress.WindowState = FormWindowState.Normal
+    End Sub
+
+#End Region
+
+#Region "发送信息到发件箱"
+    Public Sub SendSMSToOutBox(ByVal ToGrps As String, ByVal ToConts As String, ByVal subject As String, ByVal Detail As String, ByVal opts As String)
+        Dim MsgArr As New Dictionary(Of String, OutGoingSMS)
+        Dim ToContList As New List(Of String)
+        Dim isGroup As Boolean = False
+        ' Val turns the subject into a number, giving 0 for non-numeric text. The looked-up
+        ' code must contain a comma, or the index 1 below throws.
+        Dim CountryCode As String = ClsCountryCode.prefixCuyCode(Val(subject))
+        Dim CountryCodeStr As String = CountryCode.Split(",")(1)
+
+        If ToGrps <> "" Then
+            ' A group list with a directory part is treated as a file path. A plain group name
+            ' such as "Friends" has no directory, so it stays in group mode.
+            If Path.GetDirectoryName(ToGrps) <> "" Then isGroup = True
+        End If
+        If Not isGroup Then
+            Dim i As Integer
+            Dim contacts() = ToConts.Split(New Char() {";"c}, StringSplitOptions.RemoveEmptyEntries)
+            For i = 0 To contacts.Length - 1
+                ToContList.Add(contacts(i))
+            Next i
+
+
+            Dim grps() = ToGrps.Split(New Char() {";"c}, StringSplitOptions.RemoveEmptyEntries)
+            Dim j As Integer
+            For j = 0 To grps.Length - 1
+                ' Group keys are lower case; a group name that is not found is skipped without
+                ' notice.
+                If LocalDB.AllContacts.Groups.ContainsKey(grps(j).ToLower) Then
+                    'add contact within group for later group sending;
+                    For Each conId As String In LocalDB.AllContacts.GrpCons(LocalDB.AllContacts.Groups(grps(j).ToLower).GroupId)
+                        For Each Cont As Contact In LocalDB.AllContacts.Contacts.Values
+                            If Cont.ContractID = conId Then
+                                ToContList.Add(Cont.Name)
+                                Exit For
+                            End If
+                        Next
+                    Next
+
+
+                End If
+            Next j
+
+            Dim str As String = Detail
+
+            Dim k As Integer
+            For k = 0 To ToContList.Count - 1
+                Dim msg As New OutGoingSMS
+                msg.SenderId = opts
+                msg.SMSData = ReplaceVar(str, ToContList(k))
+                msg.Subject = subject
+                Dim num As String = ToContList(k)
+                ' Substring(0, 1) throws on an empty entry.
+                If num.Substring(0, 1) = "0" Then num = num.Substring(1)
+                ' Worked example with CountryCodeStr "44": "07911123456" loses its leading
+                ' zero and becomes "447911123456"; "447911123456" is kept as is. A number no
+                ' longer than the prefix always gets the prefix added.
+                If num.Length > CountryCodeStr.Length Then
+                    If num.Substring(0, CountryCodeStr.Length) = CountryCodeStr Then
+                        msg.DestNo = num
+                    Else
+                        msg.DestNo = CountryCodeStr & num
+                    End If
+                Else
+                    msg.DestNo = CountryCodeStr & num
+                End If
+                If LocalDB.AllContacts.Contacts.ContainsKey(ToContList(k).ToLower) Then
+                    Dim cont As Contact = LocalDB.AllContacts.Contacts(ToContList(k).ToLower)
+                    msg.DestName = cont.Name
+                End If
+
+                ' The dictionary is keyed by the final number, so the first message for a
+                ' number wins. Later duplicates, even with different personalised text, are
+                ' dropped.
+                If Not MsgArr.ContainsKey(msg.DestNo) Then MsgArr.Add(msg.DestNo, msg)
+            Next k
+        Else 'path type
+            Dim i As Integer
+            Try
+                Dim s As String = My.Computer.FileSystem.ReadAllText(ToGrps)
+                ' Splitting on CR and LF separately, with empty entries removed, accepts CRLF,
+                ' LF and CR line ends alike.
+                Dim contacts() = s.Split(New String() {vbCr, vbLf}, StringSplitOptions.RemoveEmptyEntries)
+                For i = 0 To contacts.Length - 1
+                    Dim numbers() As String = New String() {}
+                    ' A comma takes precedence over a space, so on a line with both, any
+                    ' spaces stay inside the numbers. A separator at position 0 is not
+                    ' counted.
+                    If contacts(i).IndexOf(",") > 0 Then
+                        numbers = contacts(i).Split(New Char() {","c}, StringSplitOptions.RemoveEmptyEntries)
+                    ElseIf contacts(i).IndexOf(" ") > 0 Then
+                        numbers = contacts(i).Split(New Char() {" "c}, StringSplitOptions.RemoveEmptyEntries)
+                    Else
+                        numbers = New String() {contacts(i)}
+                    End If
+
+                    Dim j As Integer
+                    For j = 0 To numbers.Length - 1
+
+                        Dim msg As New OutGoingSMS
+                        msg.SenderId = opts
+                        ' Numbers from a file get the raw text with no tag replacement and no
+                        ' DestName.
+                        msg.SMSData = Detail
+                        msg.Subject = subject
+                        numbers(j) = numbers(j).Replace("""", "")
+                        Dim num As String = numbers(j)
+                        ' An entry that was only quotes is empty here, so this line throws;
+                        ' the Catch then ends reading the rest of the file. Numbers collected
+                        ' before that are still sent.
+                        If num.Substring(0, 1) = "0" Then num = num.Substring(1)
+                        If num.Length > CountryCodeStr.Length Then
+                            If num.Substring(0, CountryCodeStr.Length) = CountryCodeStr Then
+                                msg.DestNo = num
+                            Else
+                                msg.DestNo = CountryCodeStr & num
+                            End If
+                        Else
+                            msg.DestNo = CountryCodeStr & num
+                        End If
+                        If Not MsgArr.ContainsKey(msg.DestNo) Then MsgArr.Add(msg.DestNo, msg)
+                    Next j
+                Next i
+            Catch ex As Exception
+
+            End Try
+
+        End If
+        If MsgArr.Count > 0 Then
+            Dim progressForm As New FrmProgress(MsgArr)
+            ' Success and failure both go to AddCount, so the progress form counts every
+            ' result. The handlers are attached before any message is queued, so early results
+            ' are not missed.
+            AddHandler RemoteWeb.LocalWeb.ReqWorker.SendFailed, AddressOf progressForm.AddCount
+            AddHandler RemoteWeb.LocalWeb.ReqWorker.SendSuccess, AddressOf progressForm.AddCount
+            progressForm.Show(Me)
+
+            For Each msg As OutGoingSMS In MsgArr.Values
+                AddOutSMSToOutBox(msg)
+            Next
+        End If
+
+    End Sub
+
+    ''' <summary>
+    ''' Invoke blocks the caller until SendMessage has run on the UI thread.
+    ''' </summary>
+    Private Sub AddOutSMSToOutBox(ByVal msg As GSMModem.OutGoingSMS)
+        If Me.InvokeRequired Then
+            Dim d As New Deg_SchUpdate(AddressOf AddOutSMSToOutBox)
+            Me.Invoke(d, New Object() {msg})
+        Else
+            LocalWeb.SendMessage(msg)
+        End If
+    End Sub
+
+#End Region
+
+#Region "outbox选择item时 更改右边信息--事件"
+
+    ''' <summary>
+    ''' Replaces the tags &lt;name&gt;, &lt;phone&gt; and &lt;memo1&gt; to &lt;memo5&gt;, in any
+    ''' letter case, with fields of the contact whose lower-cased key equals Name. When no
+    ''' contact matches, a new Contact supplies the values instead. Any other tag is left as
+    ''' written, so "Hi &lt;name&gt;, &lt;x&gt;" for a contact named Ann becomes "Hi Ann,
+    ''' &lt;x&gt;".
+    ''' </summary>
+    Private Function ReplaceVar(ByVal Str As String, ByVal Name As String) As String
+
+        Dim cont As Contact
+        If LocalDB.AllContacts.Contacts.ContainsKey(Name.ToLower) Then
+            cont = LocalDB.AllContacts.Contacts(Name.ToLower)
+        Else
+            cont = New Contact
+        End If
+
+
+        Dim s As Integer = Str.IndexOf("<")
+        While s >= 0
+            Dim seaStart As Integer = Str.IndexOf("<", s + 1)
+            Dim sea As Integer = Str.IndexOf(">", s + 1)
+
+            ' When another "<" comes before the next ">", the start moves forward to it, so
+            ' "a<<name>" replaces only "<name>" and keeps the first "<".
+            While seaStart > 0 And seaStart < sea
+                s = seaStart
+                seaStart = Str.IndexOf("<", s + 1)
+                sea = Str.IndexOf(">", s + 1)
+            End While
+
+            ' A "<" with no ">" after it ends all replacement; the text after it is kept
+            ' unchanged.
+            If sea > 0 Then
+                Dim str1 As String
+                If s = 0 Then
+                    str1 = ""
+                Else
+                    str1 = Str.Substring(0, s)
+                End If
+
+                Dim str2 As String
+                If sea = Str.Length - 1 Then
+                    str2 = ""
+                Else
+                    str2 = Str.Substring(sea + 1)
+                End If
+
+                Dim strRes As String = ""
+                Dim subStr As String = Str.Substring(s, sea - s + 1).ToLower
+                If subStr = "<name>" Then
+                    strRes = cont.Name
+                ElseIf subStr = "<phone>" Then
+                    strRes = cont.PhoneNo
+                ElseIf subStr = "<memo1>" Then
+                    strRes = cont.Memo1
+                ElseIf subStr = "<memo2>" Then
+                    strRes = cont.Memo2
+                ElseIf subStr = "<memo3>" Then
+                    strRes = cont.Memo3
+                ElseIf subStr = "<memo4>" Then
+                    strRes = cont.Memo4
+                ElseIf subStr = "<memo5>" Then
+                    strRes = cont.Memo5
+                Else
+                    strRes = Str.Substring(s, sea - s + 1)
+                End If
+
+                Str = str1 & strRes & str2
+                ' The search resumes after the inserted text, so a "<" inside a contact field
+                ' or a kept unknown tag is never parsed again.
+                s = Str.IndexOf("<", s + strRes.Length)
+            Else
+                Exit While
+            End If
+        End While
+        Return Str
+
+    End Function
+    Private Sub ChangeUIByOutBoxRow(ByVal Name As String, ByVal subject As String, ByVal Msg As String, ByVal options As String)
+        LblFrom.Text = Name
+        Lblsubject.Text = subject
+        Dim optionStr As String = ""
+        ' Shows the character count together with the number of SMS parts the text needs.
+        Lblcharacter.Text = Msg.Length & " character(s) (" & CalSMSCount(Msg, False).ToString & " SMS)"
+        Txtdetail.Text = Msg
+        Lbloiptions.Text = optionStr
+    End Sub
+    ''' <summary>
+    ''' Counts SMS parts by encoding the text into PDUs; only the length of the returned array
+    ''' is used. Text with characters outside the GSM default alphabet is counted as UCS2, which
+    ''' fits fewer characters per part.
+    ''' </summary>
+    Private Function CalSMSCount(ByVal sms As String, ByVal ForceUCS2 As Boolean) As Integer
+        Dim msgLength As Integer = sms.Length
+        Dim smsCount As Integer
+        Dim enDecoder As New GSMEnDecoder.SMS
+        If Not ForceUCS2 Then If Not GSMEnDecoder.SMS.isGSMString(sms) Then ForceUCS2 = True
+        smsCount = enDecoder.PDUEncoding("1234", "1234", sms, Nothing, _
+        IIf(ForceUCS2, GSMEnDecoder.SMS.EnumDCS.UCS2, GSMEnDecoder.SMS.EnumDCS.Default7Bit)).Length
+        Return smsCount
+    End Function
+    Private Sub DGridOutbox_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DGridOutbox.CellDoubleClick
+        If DGridOutbox.SelectedRows.Count > 0 Then
+            TBtn_Out_Forwards_Click(sender, e)
+        End If
+    End Sub
+
+    Private Sub DGridSent_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DGridSent.CellDoubleClick
+        If DGridSent.SelectedRows.Count > 0 Then
+            TBtn_Sent_Forward_Click(sender, e)
+        End If
+    End Sub
+    ''' <summary>
+    ''' One handler serves three grids. It acts only when the grid belongs to the selected tab,
+    ''' so rows entered in a hidden grid never change the detail pane.
+    ''' </summary>
+    Private Sub DGridOutbox_RowEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DGridInbox.RowEnter, DGridOutbox.RowEnter, DGridSent.RowEnter
+        If Me.InvokeRequired Then
+            Dim d As New Deg_SchUpdate_RowEnter(AddressOf DGridOutbox_RowEnter)
+            Me.Invoke(d, New Object() {sender, e})
+        Else
+            Dim dg As DataGridView = sender
+            If dg.Name = DGridOutbox.Name And TabControl1.SelectedTab.Name = TabOutbox.Name Then
+
+                Dim row As DataGridViewRow = DGridOutbox.Rows(e.RowIndex)
+                ChangeUIByOutBoxRow(row.Cells("outfrom").Value, row.Cells("outsubject").Value, row.Cells("outmessage").Value, row.Cells("outoption").Value)
+
+
+            ElseIf dg.Name = DGridSent.Name And TabControl1.SelectedTab.Name = TabSentbox.Name Then
+                Dim row As DataGridViewRow = DGridSent.Rows(e.RowIndex)
+                ChangeUIByOutBoxRow(row.Cells("sentfrom").Value, row.Cells("sentsubject").Value, row.Cells("sentmessage").Value, row.Cells("sentoption").Value)
+
+
+            ElseIf dg.Name = DGridInbox.Name And TabControl1.SelectedTab.Name = TabInbox.Name Then
+                ' Only rows still marked "unread" reach this block, so each message lowers the
+                ' unread count once and is written to the database once.
+                If DGridInbox.Rows(e.RowIndex).Cells("read").Value = "unread" Then
+                    ChangeInboxStat_Db(DGridInbox.Rows(e.RowIndex).Cells("inid").Value)
+                    DGridInbox.Rows(e.RowIndex).Cells("image").Value = My.Resources.read
+                    DGridInbox.Rows(e.RowIndex).Cells("read").Value = "read"
+
+                    ' The inbox node's Tag holds the unread count. This guard keeps it from
+                    ' going below zero. At zero the label switches to the total row count.
+                    If Treefolder.Nodes(0).Nodes("inbox").Tag > 0 Then
+
+                        Treefolder.Nodes(0).Nodes("inbox").Tag -= 1
+                        If Treefolder.Nodes(0).Nodes("inbox").Tag > 0 Then
+                            Treefolder.Nodes(0).Nodes("inbox").Text = "Inbox (" & Treefolder.Nodes(0).Nodes("inbox").Tag.ToString & " new)"
+                        Else
+                            Treefolder.Nodes(0).Nodes("inbox").Text = "Inbox (" & DGridInbox.RowCount.ToString & ")"
+                        End If
+
+                    End If
+
+                End If
+                Dim row As DataGridViewRow = DGridInbox.Rows(e.RowIndex)
+                ChangeUIByOutBoxRow(row.Cells("infrom").Value, "", row.Cells("inmessage").Value, "")
+
+            End If
+        End If
+    End Sub
+
+
+#End Region
+
+#Region "DataGrid--RowHeader加数字 排序--事件"
+    ''' <summary>
+    ''' Draws 1-based row numbers into the row header of every folder grid after each row is
+    ''' painted.
+    ''' </summary>
+    Private Sub DGridInbox_RowPostPaint(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowPostPaintEventArgs) Handles DGridInbox.RowPostPaint, DGridOutbox.RowPostPaint, DGridSent.RowPostPaint, DGridDraft.RowPostPaint, DGridSchedule.RowPostPaint, DGridAutoreply.RowPostPaint
+        Dim rowHeaderText As String
+        Dim brush As New SolidBrush(CType(sender, DataGridView).RowHeadersDefaultCellStyle.ForeColor)
+        Dim i As Integer = 0
+
+        i = e.RowIndex + 1
+
+        rowHeaderText = i.ToString()
+
+        e.Graphics.DrawString(rowHeaderText, e.InheritedRowStyle.Font, brush, CSng(e.RowBounds.Location.X + 10), CSng((e.RowBounds.Location.Y + 5)))
+    End Sub
+#End Region
+
+#Region "标签 改名--事件"
+    Private Sub TabOutbox_Layout(ByVal sender As Object, ByVal e As System.Windows.Forms.LayoutEventArgs) Handles TabOutbox.Layout
+        LblFromCaption.Text = "To:"
+    End Sub
+
+    Private Sub TabInbox_Layout(ByVal sender As Object, ByVal e As System.Windows.Forms.LayoutEventArgs) Handles TabInbox.Layout
+        LblFromCaption.Text = "From:"
+    End Sub
+
+#End Region
+
+#Region "发件箱与已发件箱改变view--事件"
+
+    Private Sub DGridOutbox_RowsAdded(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowsAddedEventArgs) Handles DGridOutbox.RowsAdded
+        If Me.InvokeRequired Then
+            Dim d As New Deg_SchUpdate_RowAdded(AddressOf DGridOutbox_RowsAdded)
+            Me.Invoke(d, New Object() {sender, e})
+        Else
+            Dim Count As Integer = DGridOutbox.Rows.Count
+            If Count > 0 Then
+                ' The outbox node is found by index 1, not by key, so the folder tree order
+                ' must keep Outbox second.
+                Treefolder.Nodes(0).Nodes(1).Text = "Outbox (" & Count.ToString & ")"
+            Else
+                Treefolder.Nodes(0).Nodes(1).Text = "Outbox"
+            End If
+        End If
+
+    End Sub
+    Private Sub DGridOutbox_RowsRemoved(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowsRemovedEventArgs) Handles DGridOutbox.RowsRemoved
+        Dim Count As Integer = DGridOutbox.Rows.Count
+        If Count > 0 Then
+            Treefolder.Nodes(0).Nodes(1).Text = "Outbox (" & Count.ToString & ")"
+        Else
+            Treefolder.Nodes(0).Nodes(1).Text = "Outbox"
+        End If
+    End Sub
+
+
+    Private Sub DGridSent_RowsAdded(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowsAddedEventArgs) Handles DGridSent.RowsAdded
+
+    End Sub
+
+
+    Private Sub DGridSent_RowsRemoved(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowsRemovedEventArgs) Handles DGridSent.RowsRemoved
+
+    End Sub
+
+#End Region
+
+#Region "得到手机列表--及添加节点到treenode"
+    ''' <summary>
+    ''' Rebuilds the phone tree from checked devices only. Each node's Tag holds its COM port,
+    ''' the key ChangePhoneStatus matches on, and every phone starts as stopped.
+    ''' </summary>
+    Public Sub FillPhoneList()
+        TreePhones.Nodes.Clear()
+        For Each dev As DetectDevice In DetectDevice.DevList.Values
+            If dev.Checked Then
+                Dim node As New TreeNode
+                If dev.Brand <> "" Then
+                    node.Text = dev.Brand & " at " & dev.COMPort
+                Else
+                    node.Text = dev.COMPort
+                End If
+                node.Tag = dev.COMPort
+                TreePhones.Nodes.Add(node)
+                ChangePhoneStatus(dev.COMPort, PhoneStatus.Stoped)
+
+            End If
+        Next
+    End Sub
+    ''' <summary>
+    ''' Updates every node whose Tag equals the port; an unknown port changes nothing.
+    ''' </summary>
+    Private Sub ChangePhoneStatus(ByVal ComPortName As String, ByVal State As PhoneStatus, Optional ByVal info As String = "")
+        For i As Integer = 0 To TreePhones.Nodes.Count - 1
+            If TreePhones.Nodes(i).Tag.ToString = ComPortName Then
+                With TreePhones.Nodes(i)
+                    Select Case State
+                        Case PhoneStatus.Stoped
+                            .ImageKey = "modem_stop.gif"
+                            .SelectedImageKey = "modem_stop.gif"
+                        Case PhoneStatus.Active
+                            .ImageKey = "modem_normal.gif"
+                            .SelectedImageKey = "modem_normal.gif"
+
+                        Case PhoneStatus.ErrInfo
+                            .ImageKey = "modem_errinfo.gif"
+                            .SelectedImageKey = "modem_errinfo.gif"
+
+
+                    End Select
+                    ' An empty info leaves the previous tooltip in place.
+                    If info <> "" Then .ToolTipText = info
+
+                End With
+            End If
+        Next
+
+    End Sub
+#End Region
+
+#Region "inbox 上的toolbar事件 "
+    Private Sub TBtn_In_Forwards_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TBtn_In_Forwards.Click
+        If DGridInbox.SelectedRows.Count > 0 Then
+            Dim sendTo As String = ""
+            Dim Detail As String = DGridInbox.SelectedRows(0).Cells("inmessage").Value
+            ' Forwarding opens a new message with the body filled in and no recipient.
+            Dim newSmsForm As New FrmNewSMS(sendTo, Detail, "", "")
+            newSmsForm.Show()
+        End If
+    End Sub
+
+
+    Private Sub TBtn_In_Reply_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TBtn_In_Reply.Click
+        If DGridInbox.SelectedRows.Count > 0 Then
+            ' Replying passes the sender as the fourth argument, unlike forwarding.
+            Dim newSmsForm As New FrmNewSMS("", DGridInbox.SelectedRows(0).Cells("inmessage").Value, "", DGridInbox.SelectedRows(0).Cells("infrom").Value)
+            newSmsForm.Show()
+        End If
+    End Sub
+
+
+#End Region
+
+
+End Class

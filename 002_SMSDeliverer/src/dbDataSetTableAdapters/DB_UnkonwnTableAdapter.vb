@@ -1,0 +1,5 @@
+Namespace dbDataSetTableAdapters
+    Partial Class DB_UnkonwnTableAdapter
+
+    End Class
+End Namespace

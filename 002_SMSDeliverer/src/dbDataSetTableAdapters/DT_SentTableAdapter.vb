@@ -1,0 +1,5 @@
+Namespace dbDataSetTableAdapters
+    Partial Class DT_SentTableAdapter
+
+    End Class
+End Namespace
