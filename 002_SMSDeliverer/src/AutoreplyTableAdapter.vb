@@ -1,2 +1,4 @@
-Class AutoreplyTableAdapter
-End Class
+Namespace dbDataSetTableAdapters
+    Partial Class AutoreplyTableAdapter
+    End Class
+End Namespace

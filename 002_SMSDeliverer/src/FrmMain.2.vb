@@ -19,7 +19,7 @@ Partial Public Class FrmMain
     ''' <summary>
     ''' Interval is 1000 ms; Elapsed fires on a thread-pool thread, not the UI thread.
     ''' </summary>
-    Private Property Savetimer As New System.Timers.Timer(1000)
+    Private WithEvents Savetimer As New System.Timers.Timer(1000)
     Private ScheduleList As New Dictionary(Of String, ScheduleRecord)
     Private LockScheduleGrid As New Object
 

@@ -105,7 +105,7 @@ Partial Public Class FrmMain
           If pars(4).ToLower = "true" Then override = True
         End If
         If pars.Length > 5 Then
-          If pars(5).ToLower = "true" Then level = OutGoingSMS.SendLevel.Level1
+          If pars(5).ToLower = "true" Then level = OutGoingSMS.SendLevel.Prior
         End If
         If pars.Length > 6 Then
           destport = pars(6)

@@ -5,7 +5,6 @@ Imports SMSDeliverer.HardwareInfor
 Partial Public Class FrmMain
     Inherits System.Windows.Forms.Form
 
-    Private WithEvents Savetimer As System.Timers.Timer
 
     '保存到DraftBox
     Public Sub SaveSMStoDraftBox(ByVal ID As String, ByVal ToGroup As String, ByVal ToContact As String, ByVal Subject As String, ByVal Msg As String, ByVal optStr As String)
