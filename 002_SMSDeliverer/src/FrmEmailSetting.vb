@@ -4,56 +4,10 @@ Imports GSMModem
 Public Class FrmEmailSetting
 
     Private Sub BtnSendTest_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnSendTest.Click
-        Dim SMTPserver As New SmtpClient()
         Try
             BtnSendTest.Enabled = False
             Me.Cursor = Cursors.WaitCursor
-
-            If TxtSMTP.Text = "" Then
-                Throw New Exception("Please input available SMTP server address")
-            End If
-
-            ' Val reads only the leading number, so "587" gives 587 and "abc" gives 0, which is
-            ' rejected here.
-            If Val(TxtPort.Text) <= 0 Then
-                Throw New Exception("Please input available SMTP port")
-            End If
-
-            If TxtEmail.Text = "" Then
-                Throw New Exception("Please input available send email address")
-            End If
-
-            If ChkAuthen.Checked Then
-                If TxtUserName.Text = "" Then
-                    Throw New Exception("Please input available user name")
-                End If
-                If TxtPassword.Text = "" Then
-                    Throw New Exception("Please input available password")
-                End If
-            End If
-
-            ' Length is 0 only when the box is empty; lines of spaces pass here and are skipped in
-            ' the loop below.
-            If TxtRecList.Lines.Length <= 0 Then
-                Throw New Exception("Please input available receive email!")
-            End If
-
-            SMTPserver.Host = TxtSMTP.Text
-            SMTPserver.Port = CInt(TxtPort.Text)
-            SMTPserver.Credentials = New System.Net.NetworkCredential(TxtUserName.Text, TxtPassword.Text)
-            Dim mm As New System.Net.Mail.MailMessage
-            mm.From = New MailAddress(TxtEmail.Text, TxtSendName.Text)
-            mm.Subject = "Test e-mail from SMS deliverer"
-            mm.Body = "congratulations！your email settings is correct."
-            For i As Integer = 0 To TxtRecList.Lines.Length - 1 Step 1
-                If TxtRecList.Lines(i).Trim <> "" Then
-                    ' The untrimmed line is checked, so leading or trailing spaces fail the
-                    ' pattern, and one bad address stops the whole test before anything is sent.
-                    VerifyEmail(TxtRecList.Lines(i))
-                    mm.To.Add(TxtRecList.Lines(i))
-                End If
-            Next
-            SMTPserver.Send(mm)
+            SendMail(TxtSMTP.Text, TxtPort.Text, TxtEmail.Text, TxtSendName.Text, ChkAuthen.Checked, TxtUserName.Text, TxtPassword.Text, TxtRecList.Lines, "Test e-mail from SMS deliverer", "congratulations！your email settings is correct.")
             MessageBox.Show("Test e-mail send successful, please check your e-mail.")
         Catch ex As Exception
             MsgBox(ex.Message)
@@ -64,7 +18,60 @@ Public Class FrmEmailSetting
         End Try
     End Sub
 
-    Private Sub VerifyEmail(ByVal Email As String)
+    ''' <summary>
+    ''' Checks the settings and sends one mail to RecList; the test mail and
+    ''' FrmMain.SendEmailToMyList both send through it. A bad value throws.
+    ''' </summary>
+    Public Shared Sub SendMail(ByVal SMTP As String, ByVal Port As String, ByVal Email As String, ByVal SendName As String, ByVal Authen As Boolean, ByVal UserName As String, ByVal Password As String, ByVal RecList As IList(Of String), ByVal Subject As String, ByVal Body As String)
+        Dim SMTPserver As New SmtpClient()
+        If SMTP = "" Then
+            Throw New Exception("Please input available SMTP server address")
+        End If
+
+        ' Val reads only the leading number, so "587" gives 587 and "abc" gives 0, which is
+        ' rejected here.
+        If Val(Port) <= 0 Then
+            Throw New Exception("Please input available SMTP port")
+        End If
+
+        If Email = "" Then
+            Throw New Exception("Please input available send email address")
+        End If
+
+        If Authen Then
+            If UserName = "" Then
+                Throw New Exception("Please input available user name")
+            End If
+            If Password = "" Then
+                Throw New Exception("Please input available password")
+            End If
+        End If
+
+        ' Count is 0 only when the list is empty; lines of spaces pass here and are skipped in
+        ' the loop below.
+        If RecList.Count <= 0 Then
+            Throw New Exception("Please input available receive email!")
+        End If
+
+        SMTPserver.Host = SMTP
+        SMTPserver.Port = CInt(Port)
+        SMTPserver.Credentials = New System.Net.NetworkCredential(UserName, Password)
+        Dim mm As New System.Net.Mail.MailMessage
+        mm.From = New MailAddress(Email, SendName)
+        mm.Subject = Subject
+        mm.Body = Body
+        For i As Integer = 0 To RecList.Count - 1 Step 1
+            If RecList(i).Trim <> "" Then
+                ' The untrimmed line is checked, so leading or trailing spaces fail the
+                ' pattern, and one bad address stops the whole mail before anything is sent.
+                VerifyEmail(RecList(i))
+                mm.To.Add(RecList(i))
+            End If
+        Next
+        SMTPserver.Send(mm)
+    End Sub
+
+    Private Shared Sub VerifyEmail(ByVal Email As String)
         If System.Text.RegularExpressions.Regex.IsMatch(Email, "^([a-z0-9A-Z]+[-|\.]?)+[a-z0-9A-Z]@([a-z0-9A-Z]+(-[a-z0-9A-Z]+)?\.)+[a-zA-Z]{2,}$") = False Then
             Throw New System.Exception(Email & " is invalid email expression")
 

@@ -282,6 +282,22 @@ Partial Public Class FrmMain
 
 #End Region
 
+    ''' <summary>
+    ''' Mails Subject and Body to PrgOption.Email_Myemaillist with the mail settings, as the test
+    ''' mail of FrmEmailSetting does, on a pool thread so the window does not wait; a failure is
+    ''' only written to the debug output.
+    ''' </summary>
+    Public Sub SendEmailToMyList(ByVal Subject As String, ByVal Body As String)
+        Dim RecList As String() = PrgOption.Email_Myemaillist.ToArray
+        Task.Run(Sub()
+                     Try
+                         FrmEmailSetting.SendMail(PrgOption.Email_SMTPserver, PrgOption.Email_Port, PrgOption.Email_FromAddress, PrgOption.Email_SenderName, PrgOption.Email_Auth, PrgOption.Email_Username, PrgOption.Email_Pwd, RecList, Subject, Body)
+                     Catch ex As Exception
+                         Debug.WriteLine("Send email failed: " & ex.Message)
+                     End Try
+                 End Sub)
+    End Sub
+
     Public Enum PhoneStatus
         Stoped = 0
         Active = 1
