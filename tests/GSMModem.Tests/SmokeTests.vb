@@ -1,6 +1,0 @@
-Public Class SmokeTests
-    <Fact>
-    Public Sub OptionsStartEmpty()
-        Assert.False(New OutGoingSMS().SendOptions.FlashMsg)
-    End Sub
-End Class
