@@ -2,18 +2,19 @@
 ' SerialPort never raises DataReceived and throws on ReceivedBytesThreshold. This one opens the tty
 ' device file (/dev/ttyUSB0 and so on) through libc, writes to it, and raises DataReceived from a
 ' reader thread. Settings that a device file can't take (baud, parity, DTR/RTS, ...) are kept only.
+' Friend, so that SMSDeliverer's own calls (GetPortNames) stay with the framework's SerialPort.
 Imports System.Runtime.InteropServices
 Imports System.Text
 Imports System.Threading
 
 Namespace Global.System.IO.Ports
-    Public Delegate Sub SerialDataReceivedEventHandler(ByVal sender As Object, ByVal e As SerialDataReceivedEventArgs)
+    Friend Delegate Sub SerialDataReceivedEventHandler(ByVal sender As Object, ByVal e As SerialDataReceivedEventArgs)
 
-    Public Class SerialDataReceivedEventArgs
+    Friend Class SerialDataReceivedEventArgs
         Inherits EventArgs
     End Class
 
-    Public Class SerialPort
+    Friend Class SerialPort
         <StructLayout(LayoutKind.Sequential)>
         Private Structure PollFd
             Public fd As Integer
