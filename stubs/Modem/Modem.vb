@@ -11,7 +11,7 @@ Imports System.Text
 Imports System.Threading
 Imports GSMModem.GSMEnDecoder
 
-Module Modem
+Public Module Modem
     Private Declare Function openpty Lib "libc" (ByRef master As Integer, ByRef slave As Integer, ByVal name As IntPtr, ByVal termp As IntPtr, ByVal winp As IntPtr) As Integer
     Private Declare Function tcgetattr Lib "libc" (ByVal fd As Integer, ByVal termios() As Byte) As Integer
     Private Declare Sub cfmakeraw Lib "libc" (ByVal termios() As Byte)
@@ -74,8 +74,9 @@ Module Modem
     ''' <summary>
     ''' The SMS-DELIVER that the network makes of an SMS-SUBMIT: first octet 04 (header flag
     ''' kept), no message reference nor validity period, the address as the sender, the time stamp.
+    ''' (GSMModem's tests use it too.)
     ''' </summary>
-    Private Function SubmitToDeliver(ByVal submit As String) As String
+    Public Function SubmitToDeliver(ByVal submit As String) As String
         Dim p As Integer = Convert.ToInt32(submit.Substring(0, 2), 16) * 2 + 2
         Dim fo As Integer = Convert.ToInt32(submit.Substring(p, 2), 16)
         Dim addrLen As Integer = ((Convert.ToInt32(submit.Substring(p + 4, 2), 16) + 1) \ 2) * 2 + 4

@@ -1,19 +1,6 @@
 Imports GSMModem.GSMEnDecoder
 
 Public Class GSMEnDecoderTests
-    ''' <summary>
-    ''' The SMS-DELIVER a modem would hand on for an SMS-SUBMIT: first octet 04 (40 kept), the
-    ''' message reference and validity period dropped, the address kept as sender, a time stamp.
-    ''' </summary>
-    Private Shared Function ToDeliver(ByVal submit As String) As String
-        Dim p As Integer = Convert.ToInt32(submit.Substring(0, 2), 16) * 2 + 2
-        Dim fo As Integer = Convert.ToInt32(submit.Substring(p, 2), 16)
-        Dim addrLen As Integer = ((Convert.ToInt32(submit.Substring(p + 4, 2), 16) + 1) \ 2) * 2 + 4
-        Dim vpLen As Integer = If((fo And &H18) = &H10, 2, If((fo And &H18) = 0, 0, 14))
-        Return submit.Substring(0, p) & ((fo And &H40) Or 4).ToString("X2") & submit.Substring(p + 4, addrLen + 4) &
-            "21101231235900" & submit.Substring(p + 4 + addrLen + 4 + vpLen)
-    End Function
-
     <Fact>
     Public Sub EncodesAndDecodesKnownPdus()
         Dim got As SMS.SMSPARTS = SMS.PDUDecoding("07911326040000F0040B911346610089F60000208062917314080CC8F71D14969741F977FD07")
@@ -43,7 +30,7 @@ Public Class GSMEnDecoderTests
         Dim udh() As SMS.PDUUDH = Nothing
         If port > 0 Then udh = {New SMS.PDUUDH With {.IEI = 5, .IED = {CByte(port >> 8), CByte(port And &HFF), 0, 0}}}
         Dim pdu As String = New SMS().PDUEncoding(smsc, "13912345678", text, udh, dcs).Single
-        Dim got As SMS.SMSPARTS = SMS.PDUDecoding(ToDeliver(pdu))
+        Dim got As SMS.SMSPARTS = SMS.PDUDecoding(Modem.Modem.SubmitToDeliver(pdu))
         Assert.Equal("13912345678", got.OA)
         Assert.Equal(text, got.UD)
         Assert.Equal(dcs, got.DCS)
@@ -74,7 +61,7 @@ Public Class GSMEnDecoderTests
         Dim got As New List(Of String)
         AddHandler dev.ReceivedSMS, Sub(fromNo, msg, encode, port) got.Add(fromNo & ":" & msg)
         For Each n As Integer In {2, 0, 1}
-            dev.onReceivedSMS(ToDeliver(parts(n)))
+            dev.onReceivedSMS(Modem.Modem.SubmitToDeliver(parts(n)))
         Next
         Assert.Equal({"+8613912345678:" & text}, got)
     End Sub
