@@ -58,6 +58,7 @@ Partial Class MyApplication
             My.Computer.FileSystem.WriteAllBytes(My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData & _
                                                  "\db.mdb", My.Resources.db, False)
         End If
+        Modpublic.InitLocalDB()
 
     End Sub
 
