@@ -50,6 +50,10 @@ Partial Class MyApplication
             End
         End If
         My.Application.DoEvents()
+        ' Mono's Save writes each setting not read yet as empty, and empty it then stays: all are read first.
+        For Each Setting As System.Configuration.SettingsProperty In My.Settings.Properties
+            Dim Value As Object = My.Settings(Setting.Name)
+        Next
         My.Settings.curVer = My.Application.Info.Version.ToString
         My.Settings.Save()
         ' The bundled blank database is written only when none exists, so existing data is never
