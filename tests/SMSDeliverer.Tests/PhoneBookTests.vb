@@ -1,0 +1,105 @@
+Imports System.IO
+
+''' <summary>
+''' The phone book (FrmAddress) and the contact import and export wizards, each on a fresh copy of
+''' the blank database.
+''' </summary>
+Public Class PhoneBookTests
+
+    Private Shared Sub NewDb()
+        Dim dbPath As String = Path.GetTempFileName()
+        File.WriteAllBytes(dbPath, Global.SMSDeliverer.My.Resources.db)
+        LocalDB = New Access_DataSaver("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & dbPath)
+        LocalDB.AllContacts.LoadFromDB()
+    End Sub
+
+    ''' <summary>
+    ''' What the next start of the program reads from the database.
+    ''' </summary>
+    Private Shared Function Reloaded() As InterContacts
+        Dim contacts As New AllContacts_Access
+        contacts.LoadFromDB()
+        Return contacts
+    End Function
+
+    Private Shared Function AddContact(ByVal Book As FrmAddress, ByVal Name As String, ByVal Phone As String, ByVal Memo1 As String) As String
+        Dim errInfo As String = ""
+        Book.TxtName.Text = Name
+        Book.TxtPhone.Text = Phone
+        Book.TxtMemo1.Text = Memo1
+        Book.SaveContact(Nothing, errInfo)
+        Return errInfo
+    End Function
+
+    <Fact>
+    Public Sub ExportedFileImportsIntoAnEmptyDatabaseWithTheSameContacts()
+        NewDb()
+        Dim book As New FrmAddress
+        AddContact(book, "Ann Lee", "0712345678", "says ""hi"", twice")
+        AddContact(book, "Bob", "447911123456", "")
+        Dim csv As String = Path.GetTempFileName()
+        Assert.Equal(2, New FrmContExportWizard().ExportFile(csv))
+
+        NewDb()
+        Dim skipped As Integer = 0
+        Assert.Equal(2, New FrmContImportWizard().ImportFile(csv, skipped))
+        Assert.Equal(0, skipped)
+        Dim contacts As InterContacts = Reloaded()
+        Assert.Equal(New String() {"ann lee", "bob"}, contacts.Contacts.Keys.ToArray())
+        Assert.Equal("712345678", contacts.Contacts("ann lee").PhoneNo)
+        Assert.Equal("says ""hi"", twice", contacts.Contacts("ann lee").Memo1)
+        Assert.Equal("447911123456", contacts.Contacts("bob").PhoneNo)
+    End Sub
+
+    <Fact>
+    Public Sub ImportSkipsLinesWithoutANameOrADigitsPhoneOrWithANameAlreadyThere()
+        NewDb()
+        AddContact(New FrmAddress, "Ann", "123", "")
+        Dim csv As String = Path.GetTempFileName()
+        File.WriteAllText(csv, "Cid,555,m1" & vbLf & ",556" & vbLf & "Dan,55a" & vbLf & "ANN,557" & vbLf & "cid,558" & vbLf & "Eve" & vbLf)
+        Dim skipped As Integer = 0
+        Assert.Equal(1, New FrmContImportWizard().ImportFile(csv, skipped))
+        Assert.Equal(5, skipped)
+        Assert.Equal("555", Reloaded().Contacts("cid").PhoneNo)
+
+        File.WriteAllText(csv, "name,phone" & vbLf)
+        Assert.Equal(0, New FrmContImportWizard().ImportFile(csv, skipped))
+    End Sub
+
+    <Fact>
+    Public Sub RenamingAContactToAnotherContactsNameIsRefused()
+        NewDb()
+        Dim book As New FrmAddress
+        AddContact(book, "Ann", "123", "")
+        Assert.Contains("same name", AddContact(book, "ann", "124", ""))
+        AddContact(book, "Bob", "125", "")
+        Dim errInfo As String = ""
+        book.TxtName.Text = "ANN"
+        Assert.False(book.SaveContact(book.DGridCont.Rows(1), errInfo))
+        Assert.Contains("same name", errInfo)
+        Assert.Equal(New String() {"ann", "bob"}, Reloaded().Contacts.Keys.ToArray())
+
+        book.TxtName.Text = "Bobby"
+        Assert.True(book.SaveContact(book.DGridCont.Rows(1), errInfo))
+        Assert.Equal("125", Reloaded().Contacts("bobby").PhoneNo)
+    End Sub
+
+    <Fact>
+    Public Sub ADeletedGroupTakesItsMembersAlong()
+        NewDb()
+        Dim book As New FrmAddress
+        AddContact(book, "Ann", "123", "")
+        Dim grp As New Group With {.GroupId = Guid.NewGuid.ToString, .GroupName = "Friends"}
+        Dim errInfo As String = ""
+        Assert.True(LocalDB.AllContacts.AddGroup(grp, New List(Of String) From {LocalDB.AllContacts.Contacts("ann").ContractID}, New List(Of String), errInfo))
+        book.addGroup(grp)
+        Assert.Equal("1", book.DGridGroup.Rows(0).Cells(3).Value)
+
+        Assert.True(book.DeleteGroup(book.DGridGroup.Rows(0), errInfo))
+        Dim contacts As InterContacts = Reloaded()
+        Assert.Empty(contacts.Groups)
+        Assert.Empty(contacts.GrpCons)
+        Assert.Equal(0, book.DGridGroup.Rows.Count)
+    End Sub
+
+End Class
