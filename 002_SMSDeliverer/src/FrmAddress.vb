@@ -8,7 +8,7 @@ Public Class FrmAddress
         FillGroups()
         DGridCont.Rows.Clear()
         For Each cont As Contact In LocalDB.AllContacts.Contacts.Values
-            ShowCont(DGridCont.Rows(DGridCont.Rows.Add()), cont)
+            DGridCont.Rows.Add(ContValues(cont))
         Next
     End Sub
 
@@ -33,9 +33,9 @@ Public Class FrmAddress
         Return New TextBox() {TxtName, TxtPhone, TxtMemo1, TxtMemo2, TxtMemo3, TxtMemo4, TxtMemo5}
     End Function
 
-    Private Sub ShowCont(ByVal Row As DataGridViewRow, ByVal Cont As Contact)
-        Row.SetValues(Cont.ContractID, Cont.Name, Cont.PhoneNo, Cont.Memo1, Cont.Memo2, Cont.Memo3, Cont.Memo4, Cont.Memo5)
-    End Sub
+    Private Function ContValues(ByVal Cont As Contact) As Object()
+        Return New Object() {Cont.ContractID, Cont.Name, Cont.PhoneNo, Cont.Memo1, Cont.Memo2, Cont.Memo3, Cont.Memo4, Cont.Memo5}
+    End Function
 
     Private Sub DGridCont_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles DGridCont.SelectionChanged
         If DGridCont.CurrentRow Is Nothing Then Exit Sub
@@ -72,11 +72,11 @@ Public Class FrmAddress
         If errInfo <> "" Then Return False
         If Row Is Nothing Then
             If Not LocalDB.AllContacts.AddContact(DestCont, errInfo) Then Return False
-            Row = DGridCont.Rows(DGridCont.Rows.Add())
-        ElseIf Not LocalDB.AllContacts.EditContact(SrcCont, DestCont, errInfo) Then
-            Return False
+            DGridCont.Rows.Add(ContValues(DestCont))
+        Else
+            If Not LocalDB.AllContacts.EditContact(SrcCont, DestCont, errInfo) Then Return False
+            Row.SetValues(ContValues(DestCont))
         End If
-        ShowCont(Row, DestCont)
         Return True
     End Function
 
