@@ -189,6 +189,7 @@ Partial Public Class FrmMain
     Savetimer.Start()
 
     FillInboxFromDb()
+    FillOutboxFromDb()
     FillSentboxFromDb()
     FillDraftFromDb()
     FillScheduleFromDb()

@@ -77,10 +77,20 @@ Partial Public Class FrmMain
         SyncLock LockOutBox
             If DGridOutbox.SelectedRows.Count > 0 Then
                 For Each row As DataGridViewRow In DGridOutbox.SelectedRows
-                    ' Only rows whose status contains "fail" are reset to blank. Rows with any
-                    ' other status are left untouched.
+                    ' Only rows whose status contains "fail" are reset to blank and sent again
+                    ' under their own id. Rows with any other status are left untouched.
                     If row.Cells("outstatus").Value.ToString.IndexOf("fail") >= 0 Then
                         row.Cells("outstatus").Value = ""
+                        Dim smsout As New OutGoingSMS
+                        With smsout
+                            .ID = row.Cells("outid").Value
+                            .DestName = LocalDB.AllContacts.GetContNamebyPhoneNo(row.Cells("outfrom").Tag)
+                            .DestNo = row.Cells("outfrom").Tag
+                            .Subject = row.Cells("outsubject").Value
+                            .SenderId = row.Cells("outoption").Value
+                            .SMSData = row.Cells("outmessage").Value
+                        End With
+                        AddOutSMSToOutBox(smsout)
                     End If
                 Next
             End If
@@ -275,8 +285,7 @@ Partial Public Class FrmMain
     End Sub
     ''' <summary>
     ''' One handler serves all folder menu items and tells them apart by name. The node indexes 0 to
-    ''' 4 must match the order of folders under the first tree node. TM_Outbox has no case, so it
-    ''' only moves focus to the tree.
+    ''' 4 must match the order of folders under the first tree node; the Outbox node comes last.
     ''' </summary>
     Private Sub TM_Inbox_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TM_Inbox.Click, TM_Outbox.Click, TM_Sent.Click, TM_Draft.Click, TM_Schedule.Click, TM_AutoReply.Click
         Dim TS As ToolStripMenuItem
@@ -285,6 +294,9 @@ Partial Public Class FrmMain
             Case TM_Inbox.Name
                 TabControl1.SelectedTab = TabInbox
                 Treefolder.SelectedNode = Treefolder.Nodes(0).Nodes(0)
+            Case TM_Outbox.Name
+                TabControl1.SelectedTab = TabOutbox
+                Treefolder.SelectedNode = Treefolder.Nodes(0).Nodes("Outbox")
             Case TM_Sent.Name
 
                 TabControl1.SelectedTab = TabSentbox

@@ -160,7 +160,8 @@ Partial Public Class FrmMain
                 msg.SenderId = opts
                 msg.SMSData = ReplaceVar(str, ToContList(k))
                 msg.Subject = subject
-                Dim num As String = ToContList(k)
+                ' A contact or group member is sent to the contact's number; anything else is a number.
+                Dim num As String = If(LocalDB.AllContacts.Contacts.ContainsKey(ToContList(k).ToLower), LocalDB.AllContacts.Contacts(ToContList(k).ToLower).PhoneNo, ToContList(k))
                 ' Substring(0, 1) throws on an empty entry.
                 If num.Substring(0, 1) = "0" Then num = num.Substring(1)
                 ' Worked example with CountryCodeStr "44": "07911123456" loses its leading
@@ -264,6 +265,86 @@ Partial Public Class FrmMain
             LocalWeb.SendMessage(msg)
         End If
     End Sub
+
+    ''' <summary>
+    ''' Raised on a worker thread when the gateway took a package. Each message goes into Sent with
+    ''' the ids and credit that the gateway's JSON gives it, in the order of the numbers sent, and
+    ''' leaves the Outbox if it was resent from there.
+    ''' </summary>
+    Private Sub OnSendSMSSuccess(ByVal SMSPck As RequestPck)
+        If Me.InvokeRequired Then
+            Me.BeginInvoke(New Deg_SendSuccess(AddressOf OnSendSMSSuccess), New Object() {SMSPck})
+            Return
+        End If
+        Dim Result As Newtonsoft.Json.Linq.JObject = Newtonsoft.Json.Linq.JObject.Parse(SMSPck.ResultStr)
+        For i As Integer = 0 To SMSPck.AllSMSList.Count - 1
+            Dim msg As OutGoingSMS = SMSPck.AllSMSList(i)
+            msg.Msg_id = Result("data")(i)("msgid").ToString
+            msg.BillCredit = Result("data")(i)("credits").ToString
+            msg.Seq_id = Result("reqid").ToString
+            AddSMSToSentBox(msg, "Sent")
+        Next
+        TLblLastSend.Text = Format(Now, "yyyy-MM-dd HH:mm:ss")
+    End Sub
+
+    ''' <summary>
+    ''' Raised on a worker thread when a package failed. Its messages go into the Outbox with a
+    ''' status that holds "fail" and the reason, or into Sent with that status when
+    ''' Send_MovefailtoSent is set.
+    ''' </summary>
+    Private Sub OnSendSMSFailed(ByVal SMSPck As RequestPck)
+        If Me.InvokeRequired Then
+            Me.BeginInvoke(New Deg_SendFailed(AddressOf OnSendSMSFailed), New Object() {SMSPck})
+            Return
+        End If
+        Dim Status As String = Strings.Left("fail: " & SMSPck.ResultStr.Trim, 50)
+        For Each msg As OutGoingSMS In SMSPck.AllSMSList
+            If PrgOption.Send_MovefailtoSent Then
+                AddSMSToSentBox(msg, Status)
+                Continue For
+            End If
+            SyncLock LockOutBox
+                Dim row As DataGridViewRow = FindOutBoxRow(msg.ID)
+                If row IsNot Nothing Then
+                    row.Cells("outstatus").Value = Status
+                    ChangeOutboxStat_Db(msg.ID, Status)
+                Else
+                    SaveOutBox_Db(msg.ID, msg.DestNo, msg.Subject, msg.SMSData, Now, Status, msg.SenderId)
+                    row = New DataGridViewRow
+                    row.CreateCells(DGridOutbox, msg.ID, IIf(msg.DestName = "", msg.DestNo, msg.DestName), msg.Subject, msg.SMSData, Format(Now, "yyyy-MM-dd HH:mm:ss"), Status, msg.SenderId)
+                    row.Cells.Item(1).ToolTipText = msg.DestNo
+                    row.Cells.Item(1).Tag = msg.DestNo
+                    DGridOutbox.Rows.Add(row)
+                End If
+            End SyncLock
+        Next
+    End Sub
+
+    Private Sub AddSMSToSentBox(ByVal msg As OutGoingSMS, ByVal Status As String)
+        SyncLock LockSentBox
+            SaveSentBox_Db(msg.ID, msg.DestNo, msg.Subject, msg.SMSData, Now, Status, msg.SenderId, msg.Msg_id, msg.BillCredit, msg.Seq_id)
+            Dim row As New DataGridViewRow
+            row.CreateCells(DGridSent, msg.ID, IIf(msg.DestName = "", msg.DestNo, msg.DestName), msg.Subject, msg.SMSData, Format(Now, "yyyy-MM-dd HH:mm:ss"), Status, msg.SenderId)
+            row.Cells.Item(1).ToolTipText = msg.DestNo
+            row.Cells.Item(1).Tag = msg.DestNo
+            ' Sent is listed newest first, as FillSentboxFromDb loads it.
+            DGridSent.Rows.Insert(0, row)
+        End SyncLock
+        SyncLock LockOutBox
+            Dim OutRow As DataGridViewRow = FindOutBoxRow(msg.ID)
+            If OutRow IsNot Nothing Then
+                DelOutbox_Db(msg.ID)
+                DGridOutbox.Rows.Remove(OutRow)
+            End If
+        End SyncLock
+    End Sub
+
+    Private Function FindOutBoxRow(ByVal ID As String) As DataGridViewRow
+        For Each row As DataGridViewRow In DGridOutbox.Rows
+            If row.Cells("outid").Value = ID Then Return row
+        Next
+        Return Nothing
+    End Function
 
 #End Region
 
@@ -472,11 +553,9 @@ Partial Public Class FrmMain
         Else
             Dim Count As Integer = DGridOutbox.Rows.Count
             If Count > 0 Then
-                ' The outbox node is found by index 1, not by key, so the folder tree order
-                ' must keep Outbox second.
-                Treefolder.Nodes(0).Nodes(1).Text = "Outbox (" & Count.ToString & ")"
+                Treefolder.Nodes(0).Nodes("Outbox").Text = "Outbox (" & Count.ToString & ")"
             Else
-                Treefolder.Nodes(0).Nodes(1).Text = "Outbox"
+                Treefolder.Nodes(0).Nodes("Outbox").Text = "Outbox"
             End If
         End If
 
@@ -484,9 +563,9 @@ Partial Public Class FrmMain
     Private Sub DGridOutbox_RowsRemoved(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowsRemovedEventArgs) Handles DGridOutbox.RowsRemoved
         Dim Count As Integer = DGridOutbox.Rows.Count
         If Count > 0 Then
-            Treefolder.Nodes(0).Nodes(1).Text = "Outbox (" & Count.ToString & ")"
+            Treefolder.Nodes(0).Nodes("Outbox").Text = "Outbox (" & Count.ToString & ")"
         Else
-            Treefolder.Nodes(0).Nodes(1).Text = "Outbox"
+            Treefolder.Nodes(0).Nodes("Outbox").Text = "Outbox"
         End If
     End Sub
 

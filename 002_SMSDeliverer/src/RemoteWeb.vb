@@ -77,7 +77,7 @@ Public Class RemoteWeb
     Private Sub DoQueryBalance(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs)
         Dim ResponStr As String, Ret As String, RequestStr As String
         While True
-            RequestStr = "http://smsc.xwireless.net/API/WebSMS/Http/v1.0a/index.php" & _
+            RequestStr = My.Settings.GatewayUrl & _
                 "?method=credit_check" & _
                 "&username=" & EncodeQueryValue(LocalWeb.UseName) & _
                 "&password=" & EncodeQueryValue(LocalWeb.Pwd) & _
@@ -101,7 +101,7 @@ Public Class RemoteWeb
 
     Public Function SendAuthVerify() As Boolean
         Dim ResponStr As String, RequestStr As String
-        RequestStr = "http://smsc.xwireless.net/API/WebSMS/Http/v1.0a/index.php" & _
+        RequestStr = My.Settings.GatewayUrl & _
                "?method=credit_check" & _
                "&username=" & EncodeQueryValue(LocalWeb.UseName) & _
                "&password=" & EncodeQueryValue(LocalWeb.Pwd) & _

@@ -24,7 +24,7 @@ Public Class RequestPck
   
     Public Function GetUrl() As String
         Dim Ret As String
-        Ret = "http://smsc.xwireless.net/API/WebSMS/Http/v1.0a/index.php" & _
+        Ret = My.Settings.GatewayUrl & _
                 "?username=" & EncodeQueryValue(RemoteWeb.LocalWeb.UseName) & _
                 "&password=" & EncodeQueryValue(RemoteWeb.LocalWeb.Pwd) & _
                 "&sender=" & EncodeQueryValue(AllSMSList(0).SenderId) & _
@@ -34,7 +34,7 @@ Public Class RequestPck
                 "&format=json" & _
                 "&to="
         For i As Integer = 0 To AllSMSList.Count - 1
-            Ret = Ret & EncodeQueryValue(AllSMSList(i).DestNo) & ","
+            Ret = Ret & EncodeQueryValue(IIf(PrgOption.Send_PrefixEnabled, PrgOption.Send_PrefixCode, "") & AllSMSList(i).DestNo) & ","
         Next
 
         Ret = Ret.Substring(0, Ret.Length - 1) & "&"

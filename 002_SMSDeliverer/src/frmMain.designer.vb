@@ -19,7 +19,8 @@ Partial Class FrmMain
         Dim TreeNode3 As System.Windows.Forms.TreeNode = New System.Windows.Forms.TreeNode("Draft")
         Dim TreeNode4 As System.Windows.Forms.TreeNode = New System.Windows.Forms.TreeNode("Schedule")
         Dim TreeNode5 As System.Windows.Forms.TreeNode = New System.Windows.Forms.TreeNode("Auto Reply")
-        Dim TreeNode6 As System.Windows.Forms.TreeNode = New System.Windows.Forms.TreeNode("Local Folder", New System.Windows.Forms.TreeNode() {TreeNode1, TreeNode2, TreeNode3, TreeNode4, TreeNode5})
+        Dim TreeNode7 As System.Windows.Forms.TreeNode = New System.Windows.Forms.TreeNode("Outbox")
+        Dim TreeNode6 As System.Windows.Forms.TreeNode = New System.Windows.Forms.TreeNode("Local Folder", New System.Windows.Forms.TreeNode() {TreeNode1, TreeNode2, TreeNode3, TreeNode4, TreeNode5, TreeNode7})
         Me.ToolStripContainer1 = New System.Windows.Forms.ToolStripContainer()
         Me.StatusStrip1 = New System.Windows.Forms.StatusStrip()
         Me.ToolStripStatusLabel1 = New System.Windows.Forms.ToolStripStatusLabel()
@@ -1751,6 +1752,8 @@ Partial Class FrmMain
         TreeNode5.SelectedImageKey = "autoreply.gif"
         TreeNode5.StateImageKey = "inbox.gif"
         TreeNode5.Text = "Auto Reply"
+        TreeNode7.ImageKey = "inbox24.gif"
+        TreeNode7.Name = "Outbox"
         TreeNode6.ImageKey = "folder.gif"
         TreeNode6.Name = "节点0"
         TreeNode6.StateImageKey = "(无)"
