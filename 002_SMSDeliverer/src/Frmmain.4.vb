@@ -111,6 +111,11 @@ Partial Public Class FrmMain
 
 #Region "发送信息到发件箱"
     Public Sub SendSMSToOutBox(ByVal ToGrps As String, ByVal ToConts As String, ByVal subject As String, ByVal Detail As String, ByVal opts As String)
+        ' A schedule sends from its own thread; the progress window belongs to the UI thread.
+        If Me.InvokeRequired Then
+            Me.Invoke(New Action(Of String, String, String, String, String)(AddressOf SendSMSToOutBox), New Object() {ToGrps, ToConts, subject, Detail, opts})
+            Return
+        End If
         Dim MsgArr As New Dictionary(Of String, OutGoingSMS)
         Dim ToContList As New List(Of String)
         Dim isGroup As Boolean = False

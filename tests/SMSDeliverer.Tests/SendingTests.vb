@@ -1,0 +1,100 @@
+Imports System.IO
+
+''' <summary>
+''' Sending through the gateway stand-in (stubs/Gateway), started here on a port of its own, with
+''' one main window for all the tests: its Load ties it to RemoteWeb.LocalWeb for the whole run.
+''' </summary>
+Public Class SendingTests
+    Implements IDisposable
+
+    Private Shared Window As FrmMain
+    Private Gateway As Process
+    Private ReadOnly LogPath As String = Path.GetTempFileName
+
+    Public Sub New()
+        If Window Is Nothing Then
+            Dim DbPath As String = Path.GetTempFileName
+            File.WriteAllBytes(DbPath, SMSDeliverer.My.Resources.db)
+            Modpublic.LocalDB = New Access_DataSaver("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & DbPath & ";Persist Security Info=True")
+            SMSDeliverer.My.MySettings.Default("GatewayUrl") = "http://127.0.0.1:21450/index.php"
+            RemoteWeb.LocalWeb.UseName = "demo"
+            RemoteWeb.LocalWeb.Pwd = "secret"
+            Window = New FrmMain
+            Window.Show()
+        End If
+        PrgOption.Send_PrefixEnabled = False
+        PrgOption.Send_MovefailtoSent = False
+    End Sub
+
+    Private Sub StartGateway(ByVal Credit As Integer)
+        If Gateway IsNot Nothing Then Gateway.Kill() : Gateway.WaitForExit()
+        Dim Exe As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "..", "stubs", "Gateway", "bin", "Debug", "net48", "Gateway.exe")
+        Gateway = Process.Start(New ProcessStartInfo("mono", """" & Exe & """ 21450 demo secret " & Credit & " """ & LogPath & """") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Gateway.StandardOutput.ReadLine()
+    End Sub
+
+    Private Sub WaitFor(ByVal Done As Func(Of Boolean))
+        Dim Until As DateTime = Now.AddSeconds(20)
+        While Not Done() And Now < Until
+            Application.DoEvents()
+            Threading.Thread.Sleep(50)
+        End While
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        If Gateway IsNot Nothing Then Gateway.Kill() : Gateway.WaitForExit()
+        PrgOption.Send_PrefixEnabled = False
+    End Sub
+
+    <Fact>
+    Public Sub LoginIsCheckedByTheGateway()
+        StartGateway(5)
+        RemoteWeb.LocalWeb.Pwd = "wrong"
+        Assert.False(RemoteWeb.LocalWeb.SendAuthVerify())
+        RemoteWeb.LocalWeb.Pwd = "secret"
+        Assert.True(RemoteWeb.LocalWeb.SendAuthVerify())
+    End Sub
+
+    <Fact>
+    Public Sub ContactsAndNumbersReachTheGatewayAndLandInSent()
+        StartGateway(10)
+        Dim Ann As New Contact With {.Name = "Ann", .PhoneNo = "0712345678"}
+        LocalDB.AllContacts.AddContact(Ann, "")
+        PrgOption.Send_PrefixEnabled = True
+        PrgOption.Send_PrefixCode = "00"
+        Dim SentBefore As Integer = Window.DGridSent.Rows.Count
+        ' Country 0 is India, 91: a leading zero goes, a number that starts with 91 is kept.
+        Window.SendSMSToOutBox("", "Ann;0799999999;91788888888", "0", "Hi <name> <phone>", "me")
+        WaitFor(Function() Window.DGridSent.Rows.Count = SentBefore + 3)
+
+        Dim Log As String = File.ReadAllText(LogPath)
+        Assert.Contains("to=0091712345678" & vbTab & "sender=me" & vbTab & "message=Hi Ann 712345678", Log)
+        Assert.Contains("to=0091799999999" & vbTab & "sender=me", Log)
+        Assert.Contains("to=0091788888888" & vbTab & "sender=me", Log)
+        Assert.Equal(SentBefore + 3, Window.DGridSent.Rows.Count)
+        Assert.Equal("91712345678", Window.DGridSent.Rows.Cast(Of DataGridViewRow).Single(Function(r) r.Cells("sentfrom").Value = "Ann").Cells("sentfrom").Tag)
+        LocalDB.Save()
+        Dim Sent As DataTable = LocalDB.LocalDbHelper.ExecuteDataset("select msg_id,seq_id,billcredit from sent where tono='91788888888'", Nothing).Tables(0)
+        Assert.Matches("^\d+-\d+$", Sent.Rows(0)("msg_id").ToString)
+        Assert.Equal("1", Sent.Rows(0)("billcredit").ToString)
+    End Sub
+
+    <Fact>
+    Public Sub TooLittleCreditGoesToOutboxAndResendSendsIt()
+        StartGateway(1)
+        Dim SentBefore As Integer = Window.DGridSent.Rows.Count
+        Window.SendSMSToOutBox("", "0711111111;0722222222", "0", "Offer", "me")
+        WaitFor(Function() Window.DGridOutbox.Rows.Count = 2)
+        Assert.Equal(2, Window.DGridOutbox.Rows.Count)
+        Assert.Contains("fail", Window.DGridOutbox.Rows(0).Cells("outstatus").Value.ToString)
+        Assert.DoesNotContain("to=", File.ReadAllText(LogPath))
+
+        StartGateway(5)
+        Window.DGridOutbox.SelectAll()
+        Window.TBtn_Out_Resent.PerformClick()
+        WaitFor(Function() Window.DGridOutbox.Rows.Count = 0)
+        Assert.Equal(0, Window.DGridOutbox.Rows.Count)
+        Assert.Equal(SentBefore + 2, Window.DGridSent.Rows.Count)
+        Assert.Contains("to=91722222222" & vbTab & "sender=me" & vbTab & "message=Offer", File.ReadAllText(LogPath))
+    End Sub
+End Class
