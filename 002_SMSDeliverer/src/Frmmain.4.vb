@@ -315,11 +315,7 @@ Partial Public Class FrmMain
                     ChangeOutboxStat_Db(msg.ID, Status)
                 Else
                     SaveOutBox_Db(msg.ID, msg.DestNo, msg.Subject, msg.SMSData, Now, Status, msg.SenderId)
-                    row = New DataGridViewRow
-                    row.CreateCells(DGridOutbox, msg.ID, IIf(msg.DestName = "", msg.DestNo, msg.DestName), msg.Subject, msg.SMSData, Format(Now, "yyyy-MM-dd HH:mm:ss"), Status, msg.SenderId)
-                    row.Cells.Item(1).ToolTipText = msg.DestNo
-                    row.Cells.Item(1).Tag = msg.DestNo
-                    DGridOutbox.Rows.Add(row)
+                    DGridOutbox.Rows.Add(NewMsgRow(DGridOutbox, msg, Status))
                 End If
             End SyncLock
         Next
@@ -328,12 +324,8 @@ Partial Public Class FrmMain
     Private Sub AddSMSToSentBox(ByVal msg As OutGoingSMS, ByVal Status As String)
         SyncLock LockSentBox
             SaveSentBox_Db(msg.ID, msg.DestNo, msg.Subject, msg.SMSData, Now, Status, msg.SenderId, msg.Msg_id, msg.BillCredit, msg.Seq_id)
-            Dim row As New DataGridViewRow
-            row.CreateCells(DGridSent, msg.ID, IIf(msg.DestName = "", msg.DestNo, msg.DestName), msg.Subject, msg.SMSData, Format(Now, "yyyy-MM-dd HH:mm:ss"), Status, msg.SenderId)
-            row.Cells.Item(1).ToolTipText = msg.DestNo
-            row.Cells.Item(1).Tag = msg.DestNo
             ' Sent is listed newest first, as FillSentboxFromDb loads it.
-            DGridSent.Rows.Insert(0, row)
+            DGridSent.Rows.Insert(0, NewMsgRow(DGridSent, msg, Status))
         End SyncLock
         SyncLock LockOutBox
             Dim OutRow As DataGridViewRow = FindOutBoxRow(msg.ID)
@@ -343,6 +335,18 @@ Partial Public Class FrmMain
             End If
         End SyncLock
     End Sub
+
+    ''' <summary>
+    ''' DGridOutbox and DGridSent share one column order; the recipient cell keeps the number as its
+    ''' Tag, as FillOutboxFromDb and FillSentboxFromDb set it.
+    ''' </summary>
+    Private Function NewMsgRow(ByVal Grid As DataGridView, ByVal msg As OutGoingSMS, ByVal Status As String) As DataGridViewRow
+        Dim row As New DataGridViewRow
+        row.CreateCells(Grid, msg.ID, IIf(msg.DestName = "", msg.DestNo, msg.DestName), msg.Subject, msg.SMSData, Format(Now, "yyyy-MM-dd HH:mm:ss"), Status, msg.SenderId)
+        row.Cells.Item(1).ToolTipText = msg.DestNo
+        row.Cells.Item(1).Tag = msg.DestNo
+        Return row
+    End Function
 
     Private Function FindOutBoxRow(ByVal ID As String) As DataGridViewRow
         For Each row As DataGridViewRow In DGridOutbox.Rows
