@@ -23,7 +23,7 @@ Public Class FrmProgress
     ''' </summary>
     Public Sub AddCount(ByVal SMSPck As RequestPck)
         If Me.InvokeRequired Then
-            Me.BeginInvoke(New FrmMain.Deg_SendSuccess(AddressOf AddCount), New Object() {SMSPck})
+            Me.BeginInvoke(New Action(Of RequestPck)(AddressOf AddCount), New Object() {SMSPck})
             Return
         End If
         For Each msg As OutGoingSMS In SMSPck.AllSMSList
