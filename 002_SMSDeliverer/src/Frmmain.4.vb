@@ -372,7 +372,7 @@ Partial Public Class FrmMain
         If LocalDB.AllContacts.Contacts.ContainsKey(Name.ToLower) Then
             cont = LocalDB.AllContacts.Contacts(Name.ToLower)
         Else
-            cont = New Contact
+            cont = New Contact With {.PhoneNo = ""}
         End If
 
 
