@@ -17,6 +17,10 @@ Partial Class MyApplication
         Me.MainForm = Global.SMSDeliverer.LoginForm
     End Sub
 
+    Protected Overrides Sub OnCreateSplashScreen()
+        Me.SplashScreen = Global.SMSDeliverer.SplashScreen1
+    End Sub
+
     Private Sub MyApplication_Startup(ByVal sender As Object, ByVal e As Microsoft.VisualBasic.ApplicationServices.StartupEventArgs) Handles Me.Startup
 
         System.Net.ServicePointManager.DefaultConnectionLimit = 2000
