@@ -17,6 +17,10 @@ Partial Class MyApplication
         Me.MainForm = Global.SMSDeliverer.LoginForm
     End Sub
 
+    Protected Overrides Sub OnCreateSplashScreen()
+        Me.SplashScreen = Global.SMSDeliverer.SplashScreen1
+    End Sub
+
     Private Sub MyApplication_Startup(ByVal sender As Object, ByVal e As Microsoft.VisualBasic.ApplicationServices.StartupEventArgs) Handles Me.Startup
 
         System.Net.ServicePointManager.DefaultConnectionLimit = 2000
@@ -50,6 +54,10 @@ Partial Class MyApplication
             End
         End If
         My.Application.DoEvents()
+        ' Mono's Save writes each setting not read yet as empty, and empty it then stays: all are read first.
+        For Each Setting As System.Configuration.SettingsProperty In My.Settings.Properties
+            Dim Value As Object = My.Settings(Setting.Name)
+        Next
         My.Settings.curVer = My.Application.Info.Version.ToString
         My.Settings.Save()
         ' The bundled blank database is written only when none exists, so existing data is never
@@ -58,6 +66,7 @@ Partial Class MyApplication
             My.Computer.FileSystem.WriteAllBytes(My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData & _
                                                  "\db.mdb", My.Resources.db, False)
         End If
+        Modpublic.InitLocalDB()
 
     End Sub
 
