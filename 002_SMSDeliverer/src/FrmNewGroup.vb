@@ -282,7 +282,8 @@ Public Class FrmNewGroup
         Dim i As Integer = 0
         i = e.RowIndex + 1
         row_number = i.ToString
-        e.Graphics.DrawString(row_number, e.InheritedRowStyle.Font, myBrush, e.RowBounds.Location.X + 13, e.RowBounds.Location.Y + 5)
+        ' Mono's inherited row style carries no font; the grid's own font stands in.
+        e.Graphics.DrawString(row_number, If(e.InheritedRowStyle.Font, CType(sender, DataGridView).Font), myBrush, e.RowBounds.Location.X + 13, e.RowBounds.Location.Y + 5)
     End Sub
 
     Private Sub BtnRemove_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnRemove.Click

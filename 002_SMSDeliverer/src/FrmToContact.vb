@@ -99,7 +99,8 @@ Public Class FrmToContact
         records = e.RowIndex + 1
         Dim str As String = records.ToString()
 
-        e.Graphics.DrawString(str, e.InheritedRowStyle.Font, sb, e.RowBounds.Location.X + 13, e.RowBounds.Location.Y + 5)
+        ' Mono's inherited row style carries no font; the grid's own font stands in.
+        e.Graphics.DrawString(str, If(e.InheritedRowStyle.Font, CType(sender, DataGridView).Font), sb, e.RowBounds.Location.X + 13, e.RowBounds.Location.Y + 5)
 
     End Sub
     Private Sub BtnAddOne_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnAddOne.Click
