@@ -47,7 +47,7 @@ Public Class FrmNewGroup
                     If strCid = ctt.ContractID Then
                         rows.Add(New DataGridViewRow())
                         rows(rows.Count - 1).CreateCells(Me.DGridGrpMembers, _
-                                    ctt.ContractID, ctt.Name, ctt.PhoneNo, ctt.Memo1, ctt.Memo2, ctt.Memo3, ctt.Memo4, ctt.Memo5)
+                                    ctt.ContractID, ctt.Name, ctt.PhoneNo)
                         Exit For
                     End If
                 Next
