@@ -1969,7 +1969,6 @@ Partial Class FrmMain
         Me.CommandLineManualToolStripMenuItem.Name = "CommandLineManualToolStripMenuItem"
         Me.CommandLineManualToolStripMenuItem.Size = New System.Drawing.Size(204, 22)
         Me.CommandLineManualToolStripMenuItem.Text = "Command line manual..."
-        Me.CommandLineManualToolStripMenuItem.Visible = False
         '
         'ToolStripMenuItem5
         '
@@ -1988,7 +1987,6 @@ Partial Class FrmMain
         Me.AboutToolStripMenuItem.Name = "AboutToolStripMenuItem"
         Me.AboutToolStripMenuItem.Size = New System.Drawing.Size(204, 22)
         Me.AboutToolStripMenuItem.Text = "About..."
-        Me.AboutToolStripMenuItem.Visible = False
         '
         'ToolStrip1
         '
