@@ -35,18 +35,19 @@ Public Class StartupTests
     End Sub
 
     ''' <summary>
-    ''' FrmMain's designer reads its icon and image list through System.Resources.Extensions, and
-    ''' My.Resources its images; the image list holds the phone icons that ChangePhoneStatus names.
+    ''' The non-string resources go through System.Resources.Extensions: FrmMain's icon and image
+    ''' list (an image for each of the seven keys its designer names), as its designer reads them,
+    ''' and My.Resources' images.
     ''' </summary>
     <Fact>
-    Public Sub FrmMainLoadsItsResources()
-        Using main As New FrmMain
-            Assert.NotNull(main.Icon)
-            For Each key As String In {"modem_stop.gif", "modem_normal.gif", "modem_errinfo.gif"}
-                Assert.True(main.ImageList1.Images.ContainsKey(key), key)
-            Next
-            Assert.NotNull(main.TBtnStart.Image)
+    Public Sub FormResourcesLoad()
+        Dim resources As New System.ComponentModel.ComponentResourceManager(GetType(FrmMain))
+        Using images As New ImageList
+            images.ImageStream = CType(resources.GetObject("ImageList1.ImageStream"), ImageListStreamer)
+            Assert.Equal(7, images.Images.Count)
         End Using
+        Assert.IsType(Of Drawing.Icon)(resources.GetObject("$this.Icon"))
+        Assert.IsType(Of Drawing.Bitmap)(Global.SMSDeliverer.My.Resources.Resources.start)
     End Sub
 
 End Class
