@@ -5,7 +5,8 @@ Public Class SentMsgFrm
     
     Private Sub ReportViewer1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ReportViewer1.Load
         Me.DT_SentTableAdapter.Fill(Me.dbDataSet.DT_Sent)
-        Me.DT_SentBindingSource.Add(Me.DT_SentBindingSource)
+        Me.ReportViewer1.LocalReport.DataSources.Add(New ReportDataSource("dbDataSet_DT_Sent", Me.DT_SentBindingSource))
+        Me.ReportViewer1.RefreshReport()
     End Sub
 
     Private Sub SentMsgFrm_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
