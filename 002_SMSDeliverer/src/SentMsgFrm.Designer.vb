@@ -21,6 +21,7 @@ Partial Class SentMsgFrm
     '不要使用代码编辑器修改它。
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(SentMsgFrm))
         Me.DTpStart = New System.Windows.Forms.DateTimePicker()
         Me.DTpEnd = New System.Windows.Forms.DateTimePicker()
