@@ -111,6 +111,11 @@ Partial Public Class FrmMain
 
 #Region "发送信息到发件箱"
     Public Sub SendSMSToOutBox(ByVal ToGrps As String, ByVal ToConts As String, ByVal subject As String, ByVal Detail As String, ByVal opts As String)
+        ' A schedule sends from its own thread; the progress window belongs to the UI thread.
+        If Me.InvokeRequired Then
+            Me.Invoke(New Action(Of String, String, String, String, String)(AddressOf SendSMSToOutBox), New Object() {ToGrps, ToConts, subject, Detail, opts})
+            Return
+        End If
         Dim MsgArr As New Dictionary(Of String, OutGoingSMS)
         Dim ToContList As New List(Of String)
         Dim isGroup As Boolean = False
@@ -160,7 +165,8 @@ Partial Public Class FrmMain
                 msg.SenderId = opts
                 msg.SMSData = ReplaceVar(str, ToContList(k))
                 msg.Subject = subject
-                Dim num As String = ToContList(k)
+                ' A contact or group member is sent to the contact's number; anything else is a number.
+                Dim num As String = If(LocalDB.AllContacts.Contacts.ContainsKey(ToContList(k).ToLower), LocalDB.AllContacts.Contacts(ToContList(k).ToLower).PhoneNo, ToContList(k))
                 ' Substring(0, 1) throws on an empty entry.
                 If num.Substring(0, 1) = "0" Then num = num.Substring(1)
                 ' Worked example with CountryCodeStr "44": "07911123456" loses its leading
@@ -265,6 +271,90 @@ Partial Public Class FrmMain
         End If
     End Sub
 
+    ''' <summary>
+    ''' Raised on a worker thread when the gateway took a package. Each message goes into Sent with
+    ''' the ids and credit that the gateway's JSON gives it, in the order of the numbers sent, and
+    ''' leaves the Outbox if it was resent from there.
+    ''' </summary>
+    Private Sub OnSendSMSSuccess(ByVal SMSPck As RequestPck)
+        If Me.InvokeRequired Then
+            Me.BeginInvoke(New Deg_SendSuccess(AddressOf OnSendSMSSuccess), New Object() {SMSPck})
+            Return
+        End If
+        Dim Result As Newtonsoft.Json.Linq.JObject = Newtonsoft.Json.Linq.JObject.Parse(SMSPck.ResultStr)
+        For i As Integer = 0 To SMSPck.AllSMSList.Count - 1
+            Dim msg As OutGoingSMS = SMSPck.AllSMSList(i)
+            msg.Msg_id = Result("data")(i)("msgid").ToString
+            msg.BillCredit = Result("data")(i)("credits").ToString
+            msg.Seq_id = Result("reqid").ToString
+            AddSMSToSentBox(msg, "Sent")
+        Next
+        TLblLastSend.Text = Format(Now, "yyyy-MM-dd HH:mm:ss")
+    End Sub
+
+    ''' <summary>
+    ''' Raised on a worker thread when a package failed. Its messages go into the Outbox with a
+    ''' status that holds "fail" and the reason, or into Sent with that status when
+    ''' Send_MovefailtoSent is set.
+    ''' </summary>
+    Private Sub OnSendSMSFailed(ByVal SMSPck As RequestPck)
+        If Me.InvokeRequired Then
+            Me.BeginInvoke(New Deg_SendFailed(AddressOf OnSendSMSFailed), New Object() {SMSPck})
+            Return
+        End If
+        Dim Status As String = Strings.Left("fail: " & SMSPck.ResultStr.Trim, 50)
+        For Each msg As OutGoingSMS In SMSPck.AllSMSList
+            If PrgOption.Send_MovefailtoSent Then
+                AddSMSToSentBox(msg, Status)
+                Continue For
+            End If
+            SyncLock LockOutBox
+                Dim row As DataGridViewRow = FindOutBoxRow(msg.ID)
+                If row IsNot Nothing Then
+                    row.Cells("outstatus").Value = Status
+                    ChangeOutboxStat_Db(msg.ID, Status)
+                Else
+                    SaveOutBox_Db(msg.ID, msg.DestNo, msg.Subject, msg.SMSData, Now, Status, msg.SenderId)
+                    DGridOutbox.Rows.Add(NewMsgRow(DGridOutbox, msg, Status))
+                End If
+            End SyncLock
+        Next
+    End Sub
+
+    Private Sub AddSMSToSentBox(ByVal msg As OutGoingSMS, ByVal Status As String)
+        SyncLock LockSentBox
+            SaveSentBox_Db(msg.ID, msg.DestNo, msg.Subject, msg.SMSData, Now, Status, msg.SenderId, msg.Msg_id, msg.BillCredit, msg.Seq_id)
+            ' Sent is listed newest first, as FillSentboxFromDb loads it.
+            DGridSent.Rows.Insert(0, NewMsgRow(DGridSent, msg, Status))
+        End SyncLock
+        SyncLock LockOutBox
+            Dim OutRow As DataGridViewRow = FindOutBoxRow(msg.ID)
+            If OutRow IsNot Nothing Then
+                DelOutbox_Db(msg.ID)
+                DGridOutbox.Rows.Remove(OutRow)
+            End If
+        End SyncLock
+    End Sub
+
+    ''' <summary>
+    ''' DGridOutbox and DGridSent share one column order; the recipient cell keeps the number as its
+    ''' Tag, as FillOutboxFromDb and FillSentboxFromDb set it.
+    ''' </summary>
+    Private Function NewMsgRow(ByVal Grid As DataGridView, ByVal msg As OutGoingSMS, ByVal Status As String) As DataGridViewRow
+        Dim row As New DataGridViewRow
+        row.CreateCells(Grid, msg.ID, IIf(msg.DestName = "", msg.DestNo, msg.DestName), msg.Subject, msg.SMSData, Format(Now, "yyyy-MM-dd HH:mm:ss"), Status, msg.SenderId)
+        row.Cells.Item(1).ToolTipText = msg.DestNo
+        row.Cells.Item(1).Tag = msg.DestNo
+        Return row
+    End Function
+
+    Private Function FindOutBoxRow(ByVal ID As String) As DataGridViewRow
+        For Each row As DataGridViewRow In DGridOutbox.Rows
+            If row.Cells("outid").Value = ID Then Return row
+        Next
+        Return Nothing
+    End Function
+
 #End Region
 
 #Region "outbox选择item时 更改右边信息--事件"
@@ -282,7 +372,7 @@ Partial Public Class FrmMain
         If LocalDB.AllContacts.Contacts.ContainsKey(Name.ToLower) Then
             cont = LocalDB.AllContacts.Contacts(Name.ToLower)
         Else
-            cont = New Contact
+            cont = New Contact With {.PhoneNo = ""}
         End If
 
 
@@ -448,7 +538,8 @@ Partial Public Class FrmMain
 
         rowHeaderText = i.ToString()
 
-        e.Graphics.DrawString(rowHeaderText, e.InheritedRowStyle.Font, brush, CSng(e.RowBounds.Location.X + 10), CSng((e.RowBounds.Location.Y + 5)))
+        ' Mono's inherited row style carries no font; the grid's own font stands in.
+        e.Graphics.DrawString(rowHeaderText, If(e.InheritedRowStyle.Font, CType(sender, DataGridView).Font), brush, CSng(e.RowBounds.Location.X + 10), CSng((e.RowBounds.Location.Y + 5)))
     End Sub
 #End Region
 
@@ -472,11 +563,9 @@ Partial Public Class FrmMain
         Else
             Dim Count As Integer = DGridOutbox.Rows.Count
             If Count > 0 Then
-                ' The outbox node is found by index 1, not by key, so the folder tree order
-                ' must keep Outbox second.
-                Treefolder.Nodes(0).Nodes(1).Text = "Outbox (" & Count.ToString & ")"
+                Treefolder.Nodes(0).Nodes("Outbox").Text = "Outbox (" & Count.ToString & ")"
             Else
-                Treefolder.Nodes(0).Nodes(1).Text = "Outbox"
+                Treefolder.Nodes(0).Nodes("Outbox").Text = "Outbox"
             End If
         End If
 
@@ -484,9 +573,9 @@ Partial Public Class FrmMain
     Private Sub DGridOutbox_RowsRemoved(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowsRemovedEventArgs) Handles DGridOutbox.RowsRemoved
         Dim Count As Integer = DGridOutbox.Rows.Count
         If Count > 0 Then
-            Treefolder.Nodes(0).Nodes(1).Text = "Outbox (" & Count.ToString & ")"
+            Treefolder.Nodes(0).Nodes("Outbox").Text = "Outbox (" & Count.ToString & ")"
         Else
-            Treefolder.Nodes(0).Nodes(1).Text = "Outbox"
+            Treefolder.Nodes(0).Nodes("Outbox").Text = "Outbox"
         End If
     End Sub
 
