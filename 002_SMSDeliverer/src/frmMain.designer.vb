@@ -1972,7 +1972,6 @@ Partial Class FrmMain
         Me.CommandLineManualToolStripMenuItem.Name = "CommandLineManualToolStripMenuItem"
         Me.CommandLineManualToolStripMenuItem.Size = New System.Drawing.Size(204, 22)
         Me.CommandLineManualToolStripMenuItem.Text = "Command line manual..."
-        Me.CommandLineManualToolStripMenuItem.Visible = False
         '
         'ToolStripMenuItem5
         '
@@ -1991,7 +1990,6 @@ Partial Class FrmMain
         Me.AboutToolStripMenuItem.Name = "AboutToolStripMenuItem"
         Me.AboutToolStripMenuItem.Size = New System.Drawing.Size(204, 22)
         Me.AboutToolStripMenuItem.Text = "About..."
-        Me.AboutToolStripMenuItem.Visible = False
         '
         'ToolStrip1
         '
