@@ -50,9 +50,10 @@ Partial Class MyApplication
             End
         End If
         My.Application.DoEvents()
-        ' Mono's Save writes each setting not read yet as empty, and empty it then stays: all are read first.
+        ' Mono's Save writes each user setting that still holds its default as empty, and empty it
+        ' then stays: each is set to its own value first.
         For Each Setting As System.Configuration.SettingsProperty In My.Settings.Properties
-            Dim Value As Object = My.Settings(Setting.Name)
+            If Setting.Attributes.ContainsKey(GetType(System.Configuration.UserScopedSettingAttribute)) Then My.Settings(Setting.Name) = My.Settings(Setting.Name)
         Next
         My.Settings.curVer = My.Application.Info.Version.ToString
         My.Settings.Save()
