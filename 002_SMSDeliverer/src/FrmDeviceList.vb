@@ -347,6 +347,9 @@ Public Class FrmDeviceList
             DetectDevice.DevList.Remove(DevListAdd(I))
         Next
         FrmMain.FillPhoneList()
+        ' The choice comes back at the next start through FrmMain.BackSelectedDev.
+        My.Settings.SelectedComports = String.Join(";", (From dev In DetectDevice.DevList.Values Where dev.Checked Select dev.COMPort).ToArray())
+        My.Settings.Save()
         Me.Close()
     End Sub
 

@@ -32,6 +32,171 @@ Partial Public Class FrmMain
     Private Sub TBtnPhoneInfo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TBtnPhoneInfo.Click
         FrmDeviceList.Show(Me)
     End Sub
+
+    ''' <summary>
+    ''' The caption is the state: Start runs a GSMDevice for each checked phone, Stop stops them all.
+    ''' A phone that won't start shows its error on its node.
+    ''' </summary>
+    Private Sub TBtnStart_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TBtnStart.Click
+        If TBtnStart.Text = "Start" Then
+            For Each dev As DetectDevice In DetectDevice.DevList.Values
+                If dev.Checked Then
+                    Dim gsmDev As New GSMDevice(dev.COMPort, dev.BaudRate)
+                    Dim ErrMsg As String = ""
+                    AddHandler gsmDev.ReceivedSMS, AddressOf OnReceivedSMS
+                    AddHandler gsmDev.ComingCall, AddressOf OnComingCall
+                    AddHandler gsmDev.PhoneConStateChanged, AddressOf OnPhonedisconnect
+                    AddHandler gsmDev.ComportInvalid, AddressOf OnComportInvalid
+                    If gsmDev.StartRun(ErrMsg) Then
+                        gsmDevs.Add(dev.COMPort, gsmDev)
+                        ChangePhoneStatus(dev.COMPort, PhoneStatus.Active, "Ready")
+                    Else
+                        ChangePhoneStatus(dev.COMPort, PhoneStatus.ErrInfo, Format(Now, "yyyy-MM-dd HH:mm:ss") & "-" & ErrMsg)
+                    End If
+                End If
+            Next
+            If gsmDevs.Count > 0 Then TBtnStart.Text = "Stop"
+        Else
+            For Each gsmDev As GSMDevice In gsmDevs.Values
+                RemoveHandler gsmDev.ReceivedSMS, AddressOf OnReceivedSMS
+                RemoveHandler gsmDev.ComingCall, AddressOf OnComingCall
+                RemoveHandler gsmDev.PhoneConStateChanged, AddressOf OnPhonedisconnect
+                RemoveHandler gsmDev.ComportInvalid, AddressOf OnComportInvalid
+                gsmDev.StopRun()
+                ChangePhoneStatus(gsmDev.COMPort, PhoneStatus.Stoped, "Stopped")
+            Next
+            gsmDevs.Clear()
+            TBtnStart.Text = "Start"
+        End If
+        TM_Start.Text = TBtnStart.Text
+    End Sub
+
+    ''' <summary>
+    ''' The phones chosen last time, saved by FrmDeviceList's OK as port names joined by ";".
+    ''' </summary>
+    Private Sub BackSelectedDev()
+        For Each port As String In My.Settings.SelectedComports.Split(New Char() {";"c}, StringSplitOptions.RemoveEmptyEntries)
+            If Not DetectDevice.DevList.ContainsKey(port) Then DetectDevice.DevList.Add(port, New DetectDevice With {.COMPort = port})
+            DetectDevice.DevList(port).Checked = True
+        Next
+        FillPhoneList()
+    End Sub
+
+    Private Sub OnComportInvalid(ByVal ComportName As String, ByVal errMsg As String)
+        If Me.InvokeRequired Then
+            Me.BeginInvoke(New Deg_ComportInvalid(AddressOf OnComportInvalid), New Object() {ComportName, errMsg})
+        Else
+            OnPhonedisconnect(ComportName, errMsg, False)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Raised by GSMDevice on its reader thread. The message goes into the Inbox as unread, newest
+    ''' first as FillInboxFromDb orders it, then the auto reply and the received-SMS options follow.
+    ''' </summary>
+    Friend Sub OnReceivedSMS(ByVal FromNO As String, ByVal Msg As String, ByVal EncodingName As String, ByVal Comportname As String)
+        If Me.InvokeRequired Then
+            Me.BeginInvoke(New Deg_ReceivedSMS(AddressOf OnReceivedSMS), New Object() {FromNO, Msg, EncodingName, Comportname})
+            Return
+        End If
+        Dim ID As String = Guid.NewGuid.ToString
+        Dim RecTime As Date = Now
+        Dim Name As String = LocalDB.AllContacts.GetContNamebyPhoneNo(FromNO)
+        SyncLock LockInBox
+            SaveInBox_Db("unread", EncodingName, FromNO, Msg, RecTime, Comportname, ID)
+            Dim row As New DataGridViewRow
+            row.CreateCells(DGridInbox, My.Resources.unread, "unread", EncodingName, IIf(Name = "", FromNO, Name), Msg, Format(RecTime, "yyyy-MM-dd HH:mm:ss"), Comportname, ID)
+            row.Cells.Item(3).ToolTipText = FromNO
+            DGridInbox.Rows.Insert(0, row)
+        End SyncLock
+        TLblLastRec.Text = Format(RecTime, "yyyy-MM-dd HH:mm:ss")
+
+        AutoReply(FromNO, Msg)
+        If PrgOption.Rec_SoundEnabled Then
+            Try
+                My.Computer.Audio.Play(PrgOption.Rec_SoundFilePath)
+            Catch ex As Exception
+                Debug.WriteLine("sound: " & ex.Message)
+            End Try
+        End If
+        If PrgOption.Rec_ExportEnabled Then
+            My.Computer.FileSystem.WriteAllText(PrgOption.Rec_ExportFilePath, Format(RecTime, "yyyy-MM-dd HH:mm:ss") & "," & FromNO & ",""" & Msg.Replace("""", """""") & """" & vbCrLf, True, _
+                                                System.Text.Encoding.GetEncoding(PrgOption.Encoding_Type(PrgOption.Rec_ExportFileEncoding)))
+        End If
+        If PrgOption.Rec_SendEmailEnabled AndAlso Name <> "" AndAlso LocalDB.AllContacts.GetSendEmail(LocalDB.AllContacts.Contacts(Name.ToLower)) Then
+            SendEmailToMyList("SMS from " & Name & " (" & FromNO & ")", Msg)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Looks the text up in AutoReplyList, with the keyword file's rules added: the whole text, or
+    ''' with RP_KeysCanAnywhere a keyword anywhere in it. A keyword file line is "keywords,reply",
+    ''' the keywords joined by ";" as in the grid.
+    ''' </summary>
+    Private Sub AutoReply(ByVal FromNO As String, ByVal Msg As String)
+        If Not PrgOption.RP_AutoEnable Then Return
+        If PrgOption.RP_IgnoreInternational Then
+            Dim LocalCode As String = PrgOption.RP_LocalcountryCode.TrimStart("+"c, "0"c)
+            If FromNO.StartsWith("+") Or FromNO.StartsWith("00") Then
+                If Not FromNO.TrimStart("+"c, "0"c).StartsWith(LocalCode) Then Return
+            End If
+        End If
+        If PrgOption.RP_MustFromcontacts AndAlso LocalDB.AllContacts.GetContNamebyPhoneNo(FromNO) = "" Then Return
+        If PrgOption.RP_BlackListEnabled AndAlso File.Exists(PrgOption.RP_BlackListFilePath) Then
+            For Each line As String In File.ReadAllLines(PrgOption.RP_BlackListFilePath)
+                If line.Trim = FromNO Then Return
+            Next
+        End If
+
+        Dim Rules As New Dictionary(Of String, AutoReplyMeesage)(AutoReplyList)
+        If PrgOption.RP_KeyfileEnabled AndAlso File.Exists(PrgOption.RP_KeyfilePath) Then
+            For Each line As String In File.ReadAllLines(PrgOption.RP_KeyfilePath)
+                Dim parts As String() = line.Split(New Char() {","c}, 2)
+                If parts.Length < 2 Then Continue For
+                For Each word As String In parts(0).Split(New Char() {";"c}, StringSplitOptions.RemoveEmptyEntries)
+                    If Not Rules.ContainsKey(word.ToLower) Then Rules.Add(word.ToLower, New AutoReplyMeesage With {.Keywords = parts(0), .Reply = parts(1)})
+                Next
+            Next
+        End If
+        Dim Rule As AutoReplyMeesage = Nothing
+        If Not Rules.TryGetValue(Msg.Trim.ToLower, Rule) AndAlso PrgOption.RP_KeysCanAnywhere Then
+            For Each pair As KeyValuePair(Of String, AutoReplyMeesage) In Rules
+                If Msg.ToLower.IndexOf(pair.Key) >= 0 Then
+                    Rule = pair.Value
+                    Exit For
+                End If
+            Next
+        End If
+        If Rule Is Nothing Then Return
+
+        SendReply(FromNO, Rule.Reply, PrgOption.RP_FlashSMS)
+        If PrgOption.RP_LogEnabled Then
+            File.AppendAllText(PrgOption.RP_LogFilePath, Format(Now, "yyyy-MM-dd HH:mm:ss") & "," & FromNO & "," & Rule.Reply & vbCrLf)
+        End If
+        If PrgOption.RP_EmailEnabled Then SendEmailToMyList("Auto reply to " & FromNO, Rule.Reply)
+    End Sub
+
+    ''' <summary>
+    ''' Auto replies go through the gateway with the sender id of the Auto Reply folder's toolbar.
+    ''' </summary>
+    Private Sub SendReply(ByVal ToNo As String, ByVal Text As String, ByVal Flash As Boolean)
+        Dim sms As New OutGoingSMS
+        sms.DestNo = ToNo
+        sms.SMSData = Text
+        sms.SenderId = ToolTxtARSendID.Text
+        sms.SendOptions.FlashMsg = Flash
+        AddOutSMSToOutBox(sms)
+    End Sub
+
+    Friend Sub OnComingCall(ByVal FromNo As String, ByVal dev As GSMDevice)
+        If Me.InvokeRequired Then
+            Me.BeginInvoke(New Deg_ComingCall(AddressOf OnComingCall), New Object() {FromNo, dev})
+            Return
+        End If
+        If PrgOption.CA_HangupEnabled Then dev.HangupComingCall()
+        If PrgOption.CA_AutoRelyEnabled Then SendReply(FromNo, PrgOption.CA_AutoReplyMsg, False)
+        If PrgOption.CA_EmailEnabled Then SendEmailToMyList("Call from " & FromNo, "Call from " & FromNo & " at " & Format(Now, "yyyy-MM-dd HH:mm:ss") & " on " & dev.COMPort)
+    End Sub
 #End Region
 
 #Region "TreeFolder--改变视图 及设置相关信息--重要"
