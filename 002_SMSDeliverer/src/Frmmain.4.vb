@@ -613,7 +613,8 @@ Partial Public Class FrmMain
 
         rowHeaderText = i.ToString()
 
-        e.Graphics.DrawString(rowHeaderText, e.InheritedRowStyle.Font, brush, CSng(e.RowBounds.Location.X + 10), CSng((e.RowBounds.Location.Y + 5)))
+        ' Mono's inherited row style carries no font; the grid's own font stands in.
+        e.Graphics.DrawString(rowHeaderText, If(e.InheritedRowStyle.Font, CType(sender, DataGridView).Font), brush, CSng(e.RowBounds.Location.X + 10), CSng((e.RowBounds.Location.Y + 5)))
     End Sub
 #End Region
 
