@@ -142,7 +142,8 @@ Public Class FrmDeviceList
         headerText = index.ToString()
         ' The 1-based row number is drawn in the row header, so row 0 shows "1"; the offsets are
         ' in pixels from the row's top-left corner.
-        e.Graphics.DrawString(headerText, e.InheritedRowStyle.Font, brush, e.RowBounds.Location.X + 13, e.RowBounds.Location.Y + 5)
+        ' Mono's inherited row style carries no font; the grid's own font stands in.
+        e.Graphics.DrawString(headerText, If(e.InheritedRowStyle.Font, DataGridView1.Font), brush, e.RowBounds.Location.X + 13, e.RowBounds.Location.Y + 5)
     End Sub
 
     Private Sub FrmDeviceList_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated

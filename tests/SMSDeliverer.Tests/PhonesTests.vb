@@ -18,10 +18,10 @@ Public Class PhonesTests
         LocalDB = New Access_DataSaver("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Path.Combine(Dir, "db.mdb"))
         Dim pars() As Object = {LocalDB.LocalDbHelper.CreateParmeter("@id", "r1"), LocalDB.LocalDbHelper.CreateParmeter("@keywords", "price;cost"), LocalDB.LocalDbHelper.CreateParmeter("@reply", "Ten dollars")}
         LocalDB.LocalDbHelper.ExecuteNonQuery("insert into autoreply (id,keywords,reply) values (@id,@keywords,@reply)", pars)
-        Dim cont As New Contact With {.Name = "Ann", .PhoneNo = "15550000001", .SendEmail = True}
-        LocalDB.AllContacts.AddContact(cont, "")
         Frm = New FrmMain
         Frm.Show()
+        Dim cont As New Contact With {.Name = "Ann", .PhoneNo = "15550000001", .SendEmail = True}
+        LocalDB.AllContacts.AddContact(cont, "")
         Frm.ToolTxtARSendID.Text = "Shop"
         PrgOption.RP_AutoEnable = True
         PrgOption.RP_KeysCanAnywhere = False
@@ -98,6 +98,8 @@ Public Class PhonesTests
         PrgOption.Rec_ExportEnabled = True
         PrgOption.Rec_ExportFilePath = Path.Combine(Dir, "rev_log.csv")
         PrgOption.Rec_ExportFileEncoding = 6
+        ' Another folder on screen: with the Inbox shown, the row that becomes current is read at once.
+        Frm.TabControl1.SelectedTab = Frm.TabSentbox
         Receive("+15550000001", "Hello, you")
 
         Dim row As DataGridViewRow = Frm.DGridInbox.Rows(0)
