@@ -87,6 +87,7 @@ Partial Class FrmDeviceList
         '
         Me.Check.HeaderText = ""
         Me.Check.Name = "Check"
+        Me.Check.ReadOnly = True
         Me.Check.Width = 40
         '
         'COMPort
