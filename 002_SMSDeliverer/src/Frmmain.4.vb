@@ -32,6 +32,171 @@ Partial Public Class FrmMain
     Private Sub TBtnPhoneInfo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TBtnPhoneInfo.Click
         FrmDeviceList.Show(Me)
     End Sub
+
+    ''' <summary>
+    ''' The caption is the state: Start runs a GSMDevice for each checked phone, Stop stops them all.
+    ''' A phone that won't start shows its error on its node.
+    ''' </summary>
+    Private Sub TBtnStart_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TBtnStart.Click
+        If TBtnStart.Text = "Start" Then
+            For Each dev As DetectDevice In DetectDevice.DevList.Values
+                If dev.Checked Then
+                    Dim gsmDev As New GSMDevice(dev.COMPort, dev.BaudRate)
+                    Dim ErrMsg As String = ""
+                    AddHandler gsmDev.ReceivedSMS, AddressOf OnReceivedSMS
+                    AddHandler gsmDev.ComingCall, AddressOf OnComingCall
+                    AddHandler gsmDev.PhoneConStateChanged, AddressOf OnPhonedisconnect
+                    AddHandler gsmDev.ComportInvalid, AddressOf OnComportInvalid
+                    If gsmDev.StartRun(ErrMsg) Then
+                        gsmDevs.Add(dev.COMPort, gsmDev)
+                        ChangePhoneStatus(dev.COMPort, PhoneStatus.Active, "Ready")
+                    Else
+                        ChangePhoneStatus(dev.COMPort, PhoneStatus.ErrInfo, Format(Now, "yyyy-MM-dd HH:mm:ss") & "-" & ErrMsg)
+                    End If
+                End If
+            Next
+            If gsmDevs.Count > 0 Then TBtnStart.Text = "Stop"
+        Else
+            For Each gsmDev As GSMDevice In gsmDevs.Values
+                RemoveHandler gsmDev.ReceivedSMS, AddressOf OnReceivedSMS
+                RemoveHandler gsmDev.ComingCall, AddressOf OnComingCall
+                RemoveHandler gsmDev.PhoneConStateChanged, AddressOf OnPhonedisconnect
+                RemoveHandler gsmDev.ComportInvalid, AddressOf OnComportInvalid
+                gsmDev.StopRun()
+                ChangePhoneStatus(gsmDev.COMPort, PhoneStatus.Stoped, "Stopped")
+            Next
+            gsmDevs.Clear()
+            TBtnStart.Text = "Start"
+        End If
+        TM_Start.Text = TBtnStart.Text
+    End Sub
+
+    ''' <summary>
+    ''' The phones chosen last time, saved by FrmDeviceList's OK as port names joined by ";".
+    ''' </summary>
+    Private Sub BackSelectedDev()
+        For Each port As String In My.Settings.SelectedComports.Split(New Char() {";"c}, StringSplitOptions.RemoveEmptyEntries)
+            If Not DetectDevice.DevList.ContainsKey(port) Then DetectDevice.DevList.Add(port, New DetectDevice With {.COMPort = port})
+            DetectDevice.DevList(port).Checked = True
+        Next
+        FillPhoneList()
+    End Sub
+
+    Private Sub OnComportInvalid(ByVal ComportName As String, ByVal errMsg As String)
+        If Me.InvokeRequired Then
+            Me.BeginInvoke(New Deg_ComportInvalid(AddressOf OnComportInvalid), New Object() {ComportName, errMsg})
+        Else
+            OnPhonedisconnect(ComportName, errMsg, False)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Raised by GSMDevice on its reader thread. The message goes into the Inbox as unread, newest
+    ''' first as FillInboxFromDb orders it, then the auto reply and the received-SMS options follow.
+    ''' </summary>
+    Friend Sub OnReceivedSMS(ByVal FromNO As String, ByVal Msg As String, ByVal EncodingName As String, ByVal Comportname As String)
+        If Me.InvokeRequired Then
+            Me.BeginInvoke(New Deg_ReceivedSMS(AddressOf OnReceivedSMS), New Object() {FromNO, Msg, EncodingName, Comportname})
+            Return
+        End If
+        Dim ID As String = Guid.NewGuid.ToString
+        Dim RecTime As Date = Now
+        Dim Name As String = LocalDB.AllContacts.GetContNamebyPhoneNo(FromNO)
+        SyncLock LockInBox
+            SaveInBox_Db("unread", EncodingName, FromNO, Msg, RecTime, Comportname, ID)
+            Dim row As New DataGridViewRow
+            row.CreateCells(DGridInbox, My.Resources.unread, "unread", EncodingName, IIf(Name = "", FromNO, Name), Msg, Format(RecTime, "yyyy-MM-dd HH:mm:ss"), Comportname, ID)
+            row.Cells.Item(3).ToolTipText = FromNO
+            DGridInbox.Rows.Insert(0, row)
+        End SyncLock
+        TLblLastRec.Text = Format(RecTime, "yyyy-MM-dd HH:mm:ss")
+
+        AutoReply(FromNO, Msg)
+        If PrgOption.Rec_SoundEnabled Then
+            Try
+                My.Computer.Audio.Play(PrgOption.Rec_SoundFilePath)
+            Catch ex As Exception
+                Debug.WriteLine("sound: " & ex.Message)
+            End Try
+        End If
+        If PrgOption.Rec_ExportEnabled Then
+            My.Computer.FileSystem.WriteAllText(PrgOption.Rec_ExportFilePath, Format(RecTime, "yyyy-MM-dd HH:mm:ss") & "," & FromNO & ",""" & Msg.Replace("""", """""") & """" & vbCrLf, True, _
+                                                System.Text.Encoding.GetEncoding(PrgOption.Encoding_Type(PrgOption.Rec_ExportFileEncoding)))
+        End If
+        If PrgOption.Rec_SendEmailEnabled AndAlso Name <> "" AndAlso LocalDB.AllContacts.GetSendEmail(LocalDB.AllContacts.Contacts(Name.ToLower)) Then
+            SendEmailToMyList("SMS from " & Name & " (" & FromNO & ")", Msg)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Looks the text up in AutoReplyList, with the keyword file's rules added: the whole text, or
+    ''' with RP_KeysCanAnywhere a keyword anywhere in it. A keyword file line is "keywords,reply",
+    ''' the keywords joined by ";" as in the grid.
+    ''' </summary>
+    Private Sub AutoReply(ByVal FromNO As String, ByVal Msg As String)
+        If Not PrgOption.RP_AutoEnable Then Return
+        If PrgOption.RP_IgnoreInternational Then
+            Dim LocalCode As String = PrgOption.RP_LocalcountryCode.TrimStart("+"c, "0"c)
+            If FromNO.StartsWith("+") Or FromNO.StartsWith("00") Then
+                If Not FromNO.TrimStart("+"c, "0"c).StartsWith(LocalCode) Then Return
+            End If
+        End If
+        If PrgOption.RP_MustFromcontacts AndAlso LocalDB.AllContacts.GetContNamebyPhoneNo(FromNO) = "" Then Return
+        If PrgOption.RP_BlackListEnabled AndAlso File.Exists(PrgOption.RP_BlackListFilePath) Then
+            For Each line As String In File.ReadAllLines(PrgOption.RP_BlackListFilePath)
+                If line.Trim = FromNO Then Return
+            Next
+        End If
+
+        Dim Rules As New Dictionary(Of String, AutoReplyMeesage)(AutoReplyList)
+        If PrgOption.RP_KeyfileEnabled AndAlso File.Exists(PrgOption.RP_KeyfilePath) Then
+            For Each line As String In File.ReadAllLines(PrgOption.RP_KeyfilePath)
+                Dim parts As String() = line.Split(New Char() {","c}, 2)
+                If parts.Length < 2 Then Continue For
+                For Each word As String In parts(0).Split(New Char() {";"c}, StringSplitOptions.RemoveEmptyEntries)
+                    If Not Rules.ContainsKey(word.ToLower) Then Rules.Add(word.ToLower, New AutoReplyMeesage With {.Keywords = parts(0), .Reply = parts(1)})
+                Next
+            Next
+        End If
+        Dim Rule As AutoReplyMeesage = Nothing
+        If Not Rules.TryGetValue(Msg.Trim.ToLower, Rule) AndAlso PrgOption.RP_KeysCanAnywhere Then
+            For Each pair As KeyValuePair(Of String, AutoReplyMeesage) In Rules
+                If Msg.ToLower.IndexOf(pair.Key) >= 0 Then
+                    Rule = pair.Value
+                    Exit For
+                End If
+            Next
+        End If
+        If Rule Is Nothing Then Return
+
+        SendReply(FromNO, Rule.Reply, PrgOption.RP_FlashSMS)
+        If PrgOption.RP_LogEnabled Then
+            File.AppendAllText(PrgOption.RP_LogFilePath, Format(Now, "yyyy-MM-dd HH:mm:ss") & "," & FromNO & "," & Rule.Reply & vbCrLf)
+        End If
+        If PrgOption.RP_EmailEnabled Then SendEmailToMyList("Auto reply to " & FromNO, Rule.Reply)
+    End Sub
+
+    ''' <summary>
+    ''' Auto replies go through the gateway with the sender id of the Auto Reply folder's toolbar.
+    ''' </summary>
+    Private Sub SendReply(ByVal ToNo As String, ByVal Text As String, ByVal Flash As Boolean)
+        Dim sms As New OutGoingSMS
+        sms.DestNo = ToNo
+        sms.SMSData = Text
+        sms.SenderId = ToolTxtARSendID.Text
+        sms.SendOptions.FlashMsg = Flash
+        AddOutSMSToOutBox(sms)
+    End Sub
+
+    Friend Sub OnComingCall(ByVal FromNo As String, ByVal dev As GSMDevice)
+        If Me.InvokeRequired Then
+            Me.BeginInvoke(New Deg_ComingCall(AddressOf OnComingCall), New Object() {FromNo, dev})
+            Return
+        End If
+        If PrgOption.CA_HangupEnabled Then dev.HangupComingCall()
+        If PrgOption.CA_AutoRelyEnabled Then SendReply(FromNo, PrgOption.CA_AutoReplyMsg, False)
+        If PrgOption.CA_EmailEnabled Then SendEmailToMyList("Call from " & FromNo, "Call from " & FromNo & " at " & Format(Now, "yyyy-MM-dd HH:mm:ss") & " on " & dev.COMPort)
+    End Sub
 #End Region
 
 #Region "TreeFolder--改变视图 及设置相关信息--重要"
@@ -111,6 +276,11 @@ Partial Public Class FrmMain
 
 #Region "发送信息到发件箱"
     Public Sub SendSMSToOutBox(ByVal ToGrps As String, ByVal ToConts As String, ByVal subject As String, ByVal Detail As String, ByVal opts As String)
+        ' A schedule sends from its own thread; the progress window belongs to the UI thread.
+        If Me.InvokeRequired Then
+            Me.Invoke(New Action(Of String, String, String, String, String)(AddressOf SendSMSToOutBox), New Object() {ToGrps, ToConts, subject, Detail, opts})
+            Return
+        End If
         Dim MsgArr As New Dictionary(Of String, OutGoingSMS)
         Dim ToContList As New List(Of String)
         Dim isGroup As Boolean = False
@@ -160,7 +330,8 @@ Partial Public Class FrmMain
                 msg.SenderId = opts
                 msg.SMSData = ReplaceVar(str, ToContList(k))
                 msg.Subject = subject
-                Dim num As String = ToContList(k)
+                ' A contact or group member is sent to the contact's number; anything else is a number.
+                Dim num As String = If(LocalDB.AllContacts.Contacts.ContainsKey(ToContList(k).ToLower), LocalDB.AllContacts.Contacts(ToContList(k).ToLower).PhoneNo, ToContList(k))
                 ' Substring(0, 1) throws on an empty entry.
                 If num.Substring(0, 1) = "0" Then num = num.Substring(1)
                 ' Worked example with CountryCodeStr "44": "07911123456" loses its leading
@@ -265,6 +436,90 @@ Partial Public Class FrmMain
         End If
     End Sub
 
+    ''' <summary>
+    ''' Raised on a worker thread when the gateway took a package. Each message goes into Sent with
+    ''' the ids and credit that the gateway's JSON gives it, in the order of the numbers sent, and
+    ''' leaves the Outbox if it was resent from there.
+    ''' </summary>
+    Private Sub OnSendSMSSuccess(ByVal SMSPck As RequestPck)
+        If Me.InvokeRequired Then
+            Me.BeginInvoke(New Deg_SendSuccess(AddressOf OnSendSMSSuccess), New Object() {SMSPck})
+            Return
+        End If
+        Dim Result As Newtonsoft.Json.Linq.JObject = Newtonsoft.Json.Linq.JObject.Parse(SMSPck.ResultStr)
+        For i As Integer = 0 To SMSPck.AllSMSList.Count - 1
+            Dim msg As OutGoingSMS = SMSPck.AllSMSList(i)
+            msg.Msg_id = Result("data")(i)("msgid").ToString
+            msg.BillCredit = Result("data")(i)("credits").ToString
+            msg.Seq_id = Result("reqid").ToString
+            AddSMSToSentBox(msg, "Sent")
+        Next
+        TLblLastSend.Text = Format(Now, "yyyy-MM-dd HH:mm:ss")
+    End Sub
+
+    ''' <summary>
+    ''' Raised on a worker thread when a package failed. Its messages go into the Outbox with a
+    ''' status that holds "fail" and the reason, or into Sent with that status when
+    ''' Send_MovefailtoSent is set.
+    ''' </summary>
+    Private Sub OnSendSMSFailed(ByVal SMSPck As RequestPck)
+        If Me.InvokeRequired Then
+            Me.BeginInvoke(New Deg_SendFailed(AddressOf OnSendSMSFailed), New Object() {SMSPck})
+            Return
+        End If
+        Dim Status As String = Strings.Left("fail: " & SMSPck.ResultStr.Trim, 50)
+        For Each msg As OutGoingSMS In SMSPck.AllSMSList
+            If PrgOption.Send_MovefailtoSent Then
+                AddSMSToSentBox(msg, Status)
+                Continue For
+            End If
+            SyncLock LockOutBox
+                Dim row As DataGridViewRow = FindOutBoxRow(msg.ID)
+                If row IsNot Nothing Then
+                    row.Cells("outstatus").Value = Status
+                    ChangeOutboxStat_Db(msg.ID, Status)
+                Else
+                    SaveOutBox_Db(msg.ID, msg.DestNo, msg.Subject, msg.SMSData, Now, Status, msg.SenderId)
+                    DGridOutbox.Rows.Add(NewMsgRow(DGridOutbox, msg, Status))
+                End If
+            End SyncLock
+        Next
+    End Sub
+
+    Private Sub AddSMSToSentBox(ByVal msg As OutGoingSMS, ByVal Status As String)
+        SyncLock LockSentBox
+            SaveSentBox_Db(msg.ID, msg.DestNo, msg.Subject, msg.SMSData, Now, Status, msg.SenderId, msg.Msg_id, msg.BillCredit, msg.Seq_id)
+            ' Sent is listed newest first, as FillSentboxFromDb loads it.
+            DGridSent.Rows.Insert(0, NewMsgRow(DGridSent, msg, Status))
+        End SyncLock
+        SyncLock LockOutBox
+            Dim OutRow As DataGridViewRow = FindOutBoxRow(msg.ID)
+            If OutRow IsNot Nothing Then
+                DelOutbox_Db(msg.ID)
+                DGridOutbox.Rows.Remove(OutRow)
+            End If
+        End SyncLock
+    End Sub
+
+    ''' <summary>
+    ''' DGridOutbox and DGridSent share one column order; the recipient cell keeps the number as its
+    ''' Tag, as FillOutboxFromDb and FillSentboxFromDb set it.
+    ''' </summary>
+    Private Function NewMsgRow(ByVal Grid As DataGridView, ByVal msg As OutGoingSMS, ByVal Status As String) As DataGridViewRow
+        Dim row As New DataGridViewRow
+        row.CreateCells(Grid, msg.ID, IIf(msg.DestName = "", msg.DestNo, msg.DestName), msg.Subject, msg.SMSData, Format(Now, "yyyy-MM-dd HH:mm:ss"), Status, msg.SenderId)
+        row.Cells.Item(1).ToolTipText = msg.DestNo
+        row.Cells.Item(1).Tag = msg.DestNo
+        Return row
+    End Function
+
+    Private Function FindOutBoxRow(ByVal ID As String) As DataGridViewRow
+        For Each row As DataGridViewRow In DGridOutbox.Rows
+            If row.Cells("outid").Value = ID Then Return row
+        Next
+        Return Nothing
+    End Function
+
 #End Region
 
 #Region "outbox选择item时 更改右边信息--事件"
@@ -282,7 +537,7 @@ Partial Public Class FrmMain
         If LocalDB.AllContacts.Contacts.ContainsKey(Name.ToLower) Then
             cont = LocalDB.AllContacts.Contacts(Name.ToLower)
         Else
-            cont = New Contact
+            cont = New Contact With {.PhoneNo = ""}
         End If
 
 
@@ -448,7 +703,8 @@ Partial Public Class FrmMain
 
         rowHeaderText = i.ToString()
 
-        e.Graphics.DrawString(rowHeaderText, e.InheritedRowStyle.Font, brush, CSng(e.RowBounds.Location.X + 10), CSng((e.RowBounds.Location.Y + 5)))
+        ' Mono's inherited row style carries no font; the grid's own font stands in.
+        e.Graphics.DrawString(rowHeaderText, If(e.InheritedRowStyle.Font, CType(sender, DataGridView).Font), brush, CSng(e.RowBounds.Location.X + 10), CSng((e.RowBounds.Location.Y + 5)))
     End Sub
 #End Region
 
@@ -472,11 +728,9 @@ Partial Public Class FrmMain
         Else
             Dim Count As Integer = DGridOutbox.Rows.Count
             If Count > 0 Then
-                ' The outbox node is found by index 1, not by key, so the folder tree order
-                ' must keep Outbox second.
-                Treefolder.Nodes(0).Nodes(1).Text = "Outbox (" & Count.ToString & ")"
+                Treefolder.Nodes(0).Nodes("Outbox").Text = "Outbox (" & Count.ToString & ")"
             Else
-                Treefolder.Nodes(0).Nodes(1).Text = "Outbox"
+                Treefolder.Nodes(0).Nodes("Outbox").Text = "Outbox"
             End If
         End If
 
@@ -484,9 +738,9 @@ Partial Public Class FrmMain
     Private Sub DGridOutbox_RowsRemoved(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowsRemovedEventArgs) Handles DGridOutbox.RowsRemoved
         Dim Count As Integer = DGridOutbox.Rows.Count
         If Count > 0 Then
-            Treefolder.Nodes(0).Nodes(1).Text = "Outbox (" & Count.ToString & ")"
+            Treefolder.Nodes(0).Nodes("Outbox").Text = "Outbox (" & Count.ToString & ")"
         Else
-            Treefolder.Nodes(0).Nodes(1).Text = "Outbox"
+            Treefolder.Nodes(0).Nodes("Outbox").Text = "Outbox"
         End If
     End Sub
 
