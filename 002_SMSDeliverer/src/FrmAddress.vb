@@ -8,7 +8,7 @@ Public Class FrmAddress
         FillGroups()
         DGridCont.Rows.Clear()
         For Each cont As Contact In LocalDB.AllContacts.Contacts.Values
-            DGridCont.Rows.Add(ContValues(cont))
+            DGridCont.Rows.Add(ContRow(cont))
         Next
     End Sub
 
@@ -35,6 +35,16 @@ Public Class FrmAddress
 
     Private Function ContValues(ByVal Cont As Contact) As Object()
         Return New Object() {Cont.ContractID, Cont.Name, Cont.PhoneNo, Cont.Memo1, Cont.Memo2, Cont.Memo3, Cont.Memo4, Cont.Memo5}
+    End Function
+
+    ''' <summary>
+    ''' A row that holds its values before it is added: Mono's Rows.Add(values) raises
+    ''' SelectionChanged for a first row while its cells are still empty.
+    ''' </summary>
+    Private Function ContRow(ByVal Cont As Contact) As DataGridViewRow
+        Dim row As New DataGridViewRow
+        row.CreateCells(DGridCont, ContValues(Cont))
+        Return row
     End Function
 
     Private Sub DGridCont_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles DGridCont.SelectionChanged
@@ -72,7 +82,7 @@ Public Class FrmAddress
         If errInfo <> "" Then Return False
         If Row Is Nothing Then
             If Not LocalDB.AllContacts.AddContact(DestCont, errInfo) Then Return False
-            DGridCont.Rows.Add(ContValues(DestCont))
+            DGridCont.Rows.Add(ContRow(DestCont))
         Else
             If Not LocalDB.AllContacts.EditContact(SrcCont, DestCont, errInfo) Then Return False
             Row.SetValues(ContValues(DestCont))
@@ -88,16 +98,30 @@ Public Class FrmAddress
         End If
     End Sub
 
+    ''' <summary>
+    ''' Deletes the contact in Row: DeleteContact removes only the contact's own row, so the contact
+    ''' leaves its groups first through EditGroup, or they would count it again after a restart.
+    ''' </summary>
+    Friend Function DeleteContact(ByVal Row As DataGridViewRow, ByRef errInfo As String) As Boolean
+        Dim ContId As String = Row.Cells(0).Value
+        For Each grp As Group In LocalDB.AllContacts.Groups.Values
+            If LocalDB.AllContacts.GrpCons.ContainsKey(grp.GroupId) AndAlso LocalDB.AllContacts.GrpCons(grp.GroupId).Contains(ContId) Then
+                If Not LocalDB.AllContacts.EditGroup(grp, grp, New List(Of String), New List(Of String) From {ContId}, errInfo) Then Return False
+            End If
+        Next
+        If Not LocalDB.AllContacts.DeleteContact(ContId, Row.Cells(1).Value, errInfo) Then Return False
+        DGridCont.Rows.Remove(Row)
+        ' The contact has left its groups, so their member counts change.
+        FillGroups()
+        Return True
+    End Function
+
     Private Sub BtnDelCont_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnDelCont.Click
         Dim row As DataGridViewRow = DGridCont.CurrentRow
         If row Is Nothing Then Exit Sub
         If MessageBox.Show("Delete selected contact?", "Delete", MessageBoxButtons.YesNo, MessageBoxIcon.Information) <> Windows.Forms.DialogResult.Yes Then Exit Sub
         Dim errInfo As String = ""
-        If LocalDB.AllContacts.DeleteContact(row.Cells(0).Value, row.Cells(1).Value, errInfo) Then
-            DGridCont.Rows.Remove(row)
-            ' The contact has left its groups, so their member counts change.
-            FillGroups()
-        Else
+        If Not DeleteContact(row, errInfo) Then
             MessageBox.Show(errInfo, "Phone Book", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End If
     End Sub

@@ -85,15 +85,18 @@ Public Class PhoneBookTests
     End Sub
 
     <Fact>
-    Public Sub ADeletedGroupTakesItsMembersAlong()
+    Public Sub ADeletedContactLeavesItsGroupsAndADeletedGroupTakesItsMembersAlong()
         NewDb()
         Dim book As New FrmAddress
         AddContact(book, "Ann", "123", "")
+        AddContact(book, "Bob", "124", "")
         Dim grp As New Group With {.GroupId = Guid.NewGuid.ToString, .GroupName = "Friends"}
         Dim errInfo As String = ""
-        Assert.True(LocalDB.AllContacts.AddGroup(grp, New List(Of String) From {LocalDB.AllContacts.Contacts("ann").ContractID}, New List(Of String), errInfo))
+        Assert.True(LocalDB.AllContacts.AddGroup(grp, New List(Of String) From {LocalDB.AllContacts.Contacts("ann").ContractID, LocalDB.AllContacts.Contacts("bob").ContractID}, New List(Of String), errInfo))
         book.addGroup(grp)
+        Assert.True(book.DeleteContact(book.DGridCont.Rows(1), errInfo))
         Assert.Equal("1", book.DGridGroup.Rows(0).Cells(3).Value)
+        Assert.Equal(1, Reloaded().GrpCons(grp.GroupId).Count)
 
         Assert.True(book.DeleteGroup(book.DGridGroup.Rows(0), errInfo))
         Dim contacts As InterContacts = Reloaded()
