@@ -51,7 +51,8 @@ Namespace Global.Microsoft.Reporting.WinForms
                 Dlg.UseEXDialog = True
                 PrintDialog = Dlg.ShowDialog(Me)
                 PrintRow = -1
-                If PrintDialog = DialogResult.OK Then Doc.Print()
+                ' Mono's dialog takes OK with no printer installed, where Print would throw.
+                If PrintDialog = DialogResult.OK AndAlso Doc.PrinterSettings.IsValid Then Doc.Print()
             End Using
         End Function
 
