@@ -137,10 +137,8 @@ Partial Public Class FrmMain
                     For Each row As DataGridViewRow In DGridSent.SelectedRows
                         Dim smsout As New OutGoingSMS
                         With smsout
-                            ' The "sentfrom" cell's Value is used for the name lookup and its Tag
-                            ' as the destination number, so both must be set when sent rows are
-                            ' created.
-                            .DestName = LocalDB.AllContacts.GetContNamebyPhoneNo(row.Cells("sentfrom").Value)
+                            ' The "sentfrom" cell shows the name, and its Tag holds the number.
+                            .DestName = LocalDB.AllContacts.GetContNamebyPhoneNo(row.Cells("sentfrom").Tag)
                             .DestNo = row.Cells("sentfrom").Tag
                             .SenderId = row.Cells("SentOption").Value
                             .SMSData = row.Cells("sentmessage").Value

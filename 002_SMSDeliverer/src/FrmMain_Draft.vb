@@ -57,16 +57,9 @@ Partial Public Class FrmMain
 
         LblFrom.Text = Name
         Lblsubject.Text = subject
-        ' The count covers the whole Msg, including the leading subject.
         Lblcharacter.Text = Msg.Length & " character(s) (" & CalSMSCount(Msg, False).ToString & " SMS)"
-        If subject <> "" Then
-            ' This assumes Msg starts with the subject followed by one separator character. For
-            ' example, subject "Hi" and Msg "Hi|Body" leave "Body". It throws if Msg is shorter
-            ' than the subject plus one.
-            Txtdetail.Text = Msg.Substring(subject.Length + 1)
-        Else
-            Txtdetail.Text = Msg
-        End If
+        ' A draft's subject slot holds the country index, not a part of Msg.
+        Txtdetail.Text = Msg
 
         ' Symbol is never assigned, so the options label is always cleared.
         Lbloiptions.Text = Symbol

@@ -407,12 +407,12 @@ Public Class FrmNewSMS
     End Sub
 
     ''' <summary>
-    ''' SendKeys types each item's text into the body. Captions must avoid SendKeys control
-    ''' characters such as + ^ % ~ ( ) { } [ ].
+    ''' Puts each item's text into the body at the caret, as typing it would (Mono's SendKeys types
+    ''' "&gt;" as "." and, with no window manager, nowhere).
     ''' </summary>
     Private Sub PoundSyToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PoundSyToolStripMenuItem.Click, ToolStripMenuItem2.Click, ToolStripMenuItem3.Click, ToolStripMenuItem6.Click, ToolStripMenuItem7.Click, ToolStripMenuItem5.Click, ToolStripMenuItem4.Click, NameToolStripMenuItem.Click, PhoneToolStripMenuItem.Click, Memo1ToolStripMenuItem.Click, Memo2ToolStripMenuItem.Click, Memo3ToolStripMenuItem.Click, Memo4ToolStripMenuItem.Click, Memo5ToolStripMenuItem.Click
         TxtDetail.Focus()
-        System.Windows.Forms.SendKeys.Send(CType(sender, ToolStripMenuItem).Text)
+        TxtDetail.SelectedText = CType(sender, ToolStripMenuItem).Text
     End Sub
     '发送定时信息
     Private Sub TBtnSendSchedule_Click(ByVal sender As Object, ByVal e As System.EventArgs)

@@ -269,7 +269,7 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub TM_Sch_Delete_Click(sender As Object, e As System.EventArgs) Handles TM_Sch_Delete.Click
-        TBtn_Sent_Delete_Click(sender, e)
+        TBtn_Sch_Delete_Click(sender, e)
     End Sub
 
     Private Sub TM_Sch_Selectall_Click(sender As Object, e As System.EventArgs) Handles TM_Sch_Selectall.Click
