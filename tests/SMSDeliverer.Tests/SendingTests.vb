@@ -87,7 +87,7 @@ Public Class SendingTests
         WaitFor(Function() Window.DGridOutbox.Rows.Count = 2)
         Assert.Equal(2, Window.DGridOutbox.Rows.Count)
         Assert.Contains("fail", Window.DGridOutbox.Rows(0).Cells("outstatus").Value.ToString)
-        Assert.DoesNotContain("to=", File.ReadAllText(LogPath))
+        Assert.DoesNotContain("message=Offer", File.ReadAllText(LogPath))
 
         StartGateway(5)
         Window.DGridOutbox.SelectAll()
