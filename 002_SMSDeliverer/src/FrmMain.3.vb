@@ -154,9 +154,14 @@ Partial Public Class FrmMain
 
 
   Private Sub FrmMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    ' Mono's tool strip makes a text box as wide as its text: keep the designed width.
+    Me.ToolTxtARSendID.TextBox.MinimumSize = New Size(100, 0)
     Me.ToolTxtARSendID.Text = My.Settings.AutoReplySenderID
     Me.AutoreplyBindingSource.DataSource = LocalDB.GetAutoReplyDs
     Me.AutoreplyBindingSource.DataMember = "autoreply"
+    ' Mono's grid makes its columns anew when its window is made, which would undo the column
+    ' settings below: the window is made first.
+    Me.DGridAutoreply.Handle.ToString()
     Me.DGridAutoreply.DataSource = AutoreplyBindingSource
 
     Me.BindingNavigator1.BindingSource = AutoreplyBindingSource
@@ -173,6 +178,9 @@ Partial Public Class FrmMain
     FillAutoReplyList()
     '-------------Backsettings --------------------
     FrmOptions.BackOptionSettings()
+    ' The Auto Reply folder's Enable/Disable button shows the setting it sets.
+    TBtn_AutoRelyEnable.Checked = My.Settings.Chk_RP_Enabled
+    TBtn_AutoRelyEnable_Click(Nothing, Nothing)
     BackSelectedDev()
     '--------------------End------------------------
     Treefolder.ExpandAll()

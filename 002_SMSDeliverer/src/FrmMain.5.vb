@@ -347,19 +347,19 @@ Partial Public Class FrmMain
         My.Settings.Save()
     End Sub
     ''' <summary>
-    ''' Supplies the new row itself, with a fresh GUID id and empty keywords and reply. The empty
-    ''' fields are then flagged by RowChanged until filled.
+    ''' Gives the new row a fresh GUID id and empty keywords and reply as the columns' defaults; the
+    ''' BindingSource then adds it through the view's AddNew (Mono's adds a row handed back in
+    ''' e.NewObject to the view once more, and the view refuses it). The empty fields are then
+    ''' flagged by RowChanged until filled.
     ''' </summary>
     Private Sub AutoreplyBindingSource_AddingNew(ByVal sender As Object, ByVal e As System.ComponentModel.AddingNewEventArgs) Handles AutoreplyBindingSource.AddingNew
         ' Commits any pending cell edit before a row is added to the view.
         Me.Validate()
-        Dim AutoRlyTable As DataView = AutoreplyBindingSource.List
-        Dim rowview As DataRowView = AutoRlyTable.AddNew()
-        rowview("id") = Guid.NewGuid.ToString
-        rowview("keywords") = ""
-        rowview("reply") = ""
+        Dim AutoRlyTable As DataTable = CType(AutoreplyBindingSource.List, DataView).Table
+        AutoRlyTable.Columns("id").DefaultValue = Guid.NewGuid.ToString
+        AutoRlyTable.Columns("keywords").DefaultValue = ""
+        AutoRlyTable.Columns("reply").DefaultValue = ""
         AutoreplyBindingSource.MoveLast()
-        e.NewObject = rowview
     End Sub
     Private Sub BindingNavigatorSaveItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BindingNavigatorSaveItem.Click
         ' DataGridView.EndEdit and then BindingSource.EndEdit push the current edit into the
@@ -454,6 +454,9 @@ Partial Public Class FrmMain
     ''' so "a;b" and "b" both pass here. A later save still maps "b" to only one of them.
     ''' </summary>
     Private Sub RowChanged(ByVal sender As Object, ByVal e As System.Data.DataRowChangeEventArgs)
+        ' The view tells of a new row twice, when it is added and when it is committed; Mono's grid
+        ' adds a second, empty row for the second. Its rows are read again from the view.
+        If DGridAutoreply.Rows.Count > AutoreplyBindingSource.Count Then AutoreplyBindingSource.ResetBindings(False)
         If e.Row.RowState = Data.DataRowState.Detached Then
             Exit Sub
         End If
