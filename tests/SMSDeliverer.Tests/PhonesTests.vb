@@ -145,6 +145,22 @@ Public Class PhonesTests
         Assert.Equal({"15550000001"}, RepliesTo("15550000001").Keys.ToArray)
     End Sub
 
+    ''' <summary>The Auto Reply grid's Add, twice: the second commits the first new row.</summary>
+    <Fact>
+    Public Sub AutoReplyGridAddsNewRows()
+        Frm.TabControl1.SelectedTab = Frm.TabAutoReply
+        Frm.AutoreplyBindingSource.AddNew()
+        Frm.AutoreplyBindingSource.AddNew()
+        Assert.Equal(3, Frm.DGridAutoreply.Rows.Count)
+        Assert.False(Frm.DGridAutoreply.Columns("id").Visible)
+        Dim ids As New List(Of String)
+        For Each row As DataGridViewRow In Frm.DGridAutoreply.Rows
+            ids.Add(row.Cells("id").Value)
+        Next
+        Assert.Equal(3, ids.Distinct.Count)
+        Assert.Equal({"", ""}, {Frm.DGridAutoreply.Rows(2).Cells("keywords").Value, Frm.DGridAutoreply.Rows(2).Cells("reply").Value})
+    End Sub
+
     <Fact>
     Public Sub IncomingCallIsHungUpAndAnsweredBySMS()
         ' The GSMDevice runs on a plain file in place of the modem's tty, which keeps what it is sent.
