@@ -135,10 +135,11 @@ Public Class GSMModem
                                     _DataBuff.Remove(0, currIndex)
                                 End SyncLock
                                 ' Only a plain index list such as "(1,2,5)" is handled; a list
-                                ' that contains a "-" range is skipped.
+                                ' that contains a "-" range is skipped. Messages that are kept in
+                                ' the phone (Rec_DelFromPhone off) were read at their +CMTI already.
                                 StartIndex = tempstr.IndexOf("(")
                                 EndIndex = tempstr.IndexOf(")")
-                                If StartIndex > 0 And EndIndex > 0 And EndIndex > StartIndex Then
+                                If StartIndex > 0 And EndIndex > 0 And EndIndex > StartIndex And PrgOption.Rec_DelFromPhone Then
                                     Dim tempMsgIndexs As String = tempstr.Substring(StartIndex + 1, EndIndex - StartIndex - 1)
                                     If tempMsgIndexs.IndexOf("-") < 0 Then
                                         Dim tempMsgIndexStrList As String() = tempMsgIndexs.Split(New Char() {","c}, StringSplitOptions.RemoveEmptyEntries)

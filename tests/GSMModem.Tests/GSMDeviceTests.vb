@@ -51,6 +51,14 @@ Public Class GSMDeviceTests
             modem.StandardInput.WriteLine("sms +8613800000001 " & text)
             WaitFor(devSaw, "+8613800000001: " & text)
 
+            ' Kept in the phone, a message is read once; the connection probe then lists it.
+            PrgOption.Rec_DelFromPhone = False
+            modem.StandardInput.WriteLine("sms +8613800000002 Keep me")
+            WaitFor(devSaw, "+8613800000002: Keep me")
+            Thread.Sleep(7000)
+            PrgOption.Rec_DelFromPhone = True
+            Assert.Single(devSaw.FindAll(Function(l) l.Contains("Keep me")))
+
             modem.StandardInput.WriteLine("call +8613800000003")
             WaitFor(modemSaw, "hung up the call from +8613800000003")
 
