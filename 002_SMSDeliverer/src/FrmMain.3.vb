@@ -161,6 +161,7 @@ Partial Public Class FrmMain
 
     Me.BindingNavigator1.BindingSource = AutoreplyBindingSource
     AddHandler CType(Me.AutoreplyBindingSource.DataSource, DataSet).Tables("autoreply").RowChanged, AddressOf RowChanged
+    AddHandler CType(Me.AutoreplyBindingSource.DataSource, DataSet).Tables("autoreply").TableNewRow, AddressOf AutoreplyTable_TableNewRow
 
 
     ' This expects the autoreply table to have at least three columns.

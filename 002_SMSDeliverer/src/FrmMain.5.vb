@@ -346,20 +346,32 @@ Partial Public Class FrmMain
         My.Settings.AutoReplySenderID = ToolTxtARSendID.Text
         My.Settings.Save()
     End Sub
-    ''' <summary>
-    ''' Supplies the new row itself, with a fresh GUID id and empty keywords and reply. The empty
-    ''' fields are then flagged by RowChanged until filled.
-    ''' </summary>
     Private Sub AutoreplyBindingSource_AddingNew(ByVal sender As Object, ByVal e As System.ComponentModel.AddingNewEventArgs) Handles AutoreplyBindingSource.AddingNew
         ' Commits any pending cell edit before a row is added to the view.
         Me.Validate()
-        Dim AutoRlyTable As DataView = AutoreplyBindingSource.List
-        Dim rowview As DataRowView = AutoRlyTable.AddNew()
-        rowview("id") = Guid.NewGuid.ToString
-        rowview("keywords") = ""
-        rowview("reply") = ""
-        AutoreplyBindingSource.MoveLast()
-        e.NewObject = rowview
+    End Sub
+    ''' <summary>
+    ''' The view's new row gets a fresh GUID id and empty keywords and reply (Mono's BindingSource
+    ''' can't take a row that AddingNew supplies). The empty fields are then flagged by RowChanged
+    ''' until filled.
+    ''' </summary>
+    Private Sub AutoreplyTable_TableNewRow(ByVal sender As Object, ByVal e As System.Data.DataTableNewRowEventArgs)
+        e.Row("id") = Guid.NewGuid.ToString
+        e.Row("keywords") = ""
+        e.Row("reply") = ""
+    End Sub
+    ''' <summary>
+    ''' The view tells of a new row twice, when it is added and when it is kept. Mono's
+    ''' BindingSource doesn't move to the added row, and Mono's grid shows a kept row twice until
+    ''' a reset draws the rows anew.
+    ''' </summary>
+    Private Sub AutoreplyBindingSource_ListChanged(ByVal sender As Object, ByVal e As System.ComponentModel.ListChangedEventArgs) Handles AutoreplyBindingSource.ListChanged
+        If e.ListChangedType <> System.ComponentModel.ListChangedType.ItemAdded Then Return
+        If DGridAutoreply.Rows.Count > AutoreplyBindingSource.Count Then
+            AutoreplyBindingSource.ResetBindings(False)
+        ElseIf CType(AutoreplyBindingSource(e.NewIndex), DataRowView).IsNew Then
+            AutoreplyBindingSource.MoveLast()
+        End If
     End Sub
     Private Sub BindingNavigatorSaveItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BindingNavigatorSaveItem.Click
         ' DataGridView.EndEdit and then BindingSource.EndEdit push the current edit into the

@@ -146,6 +146,19 @@ Public Class PhonesTests
     End Sub
 
     <Fact>
+    Public Sub AutoReplyGridAddsARuleWithANewIdAndShowsItOnce()
+        Frm.BindingNavigatorAddNewItem.PerformClick()
+        Frm.AutoreplyBindingSource.Current("keywords") = "hours"
+        Frm.AutoreplyBindingSource.Current("reply") = "9 to 5"
+        Frm.AutoreplyBindingSource.EndEdit()
+        Assert.Equal(2, Frm.DGridAutoreply.Rows.Count)
+        LocalDB.UpdateAutoReply()
+        Dim saved As DataTable = LocalDB.LocalDbHelper.ExecuteDataset("select id,reply from autoreply where keywords='hours'", Nothing).Tables(0)
+        Assert.Equal("9 to 5", saved.Rows(0)("reply"))
+        Assert.True(Guid.TryParse(saved.Rows(0)("id"), Nothing))
+    End Sub
+
+    <Fact>
     Public Sub IncomingCallIsHungUpAndAnsweredBySMS()
         ' The GSMDevice runs on a plain file in place of the modem's tty, which keeps what it is sent.
         Dim port As String = Path.Combine(Dir, "ttyUSB8")
