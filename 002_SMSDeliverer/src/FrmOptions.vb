@@ -109,22 +109,15 @@ Public Class FrmOptions
         FrmSpecConForEmail.ShowDialog(Me)
     End Sub
 
-    ''' <summary>
-    ''' A saver on the SQL Server values shown, with the catalog smsdb that the program opens.
-    ''' </summary>
-    Private Function NewSqlSaver() As Sql_DataSaver
-        Return New Sql_DataSaver("Data Source=" & SQLAddr.Text & ";Initial Catalog=smsdb;User ID=" & SQLUserName.Text & ";Password=" & SQLPwd.Text)
-    End Function
-
     Private Sub BtnTestDb_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnTestDb.Click
         Me.Cursor = Cursors.WaitCursor
-        MessageBox.Show("Connection test: " & NewSqlSaver().TestConnect(), "SQL Server")
+        MessageBox.Show("Connection test: " & NewSqlSaver(SQLAddr.Text, SQLUserName.Text, SQLPwd.Text).TestConnect(), "SQL Server")
         Me.Cursor = Cursors.Default
     End Sub
 
     Private Sub BtnInitDb_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnInitDb.Click
         Me.Cursor = Cursors.WaitCursor
-        MessageBox.Show("Create tables: " & NewSqlSaver().InitDatabase(IO.File.ReadAllText(Application.StartupPath & "\Database\smsdb.sql")), "SQL Server")
+        MessageBox.Show("Create tables: " & NewSqlSaver(SQLAddr.Text, SQLUserName.Text, SQLPwd.Text).InitDatabase(IO.File.ReadAllText(Application.StartupPath & "\Database\smsdb.sql")), "SQL Server")
         Me.Cursor = Cursors.Default
     End Sub
 End Class

@@ -15,8 +15,14 @@ Public Module Modpublic
             LocalDB = New Access_DataSaver("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & _
                 My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData & "\db.mdb;Persist Security Info=True")
         Else
-            LocalDB = New Sql_DataSaver("Data Source=" & My.Settings.SQLAddr & ";Initial Catalog=smsdb;User ID=" & _
-                My.Settings.SQLUserName & ";Password=" & My.Settings.SQLPwd)
+            LocalDB = NewSqlSaver(My.Settings.SQLAddr, My.Settings.SQLUserName, My.Settings.SQLPwd)
         End If
     End Sub
+
+    ''' <summary>
+    ''' A saver on the SQL Server at Addr with the catalog smsdb, for InitLocalDB and Options.
+    ''' </summary>
+    Public Function NewSqlSaver(ByVal Addr As String, ByVal UserName As String, ByVal Pwd As String) As Sql_DataSaver
+        Return New Sql_DataSaver("Data Source=" & Addr & ";Initial Catalog=smsdb;User ID=" & UserName & ";Password=" & Pwd)
+    End Function
 End Module
