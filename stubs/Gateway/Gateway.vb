@@ -1,5 +1,5 @@
 ' STAND-IN for the web SMS gateway that RemoteWeb and RequestWorker call (a server that can't be
-' can't be had here). An HTTP server on 127.0.0.1 with one account and its credit:
+' had here). An HTTP server on 127.0.0.1 with one account and its credit:
 '   mono Gateway.exe <port> <username> <password> <credit> [logfile]
 ' method=credit_check answers the credit as "credit";d:<n>; (read by RemoteWeb.FindBalancebyStr);
 ' a send request (sender, message, to=n1,n2,...) records each recipient, lowers the credit by one
