@@ -119,9 +119,7 @@ Public Class GSMDevice
         Dim SmsEnDe As New GSMEnDecoder.SMS
         SmsEnDe.mSCA = PrgOption.Send_SMSC
         Dim mDCS As GSMEnDecoder.SMS.EnumDCS
-        ' SMSData comes escaped for the web gateway ("+" as "%2B"); the PDU carries the text itself.
-        Dim text As String = Uri.UnescapeDataString(sms.SMSData)
-        If GSMEnDecoder.SMS.isGSMString(text) = False Then
+        If GSMEnDecoder.SMS.isGSMString(sms.SMSData) = False Then
             If sms.SendOptions.FlashMsg Then mDCS = GSMEnDecoder.SMS.EnumDCS.UCS2_Flash Else mDCS = GSMEnDecoder.SMS.EnumDCS.UCS2
         Else
             If sms.SendOptions.FlashMsg Then mDCS = GSMEnDecoder.SMS.EnumDCS.GSM_Flash Else mDCS = GSMEnDecoder.SMS.EnumDCS.GSM
@@ -133,7 +131,7 @@ Public Class GSMDevice
             udh = BuildUDHByDestPort(sms.SendOptions.DestPort)
         End If
 
-        Dim PDUInfo() As String = SmsEnDe.PDUEncoding(PrgOption.Send_SMSC, sms.DestNo, text, udh, mDCS)
+        Dim PDUInfo() As String = SmsEnDe.PDUEncoding(PrgOption.Send_SMSC, sms.DestNo, sms.SMSData, udh, mDCS)
         If PrgOption.Send_BatchMode Then _modem.SendCMMS()
         Dim smslen As Integer
         For n As Integer = 0 To PDUInfo.Length - 1

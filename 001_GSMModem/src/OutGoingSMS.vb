@@ -41,21 +41,7 @@ Public Class OutGoingSMS
     Public Property SMSData() As String
         Get
             Dim tem As String
-            ' Reading before a value is set throws, because Replace is then called on Nothing.
             tem = _SMSData
-            '把特殊字符转化过来,
-            tem = tem.Replace("%", "%25")
-            ' The "%" replacement must stay first so the percent signs added here are not escaped
-            ' again: "a&b" gives "a%26b", not "a%2526b".
-            tem = tem.Replace("&", "%26")
-            tem = tem.Replace("+", "%2B")
-            tem = tem.Replace("#", "%23")
-            tem = tem.Replace("=", "%3D")
-            tem = tem.Replace("^", "%5E")
-            tem = tem.Replace("~", "%7E")
-
-            ' Every read escapes the text again, so passing the result back to the setter
-            ' double-escapes it: "5%" becomes "5%25", then "5%2525".
             Return tem
         End Get
         Set(ByVal value As String)

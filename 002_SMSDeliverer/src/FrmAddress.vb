@@ -127,14 +127,16 @@ Public Class FrmAddress
     End Sub
 
     Private Sub BtnAddGroup_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnAddGroup.Click
-        Dim frm As New FrmNewGroup()
-        frm.ShowDialog(Me)
+        Using frm As New FrmNewGroup()
+            frm.ShowDialog(Me)
+        End Using
     End Sub
 
     Private Sub BtnEditGroup_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnEditGroup.Click
         If DGridGroup.CurrentRow Is Nothing Then Exit Sub
-        Dim frm As New FrmNewGroup(LocalDB.AllContacts.Groups(DGridGroup.CurrentRow.Cells(1).Value.ToString.ToLower), DGridGroup.CurrentRow)
-        frm.ShowDialog(Me)
+        Using frm As New FrmNewGroup(LocalDB.AllContacts.Groups(DGridGroup.CurrentRow.Cells(1).Value.ToString.ToLower), DGridGroup.CurrentRow)
+            frm.ShowDialog(Me)
+        End Using
     End Sub
 
     ''' <summary>

@@ -94,6 +94,8 @@ Public Class FrmOptions
         CopySettings(Me, True)
         My.Settings.Save()
         BackOptionSettings()
+        ' The Auto Reply folder's Enable/Disable button shows the setting, as at start.
+        If FrmMain.TBtn_AutoRelyEnable.Checked <> My.Settings.Chk_RP_Enabled Then FrmMain.TBtn_AutoRelyEnable.PerformClick()
         Me.Close()
     End Sub
 
@@ -106,7 +108,9 @@ Public Class FrmOptions
     End Sub
 
     Private Sub BtnSpecCon_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnSpecCon.Click
-        FrmSpecConForEmail.ShowDialog(Me)
+        Using frm As New FrmSpecConForEmail
+            frm.ShowDialog(Me)
+        End Using
     End Sub
 
     Private Sub BtnTestDb_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnTestDb.Click

@@ -284,10 +284,9 @@ Partial Public Class FrmMain
         Dim MsgArr As New Dictionary(Of String, OutGoingSMS)
         Dim ToContList As New List(Of String)
         Dim isGroup As Boolean = False
-        ' Val turns the subject into a number, giving 0 for non-numeric text. The looked-up
-        ' code must contain a comma, or the index 1 below throws.
+        ' An empty subject (no country chosen) adds no country code and keeps the number as it stands.
         Dim CountryCode As String = ClsCountryCode.prefixCuyCode(Val(subject))
-        Dim CountryCodeStr As String = CountryCode.Split(",")(1)
+        Dim CountryCodeStr As String = If(subject = "", "", CountryCode.Split(",")(1))
 
         If ToGrps <> "" Then
             ' A group list with a directory part is treated as a file path. A plain group name
@@ -333,7 +332,7 @@ Partial Public Class FrmMain
                 ' A contact or group member is sent to the contact's number; anything else is a number.
                 Dim num As String = If(LocalDB.AllContacts.Contacts.ContainsKey(ToContList(k).ToLower), LocalDB.AllContacts.Contacts(ToContList(k).ToLower).PhoneNo, ToContList(k))
                 ' Substring(0, 1) throws on an empty entry.
-                If num.Substring(0, 1) = "0" Then num = num.Substring(1)
+                If CountryCodeStr <> "" AndAlso num.Substring(0, 1) = "0" Then num = num.Substring(1)
                 ' Worked example with CountryCodeStr "44": "07911123456" loses its leading
                 ' zero and becomes "447911123456"; "447911123456" is kept as is. A number no
                 ' longer than the prefix always gets the prefix added.
@@ -390,7 +389,7 @@ Partial Public Class FrmMain
                         ' An entry that was only quotes is empty here, so this line throws;
                         ' the Catch then ends reading the rest of the file. Numbers collected
                         ' before that are still sent.
-                        If num.Substring(0, 1) = "0" Then num = num.Substring(1)
+                        If CountryCodeStr <> "" AndAlso num.Substring(0, 1) = "0" Then num = num.Substring(1)
                         If num.Length > CountryCodeStr.Length Then
                             If num.Substring(0, CountryCodeStr.Length) = CountryCodeStr Then
                                 msg.DestNo = num

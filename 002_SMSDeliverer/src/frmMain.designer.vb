@@ -1426,7 +1426,6 @@ Partial Class FrmMain
         Me.DGridAutoreply.BackgroundColor = System.Drawing.SystemColors.Control
         Me.DGridAutoreply.BorderStyle = System.Windows.Forms.BorderStyle.None
         Me.DGridAutoreply.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
-        Me.DGridAutoreply.ContextMenuStrip = Me.CMOutbox
         Me.DGridAutoreply.Dock = System.Windows.Forms.DockStyle.Fill
         Me.DGridAutoreply.GridColor = System.Drawing.SystemColors.Control
         Me.DGridAutoreply.Location = New System.Drawing.Point(0, 75)

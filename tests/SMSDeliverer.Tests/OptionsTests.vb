@@ -54,7 +54,9 @@ Public Class OptionsTests
         Frm.RdoExportSame.Checked = True
         Frm.Txt_RP_Blacklistpath.Text = "/tmp/black.txt"
         Frm.DBSelection.Text = "SQL"
+        Frm.Chk_RP_Enabled.Checked = Not SMSDeliverer.My.MyProject.Forms.FrmMain.TBtn_AutoRelyEnable.Checked
         Frm.BtnOK.PerformClick()
+        Assert.Equal(Settings.Chk_RP_Enabled, SMSDeliverer.My.MyProject.Forms.FrmMain.TBtn_AutoRelyEnable.Checked)
         Assert.True(Settings.ChkForceUSC And Settings.RdoExportSame And Not Settings.RdoExportDiff)
         Assert.Equal(4D, Settings.NumRetrySendTimes)
         Assert.Equal(6, Settings.Cmb_Rec_ExportEncoding)

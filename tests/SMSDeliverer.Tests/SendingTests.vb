@@ -77,17 +77,25 @@ Public Class SendingTests
         Dim Sent As DataTable = LocalDB.LocalDbHelper.ExecuteDataset("select msg_id,seq_id,billcredit from sent where tono='91788888888'", Nothing).Tables(0)
         Assert.Matches("^\d+-\d+$", Sent.Rows(0)("msg_id").ToString)
         Assert.Equal("1", Sent.Rows(0)("billcredit").ToString)
+
+        ' No country (a reply to a number that is no contact): the number goes as it stands.
+        PrgOption.Send_PrefixEnabled = False
+        Window.SendSMSToOutBox("", "+8613800000001;013800000005", "", "Re", "me")
+        WaitFor(Function() Window.DGridSent.Rows.Count = SentBefore + 5)
+        Assert.Contains("to=+8613800000001" & vbTab & "sender=me" & vbTab & "message=Re", File.ReadAllText(LogPath))
+        Assert.Contains("to=013800000005" & vbTab & "sender=me" & vbTab & "message=Re", File.ReadAllText(LogPath))
     End Sub
 
     <Fact>
     Public Sub TooLittleCreditGoesToOutboxAndResendSendsIt()
         StartGateway(1)
         Dim SentBefore As Integer = Window.DGridSent.Rows.Count
-        Window.SendSMSToOutBox("", "0711111111;0722222222", "0", "Offer", "me")
+        Window.SendSMSToOutBox("", "0711111111;0722222222", "0", "50% & more+ #1 ~^ m5=c5", "me")
         WaitFor(Function() Window.DGridOutbox.Rows.Count = 2)
         Assert.Equal(2, Window.DGridOutbox.Rows.Count)
         Assert.Contains("fail", Window.DGridOutbox.Rows(0).Cells("outstatus").Value.ToString)
-        Assert.DoesNotContain("message=Offer", File.ReadAllText(LogPath))
+        Assert.DoesNotContain("message=50%", File.ReadAllText(LogPath))
+        Assert.Equal("50% & more+ #1 ~^ m5=c5", Window.DGridOutbox.Rows(0).Cells("outmessage").Value)
 
         StartGateway(5)
         Window.DGridOutbox.SelectAll()
@@ -95,6 +103,7 @@ Public Class SendingTests
         WaitFor(Function() Window.DGridOutbox.Rows.Count = 0)
         Assert.Equal(0, Window.DGridOutbox.Rows.Count)
         Assert.Equal(SentBefore + 2, Window.DGridSent.Rows.Count)
-        Assert.Contains("to=91722222222" & vbTab & "sender=me" & vbTab & "message=Offer", File.ReadAllText(LogPath))
+        ' The text is escaped once, in the request, also after the resend from the Outbox.
+        Assert.Contains("to=91722222222" & vbTab & "sender=me" & vbTab & "message=50% & more+ #1 ~^ m5=c5", File.ReadAllText(LogPath))
     End Sub
 End Class
