@@ -425,7 +425,7 @@ Partial Public Class FrmMain
     ''' </summary>
     Private Sub UpdateRutoReplyList()
         AutoReplyList.Clear()
-        For i As Integer = 0 To DGridAutoreply.Rows.Count - 1
+        For i As Integer = 0 To AutoreplyBindingSource.Count - 1
             Dim id As String = DGridAutoreply.Rows(i).Cells("ID").Value
             Dim keywords As String = DGridAutoreply.Rows(i).Cells("keywords").Value
             Dim reply As String = DGridAutoreply.Rows(i).Cells("reply").Value
@@ -447,14 +447,28 @@ Partial Public Class FrmMain
         Next
     End Sub
     ''' <summary>
+    ''' Reads the Auto Reply grid's rows again from the view, keeping their error texts.
+    ''' </summary>
+    Private Sub ResetAutoreplyRows()
+        Dim Errors As New List(Of String)
+        For i As Integer = 0 To AutoreplyBindingSource.Count - 1
+            Errors.Add(DGridAutoreply.Rows(i).ErrorText)
+        Next
+        AutoreplyBindingSource.ResetBindings(False)
+        For i As Integer = 0 To Errors.Count - 1
+            DGridAutoreply.Rows(i).ErrorText = Errors(i)
+        Next
+    End Sub
+    ''' <summary>
     ''' Validates an auto-reply row after each change. Column 1 holds the keywords and column 2 the
     ''' reply. The duplicate check compares the whole lowercased keyword string, not single words,
     ''' so "a;b" and "b" both pass here. A later save still maps "b" to only one of them.
     ''' </summary>
     Private Sub RowChanged(ByVal sender As Object, ByVal e As System.Data.DataRowChangeEventArgs)
         ' The view tells of a new row twice, when it is added and when it is committed; Mono's grid
-        ' adds a second, empty row for the second. Its rows are read again from the view.
-        If DGridAutoreply.Rows.Count > AutoreplyBindingSource.Count Then AutoreplyBindingSource.ResetBindings(False)
+        ' adds a second, empty row at its end for the second. Only the view's rows are read here;
+        ' the grid's are read again from the view once it has finished moving its current cell.
+        If DGridAutoreply.Rows.Count > AutoreplyBindingSource.Count Then BeginInvoke(New MethodInvoker(AddressOf ResetAutoreplyRows))
         If e.Row.RowState = Data.DataRowState.Detached Then
             Exit Sub
         End If
@@ -472,7 +486,7 @@ Partial Public Class FrmMain
         ' The first matching row keeps a cleared error and every later match gets the duplicate
         ' error. Every non-matching row is cleared too, which also removes an "empty" error set
         ' earlier on another row.
-        For i As Integer = 0 To DGridAutoreply.Rows.Count - 1
+        For i As Integer = 0 To AutoreplyBindingSource.Count - 1
             If Keywords = DGridAutoreply.Rows(i).Cells(1).Value.ToString.ToLower Then
                 count += 1
                 If count > 1 Then

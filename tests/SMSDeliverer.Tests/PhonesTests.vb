@@ -145,20 +145,33 @@ Public Class PhonesTests
         Assert.Equal({"15550000001"}, RepliesTo("15550000001").Keys.ToArray)
     End Sub
 
-    ''' <summary>The Auto Reply grid's Add, twice: the second commits the first new row.</summary>
+    ''' <summary>
+    ''' The Auto Reply grid's Add: moving to another row commits a new row, as does a second Add.
+    ''' </summary>
     <Fact>
     Public Sub AutoReplyGridAddsNewRows()
         Frm.TabControl1.SelectedTab = Frm.TabAutoReply
         Frm.AutoreplyBindingSource.AddNew()
+        For Each Cell As String() In {New String() {"keywords", "hours"}, New String() {"reply", "Nine to five"}}
+            Frm.DGridAutoreply.CurrentCell = Frm.DGridAutoreply.Rows(1).Cells(Cell(0))
+            Frm.DGridAutoreply.BeginEdit(True)
+            Frm.DGridAutoreply.EditingControl.Text = Cell(1)
+        Next
+        Frm.DGridAutoreply.CurrentCell = Frm.DGridAutoreply.Rows(0).Cells("keywords")
+        Application.DoEvents()
+        Assert.Equal(0, Frm.DGridAutoreply.CurrentRow.Index)
+        Assert.Equal("hours", Frm.DGridAutoreply.Rows(1).Cells("keywords").Value)
         Frm.AutoreplyBindingSource.AddNew()
-        Assert.Equal(3, Frm.DGridAutoreply.Rows.Count)
+        Frm.AutoreplyBindingSource.AddNew()
+        Application.DoEvents()
+        Assert.Equal(4, Frm.DGridAutoreply.Rows.Count)
         Assert.False(Frm.DGridAutoreply.Columns("id").Visible)
         Dim ids As New List(Of String)
         For Each row As DataGridViewRow In Frm.DGridAutoreply.Rows
             ids.Add(row.Cells("id").Value)
         Next
-        Assert.Equal(3, ids.Distinct.Count)
-        Assert.Equal({"", ""}, {Frm.DGridAutoreply.Rows(2).Cells("keywords").Value, Frm.DGridAutoreply.Rows(2).Cells("reply").Value})
+        Assert.Equal(4, ids.Distinct.Count)
+        Assert.Equal({"", ""}, {Frm.DGridAutoreply.Rows(3).Cells("keywords").Value, Frm.DGridAutoreply.Rows(3).Cells("reply").Value})
     End Sub
 
     <Fact>
