@@ -40,9 +40,7 @@ Public Class OutGoingSMS
 
     Public Property SMSData() As String
         Get
-            Dim tem As String
-            tem = _SMSData
-            Return tem
+            Return _SMSData
         End Get
         Set(ByVal value As String)
             _SMSData = value
