@@ -14,7 +14,7 @@ Public Class RemoteWeb
     Public Event BalanceChange(ByVal Banalce As Double)
     Public ReqWorker As New RequestWorker
     Private WithEvents Ack As New Timers.Timer(500)
-    Private SMSList As New Dictionary(Of String, GSMModem.OutGoingSMS)
+    Private SMSList As New Dictionary(Of Tuple(Of String, String, String), GSMModem.OutGoingSMS)
     Public Sub New()
         AddHandler Ack.Elapsed, AddressOf Ack_Elapse
         Ack.Start()
@@ -134,8 +134,8 @@ Public Class RemoteWeb
     Public Sub SendMessage(ByVal pMsg As GSMModem.OutGoingSMS)
 
         SyncLock SMSList
-            If SMSList.ContainsKey(pMsg.DestNo) = False Then
-                SMSList.Add(pMsg.DestNo, pMsg)
+            If SMSList.ContainsKey(Tuple.Create(pMsg.DestNo, pMsg.SenderId, pMsg.SMSData)) = False Then
+                SMSList.Add(Tuple.Create(pMsg.DestNo, pMsg.SenderId, pMsg.SMSData), pMsg)
             End If
         End SyncLock
     End Sub

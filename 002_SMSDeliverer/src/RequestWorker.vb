@@ -98,11 +98,18 @@ Public Class RequestWorker
             state.MsgPck = Pck
 
             iResult = request.BeginGetResponse(New AsyncCallback(AddressOf responseCallback), state)
+            ThreadPool.RegisterWaitForSingleObject(iResult.AsyncWaitHandle, AddressOf TimeoutCallback, request, request.Timeout, True)
 
 
         Catch ex As Exception
+            Interlocked.Increment(ReqCounter)
+            Pck.ResultStr = ex.Message
+            RaiseEvent SendFailed(Pck)
             MsgBox("sendpck error!" & vbCrLf & ex.Message)
         End Try
+    End Sub
+    Private Sub TimeoutCallback(ByVal state As Object, ByVal timedOut As Boolean)
+        If timedOut Then CType(state, WebRequest).Abort()
     End Sub
     Private Sub responseCallback(ByVal asynchronousResult As IAsyncResult)
         Dim request As WebRequest
@@ -124,6 +131,7 @@ Public Class RequestWorker
             Debug.WriteLine("Exception raised!")
             Debug.WriteLine("Source : " & e.Source)
             Debug.WriteLine("Message : " & e.Message)
+            If state.response IsNot Nothing Then state.response.Close()
             Interlocked.Increment(ReqCounter)
             state.MsgPck.ResultStr = e.Message
             RaiseEvent SendFailed(state.MsgPck)
@@ -166,6 +174,7 @@ Public Class RequestWorker
             Debug.WriteLine("Exception raised!")
             Debug.WriteLine("Source :{0} ", e.Source)
             Debug.WriteLine("Message :{0} ", e.Message)
+            myRequestState.response.Close()
             myRequestState.MsgPck.ResultStr = e.Message
             RaiseEvent SendFailed(myRequestState.MsgPck)
 

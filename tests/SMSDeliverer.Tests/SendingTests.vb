@@ -87,6 +87,17 @@ Public Class SendingTests
     End Sub
 
     <Fact>
+    Public Sub TwoTextsToOneNumberAtOnceBothReachTheGateway()
+        StartGateway(10)
+        Dim SentBefore As Integer = Window.DGridSent.Rows.Count
+        Window.SendSMSToOutBox("", "0733333333", "0", "First", "me")
+        Window.SendSMSToOutBox("", "0733333333", "0", "Second", "me")
+        WaitFor(Function() Window.DGridSent.Rows.Count = SentBefore + 2)
+        Assert.Contains("to=91733333333" & vbTab & "sender=me" & vbTab & "message=First", File.ReadAllText(LogPath))
+        Assert.Contains("to=91733333333" & vbTab & "sender=me" & vbTab & "message=Second", File.ReadAllText(LogPath))
+    End Sub
+
+    <Fact>
     Public Sub TooLittleCreditGoesToOutboxAndResendSendsIt()
         StartGateway(1)
         Dim SentBefore As Integer = Window.DGridSent.Rows.Count

@@ -66,7 +66,7 @@ Namespace My
         
         <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.Configuration.DefaultSettingValueAttribute("http://smsc.xwireless.net/API/WebSMS/Http/v1.0a/index.php")>  _
+         Global.System.Configuration.DefaultSettingValueAttribute("https://smsc.xwireless.net/API/WebSMS/Http/v1.0a/index.php")>  _
         Public ReadOnly Property GatewayUrl() As String
             Get
                 Return CType(Me("GatewayUrl"),String)
