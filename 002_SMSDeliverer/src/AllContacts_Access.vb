@@ -143,12 +143,6 @@ Public Class AllContacts_Access
                     paras(1) = New System.Data.OleDb.OleDbParameter("@conid", AddMemberIDs(i))
                     mysql.Add(sql)
                     myarrpara.Add(paras)
-
-                    If Not GrpCons.ContainsKey(Grp.GroupId) Then
-                        GrpCons.Add(Grp.GroupId, New List(Of String))
-                    End If
-
-                    GrpCons(Grp.GroupId).Add(AddMemberIDs(i))
                 Next
             End If
 
@@ -160,15 +154,24 @@ Public Class AllContacts_Access
                     paras(1) = New System.Data.OleDb.OleDbParameter("@conid", DelMemberIDs(i))
                     mysql.Add(sql)
                     myarrpara.Add(paras)
-
-                    If GrpCons.ContainsKey(Grp.GroupId) Then
-                        GrpCons(Grp.GroupId).Remove(DelMemberIDs(i))
-                    End If
                 Next
             End If
 
             LocalDB.LocalDbHelper.ExecuteNonQuery(mysql, myarrpara)
-            ' Added only after the batch has run. If it throws, the group never reaches Groups.
+            ' Added only after the batch has run. If it throws, the group and its members never
+            ' reach Groups and GrpCons.
+            For i = 0 To AddMemberIDs.Count - 1
+                If Not GrpCons.ContainsKey(Grp.GroupId) Then
+                    GrpCons.Add(Grp.GroupId, New List(Of String))
+                End If
+
+                GrpCons(Grp.GroupId).Add(AddMemberIDs(i))
+            Next
+            For i = 0 To DelMemberIDs.Count - 1
+                If GrpCons.ContainsKey(Grp.GroupId) Then
+                    GrpCons(Grp.GroupId).Remove(DelMemberIDs(i))
+                End If
+            Next
             Groups.Add(Grp.GroupName.ToLower, Grp)
             Return True
         Catch ex As Exception
@@ -187,6 +190,10 @@ Public Class AllContacts_Access
             Dim sql As String
             Dim paras() As OleDb.OleDbParameter
             Dim myarrpara As List(Of Object()) = New List(Of Object())
+            ' Case-insensitive check, matching how Groups is keyed; a case-only rename passes.
+            If SrcGroup.GroupName.ToLower <> DestGroup.GroupName.ToLower AndAlso Groups.ContainsKey(DestGroup.GroupName.ToLower) Then
+                Throw New Exception("Already exists same group name")
+            End If
 
             sql = "update groups set groupname=@groupname,[memo]=@memo where groupid=@groupid"
             ReDim paras(2)
@@ -197,20 +204,6 @@ Public Class AllContacts_Access
             mysql.Add(sql)
             myarrpara.Add(paras)
 
-            ' Case-sensitive comparison. A case-only rename still takes this branch, and Remove
-            ' then Add reuses the same lower-cased key.
-            If SrcGroup.GroupName <> DestGroup.GroupName Then
-                Groups.Remove(SrcGroup.GroupName.ToLower)
-                ' Add throws if another group already has the new name, and the message comes back
-                ' in errInfo.
-                Groups.Add(DestGroup.GroupName.ToLower, DestGroup)
-            Else
-                ' When the name is unchanged, only Memo is copied onto the stored group.
-                With Groups(SrcGroup.GroupName.ToLower)
-                    .Memo = DestGroup.Memo
-                End With
-            End If
-
             If AddMemberIDs.Count > 0 Then
                 For i = 0 To AddMemberIDs.Count - 1
                     sql = "insert into groupcontact (groupid,conid) values(@groupid,@conid)"
@@ -219,11 +212,6 @@ Public Class AllContacts_Access
                     paras(1) = New System.Data.OleDb.OleDbParameter("@conid", AddMemberIDs(i))
                     mysql.Add(sql)
                     myarrpara.Add(paras)
-
-                    If Not GrpCons.ContainsKey(SrcGroup.GroupId) Then
-                        GrpCons.Add(SrcGroup.GroupId, New List(Of String))
-                    End If
-                    GrpCons(SrcGroup.GroupId).Add(AddMemberIDs(i))
                 Next
             End If
 
@@ -235,13 +223,34 @@ Public Class AllContacts_Access
                     paras(1) = New System.Data.OleDb.OleDbParameter("@conid", DelMemberIDs(i))
                     mysql.Add(sql)
                     myarrpara.Add(paras)
-                    If GrpCons.ContainsKey(SrcGroup.GroupId) Then
-                        GrpCons(SrcGroup.GroupId).Remove(DelMemberIDs(i))
-                    End If
                 Next
             End If
 
             LocalDB.LocalDbHelper.ExecuteNonQuery(mysql, myarrpara)
+
+            ' Groups and GrpCons change only after the batch has run, so a failing batch leaves
+            ' them as they were. Case-sensitive comparison. A case-only rename still takes this
+            ' branch, and Remove then Add reuses the same lower-cased key.
+            If SrcGroup.GroupName <> DestGroup.GroupName Then
+                Groups.Remove(SrcGroup.GroupName.ToLower)
+                Groups.Add(DestGroup.GroupName.ToLower, DestGroup)
+            Else
+                ' When the name is unchanged, only Memo is copied onto the stored group.
+                With Groups(SrcGroup.GroupName.ToLower)
+                    .Memo = DestGroup.Memo
+                End With
+            End If
+            For i = 0 To AddMemberIDs.Count - 1
+                If Not GrpCons.ContainsKey(SrcGroup.GroupId) Then
+                    GrpCons.Add(SrcGroup.GroupId, New List(Of String))
+                End If
+                GrpCons(SrcGroup.GroupId).Add(AddMemberIDs(i))
+            Next
+            For i = 0 To DelMemberIDs.Count - 1
+                If GrpCons.ContainsKey(SrcGroup.GroupId) Then
+                    GrpCons(SrcGroup.GroupId).Remove(DelMemberIDs(i))
+                End If
+            Next
             Return True
         Catch ex As Exception
             errInfo = ex.Message
@@ -280,6 +289,10 @@ Public Class AllContacts_Access
         Dim paras() As OleDb.OleDbParameter
         Dim myarrpara As List(Of Object()) = New List(Of Object())
         For i = 0 To ContList.Count - 1
+            ' A name already in Contacts, ignoring case, is not inserted.
+            If Contacts.ContainsKey(ContList.Values(i).Name.ToLower) Then
+                Continue For
+            End If
             ' No column list is given, so the nine values must match the table's column order. The
             ' last value stores sendemail as false.
             sql = "insert into contacts values(@conid,@conname,@phonenumber,@memo1,@memo2,@memo3,@memo4,@memo5,false)"
@@ -298,8 +311,7 @@ Public Class AllContacts_Access
 
         LocalDB.LocalDbHelper.ExecuteNonQuery(mysql, myarrpara)
         For i = 0 To ContList.Count - 1
-            ' A name already in Contacts is skipped in memory, even though its row was still
-            ' inserted above.
+            ' A name already in Contacts is skipped in memory, as it was in the inserts above.
             If Not Contacts.ContainsKey(ContList.Values(i).Name.ToLower) Then
                 Contacts.Add(ContList.Values(i).Name.ToLower, ContList.Values(i))
             End If
@@ -334,6 +346,9 @@ Public Class AllContacts_Access
 
     Public Function EditContact(ByVal SrcCont As Contact, ByVal DestCont As Contact, ByRef errInfo As String) As Boolean Implements InterContacts.EditContact
         Try
+            If SrcCont.Name.ToLower <> DestCont.Name.ToLower AndAlso Contacts.ContainsKey(DestCont.Name.ToLower) Then
+                Throw New Exception("Already exits same contact!")
+            End If
             ' Placeholders run conname, phonenumber, memo1 to memo5, then conid. The paras array
             ' below follows the same order because OleDb is positional.
             Dim sql As String = "update  contacts set conname=@conname,phonenumber=@phonenumber,memo1=@memo1,memo2=@memo2,memo3=@memo3,memo4=@memo4,memo5=@memo5 where conid=@conid"

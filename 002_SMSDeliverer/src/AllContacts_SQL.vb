@@ -115,9 +115,6 @@ Public Class AllContacts_SQL
                                                                   New SqlClient.SqlParameter("@conid", AddMemberIDs(i))}
                     cmds.Add(cmd)
                     pars.Add(memberPars)
-
-                    If Not Me.GrpCons.ContainsKey(Grp.GroupId) Then Me.GrpCons.Add(Grp.GroupId, New List(Of String))
-                    Me.GrpCons.Item(Grp.GroupId).Add(AddMemberIDs(i))
                 Next
             End If
             If DelMemberIDs.Count > 0 Then
@@ -127,17 +124,22 @@ Public Class AllContacts_SQL
                                                                   New SqlClient.SqlParameter("@conid", DelMemberIDs(i))}
                     cmds.Add(cmd)
                     pars.Add(memberPars)
-
-                    If Me.GrpCons.ContainsKey(Grp.GroupId) Then
-                        Me.GrpCons.Item(Grp.GroupId).Remove(DelMemberIDs(i))
-                    End If
                 Next
             End If
             ' The group insert and all membership changes go in one batch call, the group row
             ' queued first.
             Modpublic.LocalDB.LocalDbHelper.ExecuteNonQuery(cmds, pars)
 
-            ' The group is cached only after the batch call returned.
+            ' The group and its members are cached only after the batch call returned.
+            For i = 0 To AddMemberIDs.Count - 1
+                If Not Me.GrpCons.ContainsKey(Grp.GroupId) Then Me.GrpCons.Add(Grp.GroupId, New List(Of String))
+                Me.GrpCons.Item(Grp.GroupId).Add(AddMemberIDs(i))
+            Next
+            For i = 0 To DelMemberIDs.Count - 1
+                If Me.GrpCons.ContainsKey(Grp.GroupId) Then
+                    Me.GrpCons.Item(Grp.GroupId).Remove(DelMemberIDs(i))
+                End If
+            Next
             Me.Groups.Add(Grp.GroupName.ToLower, Grp)
             Return True
         Catch ex As Exception
@@ -154,6 +156,7 @@ Public Class AllContacts_SQL
             Dim cmds As New List(Of String)
             Dim pars As New List(Of Object())
             Dim cmd As String
+            If Not SrcGroup.GroupName.ToLower = DestGroup.GroupName.ToLower AndAlso Me.Groups.ContainsKey(DestGroup.GroupName.ToLower) Then Throw New Exception("Already exists same group name")
             ' sendemail is not part of the update, so SendEmail cannot be changed here.
             cmd = "update groups set groupname=@groupname,[memo]=@memo where groupid=@groupid"
             Dim pars2 As SqlClient.SqlParameter() = {New SqlClient.SqlParameter("@groupname", DestGroup.GroupName), _
@@ -162,18 +165,6 @@ Public Class AllContacts_SQL
             cmds.Add(cmd)
             pars.Add(pars2)
 
-            ' A renamed group is re-keyed and the cached object replaced by DestGroup; with the
-            ' same name the cached object stays and only Memo is copied. The comparison sees case,
-            ' so "Sales" to "sales" takes the re-key path, ending on the same key.
-            If Not SrcGroup.GroupName = DestGroup.GroupName Then
-                Me.Groups.Remove(SrcGroup.GroupName.ToLower)
-                Me.Groups.Add(DestGroup.GroupName.ToLower, DestGroup)
-            Else
-                With Me.Groups.Item(SrcGroup.GroupName.ToLower)
-                    .Memo = DestGroup.Memo
-                End With
-            End If
-
             If AddMemberIDs.Count > 0 Then
                 For i = 0 To AddMemberIDs.Count - 1
                     cmd = "insert into groupcontact (groupid,conid) values(@groupid,@conid)"
@@ -181,9 +172,6 @@ Public Class AllContacts_SQL
                                                                   New SqlClient.SqlParameter("@conid", AddMemberIDs(i))}
                     cmds.Add(cmd)
                     pars.Add(memberPars)
-
-                    If Not Me.GrpCons.ContainsKey(SrcGroup.GroupId) Then Me.GrpCons.Add(SrcGroup.GroupId, New List(Of String))
-                    Me.GrpCons.Item(SrcGroup.GroupId).Add(AddMemberIDs(i))
                 Next
             End If
 
@@ -194,13 +182,32 @@ Public Class AllContacts_SQL
                                                                   New SqlClient.SqlParameter("@conid", DelMemberIDs(i))}
                     cmds.Add(cmd)
                     pars.Add(memberPars)
-                    If Me.GrpCons.ContainsKey(SrcGroup.GroupId) Then
-                        Me.GrpCons.Item(SrcGroup.GroupId).Remove(DelMemberIDs(i))
-                    End If
                 Next
             End If
 
             Modpublic.LocalDB.LocalDbHelper.ExecuteNonQuery(cmds, pars)
+
+            ' The cache changes only after the batch call returned. A renamed group is re-keyed
+            ' and the cached object replaced by DestGroup; with the same name the cached object
+            ' stays and only Memo is copied. The comparison sees case, so "Sales" to "sales" takes
+            ' the re-key path, ending on the same key.
+            If Not SrcGroup.GroupName = DestGroup.GroupName Then
+                Me.Groups.Remove(SrcGroup.GroupName.ToLower)
+                Me.Groups.Add(DestGroup.GroupName.ToLower, DestGroup)
+            Else
+                With Me.Groups.Item(SrcGroup.GroupName.ToLower)
+                    .Memo = DestGroup.Memo
+                End With
+            End If
+            For i = 0 To AddMemberIDs.Count - 1
+                If Not Me.GrpCons.ContainsKey(SrcGroup.GroupId) Then Me.GrpCons.Add(SrcGroup.GroupId, New List(Of String))
+                Me.GrpCons.Item(SrcGroup.GroupId).Add(AddMemberIDs(i))
+            Next
+            For i = 0 To DelMemberIDs.Count - 1
+                If Me.GrpCons.ContainsKey(SrcGroup.GroupId) Then
+                    Me.GrpCons.Item(SrcGroup.GroupId).Remove(DelMemberIDs(i))
+                End If
+            Next
 
             Return True
         Catch ex As Exception
@@ -234,6 +241,8 @@ Public Class AllContacts_SQL
         Dim pars As New List(Of Object())
         ' There is no Try here: errInfo is never set and a failing batch throws to the caller.
         For i = 0 To ContList.Count - 1
+            ' A name already cached, ignoring case, is not inserted.
+            If Me.Contacts.ContainsKey(ContList.Values(i).Name.ToLower) Then Continue For
             ' The insert lists no columns, so it depends on contacts holding conid, conname,
             ' phonenumber, memo1 to memo5 and sendemail in that order; sendemail starts at 0.
             cmd = "insert into contacts values(@conid,@conname,@phonenumber,@memo1,@memo2,@memo3,@memo4,@memo5,0)"
@@ -251,8 +260,7 @@ Public Class AllContacts_SQL
         Next
         Modpublic.LocalDB.LocalDbHelper.ExecuteNonQuery(cmds, pars)
 
-        ' A contact whose name is already cached, ignoring case, is still inserted into the
-        ' database but not added again in memory.
+        ' A contact whose name is already cached, ignoring case, is not added again in memory.
         For i = 0 To ContList.Count - 1
             If Not Me.Contacts.ContainsKey(ContList.Values(i).Name.ToLower) Then
                 Me.Contacts.Add(ContList.Values(i).Name.ToLower, ContList.Values(i))
@@ -286,6 +294,7 @@ Public Class AllContacts_SQL
     End Function
     Public Function EditContact(SrcCont As Contact, DestCont As Contact, ByRef errInfo As String) As Boolean Implements InterContacts.EditContact
         Try
+            If Not SrcCont.Name.ToLower = DestCont.Name.ToLower AndAlso Me.Contacts.ContainsKey(DestCont.Name.ToLower) Then Throw New Exception("Already exits same contact!")
             Dim sql As String
             sql = "update  contacts set conname=@conname,phonenumber=@phonenumber,memo1=@memo1,memo2=@memo2,memo3=@memo3,memo4=@memo4,memo5=@memo5 where conid=@conid"
             Dim pars() As SqlClient.SqlParameter = {New SqlClient.SqlParameter("@conname", DestCont.Name), _
@@ -374,11 +383,11 @@ Public Class AllContacts_SQL
         ContName = ""
 
         ' Matching uses the last four characters only, e.g. "13812345678" and "0755-5678" both end
-        ' in "5678". The first match in lower-cased name order wins and no match gives "". Every
-        ' cached PhoneNo needs at least four characters or Substring throws.
+        ' in "5678". The first match in lower-cased name order wins and no match gives "". A
+        ' cached PhoneNo shorter than four characters is skipped.
         If PhoneNo.Length < 4 Then Return ""
         For i = 0 To Me.Contacts.Count - 1
-            If PhoneNo.Substring(PhoneNo.Length - 4) = Me.Contacts.Values(i).PhoneNo.Substring(Me.Contacts.Values(i).PhoneNo.Length - 4) Then
+            If Me.Contacts.Values(i).PhoneNo.Length >= 4 AndAlso PhoneNo.Substring(PhoneNo.Length - 4) = Me.Contacts.Values(i).PhoneNo.Substring(Me.Contacts.Values(i).PhoneNo.Length - 4) Then
                 ContName = Me.Contacts.Values(i).Name
                 Exit For
             End If

@@ -159,9 +159,9 @@ Public Class FrmNewGroup
             If Me.TxtName.Text.Trim.Length = 0 Then
                 Throw New Exception("Invalid group name!")
             End If
-            ' An unchanged name skips the duplicate check, so an edited group can keep its own
-            ' name.
-            If Not Me.TxtName.Text = Me.CurGroup.GroupName AndAlso LocalDB.AllContacts.Groups.ContainsKey(Me.TxtName.Text.ToLower) Then
+            ' A name unchanged but for case skips the duplicate check, so an edited group can keep
+            ' its own name.
+            If Not Me.TxtName.Text.ToLower = Me.CurGroup.GroupName.ToLower AndAlso LocalDB.AllContacts.Groups.ContainsKey(Me.TxtName.Text.ToLower) Then
                 Throw New Exception("Already exists same name group!")
             End If
 
@@ -284,6 +284,7 @@ Public Class FrmNewGroup
         row_number = i.ToString
         ' Mono's inherited row style carries no font; the grid's own font stands in.
         e.Graphics.DrawString(row_number, If(e.InheritedRowStyle.Font, CType(sender, DataGridView).Font), myBrush, e.RowBounds.Location.X + 13, e.RowBounds.Location.Y + 5)
+        myBrush.Dispose()
     End Sub
 
     Private Sub BtnRemove_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnRemove.Click

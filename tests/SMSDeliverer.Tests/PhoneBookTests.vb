@@ -2,7 +2,7 @@ Imports System.IO
 
 ''' <summary>
 ''' The phone book (FrmAddress) and the contact import and export wizards, each on a fresh copy of
-''' the blank database.
+''' the blank database (or, for the stores, on new tables of the SQL Server stand-in).
 ''' </summary>
 Public Class PhoneBookTests
 
@@ -14,10 +14,21 @@ Public Class PhoneBookTests
     End Sub
 
     ''' <summary>
+    ''' The SQL Server stand-in after Options' Create tables, in a folder of its own.
+    ''' </summary>
+    Private Shared Sub NewSqlDb()
+        Environment.SetEnvironmentVariable("SMSDELIVERER_SQLDATA", Path.Combine(FileIO.SpecialDirectories.CurrentUserApplicationData, Guid.NewGuid.ToString))
+        LocalDB = NewSqlSaver(".", "", "")
+        Assert.True(LocalDB.InitDatabase(File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Database", "smsdb.sql"))))
+        LocalDB.AllContacts.LoadFromDB()
+    End Sub
+
+    ''' <summary>
     ''' What the next start of the program reads from the database.
     ''' </summary>
     Private Shared Function Reloaded() As InterContacts
-        Dim contacts As New AllContacts_Access
+        Dim contacts As InterContacts = New AllContacts_Access
+        If TypeOf LocalDB.AllContacts Is AllContacts_SQL Then contacts = New AllContacts_SQL
         contacts.LoadFromDB()
         Return contacts
     End Function
@@ -103,6 +114,33 @@ Public Class PhoneBookTests
         Assert.Empty(contacts.Groups)
         Assert.Empty(contacts.GrpCons)
         Assert.Equal(0, book.DGridGroup.Rows.Count)
+    End Sub
+
+    ''' <summary>
+    ''' Both stores refuse, ignoring case, another contact's name in a batch add or a rename and
+    ''' another group's name in a rename, and keep memory and the database as they were.
+    ''' </summary>
+    <Theory, InlineData(False), InlineData(True)>
+    Public Sub TheStoreKeepsBothWhenANameIsAnotherContactsOrGroups(ByVal Sql As Boolean)
+        If Sql Then NewSqlDb() Else NewDb()
+        Dim c As InterContacts = LocalDB.AllContacts, err As String = ""
+        Dim Bob As New Contact With {.ContractID = "k2", .Name = "Bob", .PhoneNo = "0712345678"}
+        Assert.True(c.AddContact(New Contact With {.ContractID = "k1", .Name = "Ann", .PhoneNo = "123"}, err))
+        c.AddContact(New SortedList(Of String, Contact) From {{"bob", Bob}, {"ann", New Contact With {.ContractID = "k3", .Name = "ANN", .PhoneNo = "124"}}}, err)
+        Assert.False(c.EditContact(Bob, New Contact With {.ContractID = "k2", .Name = "ann", .PhoneNo = "125"}, err))
+        Dim Friends As New Group With {.GroupId = "g1", .GroupName = "Friends"}
+        Assert.True(c.AddGroup(Friends, New List(Of String) From {"k1"}, New List(Of String), err))
+        Assert.True(c.AddGroup(New Group With {.GroupId = "g2", .GroupName = "Family"}, New List(Of String), New List(Of String), err))
+        Assert.False(c.EditGroup(Friends, New Group With {.GroupId = "g1", .GroupName = "FAMILY"}, New List(Of String), New List(Of String), err))
+
+        For Each contacts As InterContacts In New InterContacts() {c, Reloaded()}
+            Assert.Equal(New String() {"ann", "bob"}, contacts.Contacts.Keys.ToArray)
+            Assert.Equal("123", contacts.Contacts("ann").PhoneNo)
+            Assert.Equal("712345678", contacts.Contacts("bob").PhoneNo)
+            Assert.Equal(New String() {"family", "friends"}, contacts.Groups.Keys.ToArray)
+        Next
+        ' Ann's number is too short to match by its last four digits.
+        Assert.Equal("Bob", c.GetContNamebyPhoneNo("+41712345678"))
     End Sub
 
 End Class
