@@ -10,17 +10,18 @@ Namespace Global.SqliteBridge
     Public Module JetSql
         ''' <summary>
         ''' Rewrites for SQLite: "delete * from", "select top N", right(x,n), format(x,'yyyy-MM-dd'),
-        ''' cdate(...) and true/false. Dates are stored as ISO text, so a day is its first ten
-        ''' characters.
+        ''' cast(x as date), Jet's cdate(...) (in Jet SQL alone) and true/false. Dates are stored as
+        ''' ISO text, so a day is its first ten characters.
         ''' </summary>
-        Public Function Rewrite(ByVal Sql As String) As String
+        Public Function Rewrite(ByVal Sql As String, ByVal Jet As Boolean) As String
             Const I As RegexOptions = RegexOptions.IgnoreCase
             Sql = Regex.Replace(Sql, "^\s*delete\s+\*\s+from\b", "delete from", I)
             Dim Top As Match = Regex.Match(Sql, "^(\s*select\s+)top\s+(\d+)\s", I)
             If Top.Success Then Sql = Top.Groups(1).Value & Sql.Substring(Top.Length) & " limit " & Top.Groups(2).Value
             Sql = Regex.Replace(Sql, "\bright\(([^,()]+),\s*(\d+)\)", "substr($1,-$2)", I)
             Sql = Regex.Replace(Sql, "\bformat\(([^,()]+),\s*'yyyy-MM-dd'\)", "substr($1,1,10)", I)
-            Sql = Regex.Replace(Sql, "\bcdate\(((?:[^()]|\([^()]*\))*)\)", "$1", I)
+            Sql = Regex.Replace(Sql, "\bcast\(([^()]+?)\s+as\s+date\)", "substr($1,1,10)", I)
+            If Jet Then Sql = Regex.Replace(Sql, "\bcdate\(((?:[^()]|\([^()]*\))*)\)", "$1", I)
             Return Regex.Replace(Sql, "'[^']*'|\btrue\b|\bfalse\b", _
                 Function(m) If(m.Value.StartsWith("'"), m.Value, If(m.Value.ToLower = "true", "1", "0")), I)
         End Function
@@ -202,7 +203,8 @@ Namespace Global.SqliteBridge
 
         Friend Function Prepared() As SqliteCommand
             Dim n As Integer = -1
-            Dim Sql As String = JetSql.Rewrite(CommandText)
+            ' OLE DB, the one that binds by position, is the one that speaks Jet SQL.
+            Dim Sql As String = JetSql.Rewrite(CommandText, BindsByPosition)
             If BindsByPosition Then Sql = Regex.Replace(Sql, "@\w+", Function(m)
                                                                          n += 1
                                                                          Return "@p" & n
@@ -264,6 +266,15 @@ Namespace Global.SqliteBridge
         Protected Sub New(ByVal SelectCommand As BridgeCommand)
             _Select = SelectCommand
         End Sub
+
+        Public Property MissingSchemaAction As MissingSchemaAction
+            Get
+                Return Inner.MissingSchemaAction
+            End Get
+            Set(ByVal value As MissingSchemaAction)
+                Inner.MissingSchemaAction = value
+            End Set
+        End Property
 
         Public Function Fill(ByVal ds As DataSet) As Integer
             Return Run(Function() Inner.Fill(ds))

@@ -27,6 +27,8 @@ Public Class Access_DataSaver
         ' read again. It can only produce update and delete commands when the autoreply select
         ' returns a primary key.
         Dim cb As New OleDbCommandBuilder(_ad)
+        ' Fill then gives the table autoreply's primary key, so that a second fill refreshes rows.
+        _ad.MissingSchemaAction = MissingSchemaAction.AddWithKey
     End Sub
 
     ''' <summary>
@@ -583,12 +585,16 @@ Public Class Access_DataSaver
                 LstString.Add(pList(i).pars)
             Next
 
-            ' The batch has already been taken off the queue, so if this call throws, the
-            ' statements are not requeued. The error is shown, and the next Save starts from
-            ' items queued later.
+            ' The batch has already been taken off the queue, so if this call throws, the error
+            ' is shown: Retry puts the batch back at the head of the queue, in its order, for the
+            ' next Save; Cancel drops it.
             LocalDbHelper.ExecuteNonQuery(Lst_CmdString, LstString)
         Catch ex As Exception
-            MsgBox("Save Database error." + ex.Message)
+            If MsgBox("Save Database error." + ex.Message, MsgBoxStyle.RetryCancel) = MsgBoxResult.Retry Then
+                SyncLock SaveInSMSList
+                    SaveInSMSList.InsertRange(0, pList)
+                End SyncLock
+            End If
         End Try
 
     End Sub

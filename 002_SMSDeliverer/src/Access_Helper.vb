@@ -87,6 +87,9 @@ Public Class Access_Helper
                 Next
                 trans.Commit()
             Catch ex As Exception
+                ' The failed statement's parameters are let go, so that a retried batch can add
+                ' them to another command.
+                cmd.Parameters.Clear()
                 trans.Rollback()
                 Throw ex
             End Try
@@ -104,7 +107,7 @@ Public Class Access_Helper
             Return odr
         Catch ex As Exception
             conn.Close()
-            Return Nothing
+            Throw
         End Try
     End Function
 

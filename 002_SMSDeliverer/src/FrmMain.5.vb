@@ -395,7 +395,14 @@ Partial Public Class FrmMain
     ''' </summary>
     Private Sub FillAutoReplyList()
         Dim sql As String = "select id,keywords,reply from autoreply order by keywords"
-        Dim dr As IDataReader = LocalDB.LocalDbHelper.ExecuteReader(sql, Nothing)
+        Dim dr As IDataReader
+        ' A failed query is shown, and the form loads on without the rules.
+        Try
+            dr = LocalDB.LocalDbHelper.ExecuteReader(sql, Nothing)
+        Catch ex As Exception
+            MsgBox("Load auto reply error." & ex.Message)
+            Return
+        End Try
         While dr.Read
             ' GetString throws if a column holds NULL, which ends the load at that row.
             Dim id As String = dr.GetString(0)

@@ -83,6 +83,9 @@ Public Class SQLServer_Helper
                 Next
                 trans.Commit()
             Catch ex As Exception
+                ' The failed statement's parameters are let go, so that a retried batch can add
+                ' them to another command.
+                cmd.Parameters.Clear()
                 trans.Rollback()
                 Throw ex
             End Try
@@ -99,7 +102,7 @@ Public Class SQLServer_Helper
             Return odr
         Catch ex As Exception
             conn.Close()
-            Return Nothing
+            Throw
         End Try
     End Function
 

@@ -22,6 +22,8 @@ Public Class Sql_DataSaver
         ' and delete commands for autoreply, so it is needed even though __scb is never read.
         ' Update and delete need a primary key on autoreply.
         Dim __scb As New SqlCommandBuilder(_ad)
+        ' Fill then gives the table autoreply's primary key, so that a second fill refreshes rows.
+        _ad.MissingSchemaAction = MissingSchemaAction.AddWithKey
 
 
     End Sub
@@ -75,8 +77,8 @@ Public Class Sql_DataSaver
 
 
         ' Every piece between semicolons runs as its own command. A semicolon anywhere in the text
-        ' starts a new piece.
-        Dim tmpCmds() As String = jsqlStr.Split(";")
+        ' starts a new piece; an empty piece (after a last GO, or between two GOs) is skipped.
+        Dim tmpCmds() As String = jsqlStr.Split(New Char() {";"c}, StringSplitOptions.RemoveEmptyEntries)
 
         Dim _cmd As New SqlClient.SqlCommand
         Dim _connect As SqlClient.SqlConnection = LocalDbHelper.GetDbConnection
@@ -573,8 +575,8 @@ Public Class Sql_DataSaver
 
 
     ''' <summary>
-    ''' On failure the batch is already off the queue and is not put back. Those changes are dropped
-    ''' after the message box.
+    ''' On failure the batch is already off the queue: Retry in the message box puts it back at the
+    ''' head of the queue, in its order, for the next Save; Cancel drops it.
     ''' </summary>
     Private Sub SaveToDb(ByVal pList As List(Of OneSaveItem))
         Dim cmds As New List(Of String)
@@ -589,7 +591,11 @@ Public Class Sql_DataSaver
             LocalDbHelper.ExecuteNonQuery(cmds, ps)
 
         Catch ex As Exception
-            MsgBox("Save Database error." & ex.Message)
+            If MsgBox("Save Database error." & ex.Message, MsgBoxStyle.RetryCancel) = MsgBoxResult.Retry Then
+                SyncLock (SaveInSMSList)
+                    SaveInSMSList.InsertRange(0, pList)
+                End SyncLock
+            End If
         End Try
     End Sub
 
@@ -635,7 +641,7 @@ Public Class Sql_DataSaver
     Public Function GetSentRec(ByVal StartTime As DateTime, ByVal EndTime As DateTime) As System.Data.DataSet Implements DataSaver.GetSentRec
         ' Daily counts. ds ends up with the sent counts as its first table and the inbox counts as
         ' a table named "rec".
-        Dim cmdText As String = "select cdate(format(sendtime,'yyyy-MM-dd')),count(*) from  sent where sendtime>=@starttime and sendtime<=@endtime group by  format(sendtime,'yyyy-MM-dd')"
+        Dim cmdText As String = "select cast(sendtime as date),count(*) from  sent where sendtime>=@starttime and sendtime<=@endtime group by  cast(sendtime as date)"
 
         Dim pars(1) As SqlParameter
 
@@ -647,7 +653,7 @@ Public Class Sql_DataSaver
 
         Dim ds As DataSet = LocalDbHelper.ExecuteDataset(cmdText, pars)
 
-        cmdText = "select cdate(format(rectime,'yyyy-MM-dd')),count(*) from  inbox where rectime>=@starttime and rectime<=@endtime group by  format(rectime,'yyyy-MM-dd')"
+        cmdText = "select cast(rectime as date),count(*) from  inbox where rectime>=@starttime and rectime<=@endtime group by  cast(rectime as date)"
 
         ' New parameter objects are made for the second query, so the ones passed to the first
         ' call are not reused.

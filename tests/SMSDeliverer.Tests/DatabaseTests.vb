@@ -30,6 +30,27 @@ Public MustInherit Class DatabaseTests
         Return LocalDB.LocalDbHelper.ExecuteDataset(Sql, Nothing).Tables(0).Rows
     End Function
 
+    ''' <summary>
+    ''' Runs Save as the save timer does, on a thread of its own, answering its message box with
+    ''' Answer (closed from a timer, as in StartupTests).
+    ''' </summary>
+    Private Sub SaveAnswering(ByVal Answer As DialogResult)
+        Dim ui As New Threading.Thread(Sub()
+                                           Dim closer As New Timer With {.Interval = 300}
+                                           AddHandler closer.Tick, Sub()
+                                                                       For Each open As Form In Application.OpenForms.Cast(Of Form).ToList
+                                                                           open.DialogResult = Answer
+                                                                       Next
+                                                                   End Sub
+                                           closer.Start()
+                                           LocalDB.Save()
+                                           closer.Stop()
+                                       End Sub)
+        ui.SetApartmentState(Threading.ApartmentState.STA)
+        ui.Start()
+        Assert.True(ui.Join(20000))
+    End Sub
+
     <Fact>
     Public Sub InboxAndOutbox_SaveChangeDelete_ReadBackAfterSave()
         LocalDB.SaveInBox_Db("unread", "GSM", "0712345678", "hello", T0, "COM1", "in1")
@@ -125,6 +146,7 @@ Public MustInherit Class DatabaseTests
 
         Modpublic.InitLocalDB()
         Assert.Equal(New Object() {"r1", "price;cost", "12 CHF"}, LocalDB.GetAutoReplyDs().Tables("autoreply").Rows(0).ItemArray)
+        Assert.Equal(1, LocalDB.GetAutoReplyDs().Tables("autoreply").Rows.Count)
         Dim dr As IDataReader = LocalDB.LocalDbHelper.ExecuteReader("select id,keywords,reply from autoreply order by keywords", Nothing)
         Assert.True(dr.Read)
         Assert.Equal("12 CHF", dr.GetString(2))
@@ -174,6 +196,30 @@ Public MustInherit Class DatabaseTests
         Dim h As DBHelper = LocalDB.LocalDbHelper
         Assert.ThrowsAny(Of Exception)(Sub() h.ExecuteNonQuery(New List(Of String) From {"insert into groupcontact (groupid,conid) values('g','k')", "insert into nosuchtable values(1)"}, New List(Of Object()) From {Nothing, Nothing}))
         Assert.Equal(0, Rows("select groupid,conid from groupcontact").Count)
+        Assert.Contains("nosuchcolumn", Assert.ThrowsAny(Of Exception)(Function() h.ExecuteReader("select nosuchcolumn from autoreply", Nothing)).Message)
+    End Sub
+
+    ''' <summary>
+    ''' A batch the database refuses (its table is away) stays queued, in order, for the next Save
+    ''' when the message is answered Retry, and is given up on Cancel.
+    ''' </summary>
+    <Fact>
+    Public Sub Save_KeepsARefusedBatchForTheNextSave_UnlessCancelled()
+        Dim h As DBHelper = LocalDB.LocalDbHelper
+        LocalDB.SaveInBox_Db("unread", "GSM", "0712345678", "hello", T0, "COM1", "in1")
+        LocalDB.ChangeInboxStat_Db("in1")
+        h.ExecuteNonQuery("alter table inbox rename to inbox_away", Nothing)
+        SaveAnswering(DialogResult.Retry)
+        Assert.Equal(2, LocalDB.GetSaveItemsCount())
+        h.ExecuteNonQuery("alter table inbox_away rename to inbox", Nothing)
+        LocalDB.Save()
+        Assert.Equal(0, LocalDB.GetSaveItemsCount())
+        Assert.Equal("read", Rows("select readstat from inbox where id='in1'")(0)(0))
+
+        LocalDB.DelInbox_Db("in1")
+        h.ExecuteNonQuery("alter table inbox rename to inbox_away", Nothing)
+        SaveAnswering(DialogResult.Cancel)
+        Assert.Equal(0, LocalDB.GetSaveItemsCount())
     End Sub
 End Class
 
@@ -205,5 +251,14 @@ Public Class SqlDatabaseTests
         Global.SMSDeliverer.My.MySettings.Default.SQLAddr = "sqlserver.example.com"
         Modpublic.InitLocalDB()
         Assert.False(LocalDB.TestConnect())
+    End Sub
+
+    ''' <summary>
+    ''' A script whose last GO is followed by a newline, or with two GOs in a row, runs whole.
+    ''' </summary>
+    <Fact>
+    Public Sub InitDatabase_TakesAScriptEndingInGo()
+        Assert.True(LocalDB.InitDatabase("create table extra1 (x int)" & vbNewLine & "GO" & vbNewLine & "GO" & vbNewLine & "create table extra2 (y int)" & vbNewLine & "GO" & vbNewLine))
+        Assert.Equal(0, LocalDB.LocalDbHelper.ExecuteDataset("select y from extra2", Nothing).Tables(0).Rows.Count)
     End Sub
 End Class
