@@ -15,7 +15,7 @@ Public Class ClsRecSentAnalysis
         AddHandler _pWorker.RunWorkerCompleted, AddressOf Work_GetSentRecAys_Completed
     End Sub
     Sub CancelRequest(ByVal sender As Object, ByVal e As EventArgs)
-        If _pWorker IsNot Nothing Then
+        If _WorkerThread IsNot Nothing Then
             _WorkerThread.Abort()
             RaiseEvent CompleteGetSentRecAys(Nothing, "Operate canceled!")
         End If
@@ -32,7 +32,11 @@ Public Class ClsRecSentAnalysis
         Dim arguments As Object() = DirectCast(e.Argument, Object())
         Dim StartTime = CType(arguments(0), Date)
         Dim EndTime = CType(arguments(1), Date)
-        e.Result = LocalDB.GetSentRec(StartTime, EndTime)
+        Try
+            e.Result = LocalDB.GetSentRec(StartTime, EndTime)
+        Finally
+            _WorkerThread = Nothing
+        End Try
     End Sub
     Private Sub Work_GetSentRecAys_Completed(ByVal sender As Object, ByVal e As RunWorkerCompletedEventArgs)
         If e.Cancelled = True Then

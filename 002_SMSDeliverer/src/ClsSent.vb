@@ -11,7 +11,7 @@ Public Class ClsSent
         AddHandler _pWorker.RunWorkerCompleted, AddressOf Work_GetSengMsg_Completed
     End Sub
     Public Sub CancelRequest(ByVal sender As Object, ByVal e As System.EventArgs)
-        If _pWorker IsNot Nothing Then
+        If _WorkerThread IsNot Nothing Then
             _WorkerThread.Abort()
             RaiseEvent CompleteGetSentMsg(Nothing, "Operate canceled!")
         End If
@@ -27,7 +27,11 @@ Public Class ClsSent
         Dim Arrays As Object() = e.Argument
         Dim StartTime As Date = Arrays(0)
         Dim EndTime As Date = Arrays(1)
-        e.Result = LocalDB.GetSentMsg(StartTime, EndTime)
+        Try
+            e.Result = LocalDB.GetSentMsg(StartTime, EndTime)
+        Finally
+            _WorkerThread = Nothing
+        End Try
     End Sub
     Private Sub Work_GetSengMsg_Completed(ByVal sender As Object, _
                                           ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs)

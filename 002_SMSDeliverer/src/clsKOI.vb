@@ -15,7 +15,7 @@ Public Class ClsKOI
         AddHandler _pWorker.RunWorkerCompleted, AddressOf Work_GetKOI_Completed
     End Sub
     Sub CancelRequest(ByVal sender As Object, ByVal e As EventArgs)
-        If _pWorker IsNot Nothing Then
+        If _WorkerThread IsNot Nothing Then
             _WorkerThread.Abort()
             RaiseEvent CompleteKOI(Nothing, "Operate canceled!")
         End If
@@ -32,7 +32,11 @@ Public Class ClsKOI
         Dim arguments As Object() = DirectCast(e.Argument, Object())
         Dim StartTime = CType(arguments(0), Date)
         Dim EndTime = CType(arguments(1), Date)
-        e.Result = LocalDB.GetKIO(StartTime, EndTime)
+        Try
+            e.Result = LocalDB.GetKIO(StartTime, EndTime)
+        Finally
+            _WorkerThread = Nothing
+        End Try
     End Sub
     Private Sub Work_GetKOI_Completed(ByVal sender As Object, ByVal e As RunWorkerCompletedEventArgs)
         If e.Cancelled = True Then

@@ -15,7 +15,7 @@ Public Class ClsRec
         AddHandler _pWorker.RunWorkerCompleted, AddressOf Work_GetRecMsg_Completed
     End Sub
     Sub CancelRequest(ByVal sender As Object, ByVal e As EventArgs)
-        If _pWorker IsNot Nothing Then
+        If _WorkerThread IsNot Nothing Then
             _WorkerThread.Abort()
             RaiseEvent CompleteGetRecMsg(Nothing, "Operate canceled!")
         End If
@@ -33,7 +33,11 @@ Public Class ClsRec
         Dim arguments As Object() = DirectCast(e.Argument, Object())
         Dim StartTime = CType(arguments(0), Date)
         Dim EndTime = CType(arguments(1), Date)
-        e.Result = LocalDB.GetRecMsg(StartTime, EndTime)
+        Try
+            e.Result = LocalDB.GetRecMsg(StartTime, EndTime)
+        Finally
+            _WorkerThread = Nothing
+        End Try
     End Sub
     Private Sub Work_GetRecMsg_Completed(ByVal sender As Object, ByVal e As RunWorkerCompletedEventArgs)
         If e.Cancelled = True Then

@@ -122,6 +122,28 @@ Public Class ReportsTests
         Assert.Equal({"5550001", "5550002", "5550003"}, Dt.Cast(Of dbDataSet.DT_SentRow).Select(Function(r) r.PhoneNo).OrderBy(Function(p) p))
     End Sub
 
+    ''' <summary>As FrmReport and SentMsgFrm cancel on closing: before the query has started, and after it has finished.</summary>
+    <Fact>
+    Public Sub CancelWithNoQueryRunningCancelsNothing()
+        Dim Rec As New ClsRec, KOI As New ClsKOI, SentRec As New ClsRecSentAnalysis, Sent As New ClsSent
+        AddHandler Rec.CompleteGetRecMsg, AddressOf Complete
+        AddHandler KOI.CompleteKOI, AddressOf Complete
+        AddHandler SentRec.CompleteGetSentRecAys, AddressOf Complete
+        AddHandler Sent.CompleteGetSentMsg, AddressOf Complete
+        Dim Cancels As EventHandler() = {AddressOf Rec.CancelRequest, AddressOf KOI.CancelRequest, AddressOf SentRec.CancelRequest, AddressOf Sent.CancelRequest}
+        For Each Cancel In Cancels
+            Cancel(Nothing, Nothing)
+        Next
+        Rec.GetRecMsg(Day1, Day2) : Report()
+        KOI.GetKOI(Day1, Day2) : Report()
+        SentRec.GetSentRecAys(Day1, Day2) : Report()
+        Sent.GetSentMsg(Day1, Day2) : Report()
+        For Each Cancel In Cancels
+            Cancel(Nothing, Nothing)
+        Next
+        Assert.False(Done.WaitOne(0))
+    End Sub
+
     <Fact>
     Public Sub ARangeWithoutMessagesGivesEmptyReports()
         Dim StartTime As New Date(2023, 1, 1), EndTime As New Date(2023, 12, 31)
