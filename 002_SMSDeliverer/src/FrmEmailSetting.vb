@@ -72,7 +72,7 @@ Public Class FrmEmailSetting
     End Sub
 
     Private Shared Sub VerifyEmail(ByVal Email As String)
-        If System.Text.RegularExpressions.Regex.IsMatch(Email, "^([a-z0-9A-Z]+[-|\.]?)+[a-z0-9A-Z]@([a-z0-9A-Z]+(-[a-z0-9A-Z]+)?\.)+[a-zA-Z]{2,}$") = False Then
+        If System.Text.RegularExpressions.Regex.IsMatch(Email, "^[a-z0-9A-Z]([-|\.]?[a-z0-9A-Z])+@([a-z0-9A-Z]+(-[a-z0-9A-Z]+)?\.)+[a-zA-Z]{2,}$") = False Then
             Throw New System.Exception(Email & " is invalid email expression")
 
         End If

@@ -110,4 +110,13 @@ Public Class OptionsTests
         Dim Ex As Exception = Assert.Throws(Of Exception)(Sub() FrmEmailSetting.SendMail("", "25", "deliverer@example.com", "", False, "", "", New String() {"boss@example.com"}, "Subject", "Body"))
         Assert.Equal("Please input available SMTP server address", Ex.Message)
     End Sub
+
+    ''' <summary>The addresses before the bad line pass; the bad line is named, and at once.</summary>
+    <Fact>
+    Public Sub ALongRecipientLineThatIsNoAddressIsRefusedQuickly()
+        Dim Watch As Diagnostics.Stopwatch = Diagnostics.Stopwatch.StartNew()
+        Dim Ex As Exception = Assert.Throws(Of Exception)(Sub() FrmEmailSetting.SendMail("127.0.0.1", "25", "deliverer@example.com", "", False, "", "", New String() {"boss@example.com", "ann.lee-x@mail.example-x.org", "bossexamplecomnewsletterlist!"}, "Subject", "Body"))
+        Assert.Equal("bossexamplecomnewsletterlist! is invalid email expression", Ex.Message)
+        Assert.InRange(Watch.ElapsedMilliseconds, 0, 5000)
+    End Sub
 End Class
