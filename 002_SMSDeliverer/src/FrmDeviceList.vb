@@ -144,6 +144,7 @@ Public Class FrmDeviceList
         ' in pixels from the row's top-left corner.
         ' Mono's inherited row style carries no font; the grid's own font stands in.
         e.Graphics.DrawString(headerText, If(e.InheritedRowStyle.Font, DataGridView1.Font), brush, e.RowBounds.Location.X + 13, e.RowBounds.Location.Y + 5)
+        brush.Dispose()
     End Sub
 
     Private Sub FrmDeviceList_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
@@ -262,7 +263,8 @@ Public Class FrmDeviceList
                 Else
                     'display starting detecting in device list
 
-                    Me.BeginInvoke(New Deg_StartDetectComport(AddressOf DetectDevice.DetectComport), New Object() {comlist(I)})
+                    Dim DegDetect As New Deg_StartDetectComport(AddressOf DetectDevice.DetectComport)
+                    DegDetect.BeginInvoke(comlist(I), Nothing, Nothing)
                 End If
             Next
         Else

@@ -279,8 +279,9 @@ Public Class FrmNewSMS
         MyBase.WndProc(m)
     End Sub
     Private Sub BtnSelectContacts_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnSelectContacts.Click
-        Dim retForm As New FrmToContact(False, TxtContact)
-        retForm.ShowDialog()
+        Using retForm As New FrmToContact(False, TxtContact)
+            retForm.ShowDialog()
+        End Using
     End Sub
 
     Private Sub BtnSelectGroup_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnSelectGroup.Click
@@ -291,6 +292,7 @@ Public Class FrmNewSMS
         If BtnSelectGroup.Text.IndexOf("group") > 0 Then
             retForm = New FrmToContact(True, TxtGroup)
             retForm.ShowDialog()
+            retForm.Dispose()
         Else
             Dim openfiles As New OpenFileDialog
             With openfiles

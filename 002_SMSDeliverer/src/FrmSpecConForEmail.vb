@@ -22,8 +22,9 @@ Public Class FrmSpecConForEmail
             Me.Cursor = Cursors.WaitCursor
 
             ' The picker hands back its choice through TxtTem as semicolon-separated names.
-            Dim FrmTo As New FrmToContact(True, TxtTem)
-            FrmTo.ShowDialog()
+            Using FrmTo As New FrmToContact(True, TxtTem)
+                FrmTo.ShowDialog()
+            End Using
 
             ' An empty result means nothing was picked, and nothing is saved.
             If TxtTem.Text <> "" Then
@@ -106,8 +107,9 @@ Public Class FrmSpecConForEmail
         Try
             Me.Cursor = Cursors.WaitCursor
 
-            Dim FrmTo As New FrmToContact(False, TxtTem)
-            FrmTo.ShowDialog()
+            Using FrmTo As New FrmToContact(False, TxtTem)
+                FrmTo.ShowDialog()
+            End Using
 
             If TxtTem.Text <> "" Then
                 Dim SplitedNumbers() As String = TxtTem.Text.Split(New Char() {";"c}, StringSplitOptions.RemoveEmptyEntries)

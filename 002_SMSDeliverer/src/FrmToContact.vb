@@ -79,9 +79,9 @@ Public Class FrmToContact
                 If CurTxt.Text.Substring(CurTxt.Text.Length - 1, 1) <> ";" Then CurTxt.Text &= ";"
             End If
             For Each dr As DataGridViewRow In DGridDest.Rows
-                ' Skips a name already present followed by ";", so repeated OK clicks add nothing
+                ' Skips a name already present as a whole entry, so repeated OK clicks add nothing
                 ' twice.
-                If CurTxt.Text.IndexOf(dr.Cells(1).Value & ";") < 0 Then CurTxt.Text &= dr.Cells(1).Value & ";"
+                If (";" & CurTxt.Text).IndexOf(";" & dr.Cells(1).Value & ";") < 0 Then CurTxt.Text &= dr.Cells(1).Value & ";"
             Next
             Me.Close()
         Catch ex As Exception
@@ -101,6 +101,7 @@ Public Class FrmToContact
 
         ' Mono's inherited row style carries no font; the grid's own font stands in.
         e.Graphics.DrawString(str, If(e.InheritedRowStyle.Font, CType(sender, DataGridView).Font), sb, e.RowBounds.Location.X + 13, e.RowBounds.Location.Y + 5)
+        sb.Dispose()
 
     End Sub
     Private Sub BtnAddOne_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnAddOne.Click
