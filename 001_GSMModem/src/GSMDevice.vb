@@ -71,8 +71,11 @@ Public Class GSMDevice
                 mCount = OutSendList.Count
             End SyncLock
             If mCount > 0 Then
-                Dim sms As OutGoingSMS = OutSendList(0)
-                OutSendList.RemoveAt(0)
+                Dim sms As OutGoingSMS
+                SyncLock OutSendList
+                    sms = OutSendList(0)
+                    OutSendList.RemoveAt(0)
+                End SyncLock
 
                 Dim totalTry As Integer = PrgOption.Send_RetryTimes
                 Dim _errInfo As String = ""
@@ -91,7 +94,7 @@ Public Class GSMDevice
                             count1 += 1
                         End If
                     Catch ex As Exception
-                        Return
+                        _errInfo = ex.Message
                     End Try
 
                 Next
@@ -245,10 +248,10 @@ Public Class GSMDevice
                     RaiseEvent PhoneConStateChanged(COMPort, "", True)
                 End If
             End If
-            If StopSend = False Then ACKtimer.Start()
         Catch ex As Exception
 
         Finally
+            If StopSend = False Then ACKtimer.Start()
         End Try
 
     End Sub

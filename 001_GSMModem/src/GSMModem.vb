@@ -64,12 +64,12 @@ Public Class GSMModem
         End SyncLock
         SyncLock _CmdResponseBuff
             _CmdResponseBuff.Append(Recdata)
+            ' Keeps only the latest text once the buffer passes 3000 characters, e.g. 3050 characters
+            ' become 250.
+            If _CmdResponseBuff.Length > 3000 Then
+                _CmdResponseBuff.Remove(0, 2800)
+            End If
         End SyncLock
-        ' Keeps only the latest text once the buffer passes 3000 characters, e.g. 3050 characters
-        ' become 250.
-        If _CmdResponseBuff.Length > 3000 Then
-            _CmdResponseBuff.Remove(0, 2800)
-        End If
 
     End Sub
     Private Sub BuildRecData()
@@ -228,23 +228,27 @@ Public Class GSMModem
                     LastReadWriteTime = Now
                     ' The buffer is cleared before each write, so a reply left over from earlier
                     ' cannot match this command.
-                    _CmdResponseBuff.Remove(0, _CmdResponseBuff.Length)
+                    SyncLock _CmdResponseBuff
+                        _CmdResponseBuff.Remove(0, _CmdResponseBuff.Length)
+                    End SyncLock
                     _com.Write(cmd & vbCr)
                     Dim tstart As DateTime = Now
                     ' The timeout is in whole seconds. A timeout of 0 allows at most one check.
                     While Now.Subtract(tstart).TotalSeconds <= timeout
                         LastReadWriteTime = Now
-                        If _CmdResponseBuff.ToString.ToUpper.IndexOf(TrueRep) >= 0 Then
-                            Return True
-                        Else
-                            If Not FalseRep = "" Then
-                                Dim tempstr As String = _CmdResponseBuff.ToString
-                                Dim ErrIndex As Integer = tempstr.IndexOf(FalseRep)
-                                If ErrIndex >= 0 Then
-                                    Throw New Exception(_CmdResponseBuff.ToString)
+                        SyncLock _CmdResponseBuff
+                            If _CmdResponseBuff.ToString.ToUpper.IndexOf(TrueRep) >= 0 Then
+                                Return True
+                            Else
+                                If Not FalseRep = "" Then
+                                    Dim tempstr As String = _CmdResponseBuff.ToString
+                                    Dim ErrIndex As Integer = tempstr.IndexOf(FalseRep)
+                                    If ErrIndex >= 0 Then
+                                        Throw New Exception(_CmdResponseBuff.ToString)
+                                    End If
                                 End If
                             End If
-                        End If
+                        End SyncLock
 
                         Thread.Sleep(50)
                     End While
@@ -285,25 +289,29 @@ Public Class GSMModem
                     Dim iResend As Integer
                     For iResend = 0 To currCmd.RetryTimes
                         LastReadWriteTime = Now
-                        _CmdResponseBuff.Remove(0, _CmdResponseBuff.Length)
+                        SyncLock _CmdResponseBuff
+                            _CmdResponseBuff.Remove(0, _CmdResponseBuff.Length)
+                        End SyncLock
                         _com.Write(currCmd.CmdStr & vbCr)
                         Dim tstart As DateTime = Now
                         While Now.Subtract(tstart).TotalSeconds <= currCmd.Timeout
-                            If _CmdResponseBuff.ToString.ToUpper.IndexOf(currCmd.ReqOK) >= 0 Then
-                                GoTo SEND_SUCCEFUL
-                            Else
-                                If Not currCmd.ReqErr = "" Then
-                                    Dim tempstr As String = _CmdResponseBuff.ToString
-                                    Dim ErrIndex As Integer = tempstr.IndexOf(currCmd.ReqErr)
-                                    If ErrIndex >= 0 Then
-                                        ' ERROR counts only after a CR follows it, so a partial
-                                        ' line does not end the wait.
-                                        If tempstr.Substring(ErrIndex).IndexOf(vbCr) > 0 Then
-                                            Throw New Exception(_CmdResponseBuff.ToString)
+                            SyncLock _CmdResponseBuff
+                                If _CmdResponseBuff.ToString.ToUpper.IndexOf(currCmd.ReqOK) >= 0 Then
+                                    GoTo SEND_SUCCEFUL
+                                Else
+                                    If Not currCmd.ReqErr = "" Then
+                                        Dim tempstr As String = _CmdResponseBuff.ToString
+                                        Dim ErrIndex As Integer = tempstr.IndexOf(currCmd.ReqErr)
+                                        If ErrIndex >= 0 Then
+                                            ' ERROR counts only after a CR follows it, so a partial
+                                            ' line does not end the wait.
+                                            If tempstr.Substring(ErrIndex).IndexOf(vbCr) > 0 Then
+                                                Throw New Exception(_CmdResponseBuff.ToString)
+                                            End If
                                         End If
                                     End If
                                 End If
-                            End If
+                            End SyncLock
 
                             Thread.Sleep(50)
                         End While
@@ -399,7 +407,7 @@ SEND_SUCCEFUL:
         Return SendATCmd("AT", "OK" & vbCrLf, "ERROR", 1)
     End Function
     Public Function SendCMMS() As Boolean
-        Return SendATCmd("AT+CMMS=1", vbCrLf, "ERROR", 0)
+        Return SendATCmd("AT+CMMS=1", vbCrLf & "OK", "ERROR", 1)
     End Function
     Public Sub Hangup()
         SendATCmd("ATH", vbCrLf & "OK", "ERROR", 0)

@@ -23,7 +23,9 @@ Public Class GSMDeviceTests
 
     ''' <summary>
     ''' DetectDevice and GSMDevice through the serial-port stand-in against the modem stand-in:
-    ''' detect, send, receive a long SMS, hang up a call, see the connection drop.
+    ''' detect, batch mode (AT+CMMS=1) on a running modem, send (a message with no text fails and
+    ''' the next one is still sent), receive a long SMS, hang up a call, see the connection drop
+    ''' though a state handler failed once.
     ''' </summary>
     <Fact>
     Public Sub RunsAgainstTheModemStandIn()
@@ -37,14 +39,28 @@ Public Class GSMDeviceTests
             Dim found As DetectDevice = DetectDevice.DetectComport(Port)
             Assert.Equal({"Ready", "StandIn", "350000000000110", "85", "21", "+8613800100500"}, {found.Status, found.Brand, found.IMEI, found.Battery.ToString, found.Signal.ToString, found.SMSC})
 
+            Dim running As New GSMModem(Port, found.BaudRate)
+            running.StartRun()
+            Assert.True(running.SendCMMS())
+            running.StopRun()
+
             dev = New GSMDevice(Port, found.BaudRate)
             AddHandler dev.ReceivedSMS, Sub(fromNo, msg, encode, comPort) Add(devSaw, fromNo & ": " & msg)
             AddHandler dev.ComingCall, Sub(fromNo, d) d.HangupComingCall()
             AddHandler dev.PhoneConStateChanged, Sub(comPort, errInfo, state) Add(devSaw, "state " & state)
+            Dim threw As Boolean = False
+            AddHandler dev.PhoneConStateChanged, Sub(comPort, errInfo, state)
+                                                     If threw Then Return
+                                                     threw = True
+                                                     Throw New InvalidOperationException("a state handler failed")
+                                                 End Sub
+            AddHandler dev.SendFailed, Sub(sms, d, errInfo) Add(devSaw, "failed " & sms.DestNo)
             Dim errMsg As String = ""
             Assert.True(dev.StartRun(errMsg), errMsg)
 
+            dev.PushOneSMS(New OutGoingSMS With {.DestNo = "+8613912345670"})
             dev.PushOneSMS(New OutGoingSMS With {.DestNo = "+8613912345678", .SMSData = "1+1=2 & 5% off"})
+            WaitFor(devSaw, "failed +8613912345670")
             WaitFor(modemSaw, "sent to +8613912345678: 1+1=2 & 5% off")
 
             Dim text As String = String.Join(" ", Enumerable.Repeat("A long message.", 12))
