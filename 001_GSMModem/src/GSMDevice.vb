@@ -95,6 +95,7 @@ Public Class GSMDevice
                         End If
                     Catch ex As Exception
                         _errInfo = ex.Message
+                        count1 += 1
                     End Try
 
                 Next
