@@ -65,7 +65,7 @@ Partial Public Class FrmMain
     ' Commands are case-insensitive. An unrecognised command does nothing.
     Select Case pars(0).ToLower
       Case "exit"
-        End
+        Me.Close()
       Case "start"
         ' The button caption shows the current state, and the click handler toggles it. This check
         ' stops "start" from stopping a running send.
@@ -118,7 +118,7 @@ Partial Public Class FrmMain
           .SMSData = data
           .SendOptions.FlashMsg = flash
           .SendOptions.ForceUC2 = override
-          .SendOptions.DestPort = CInt(destport)
+          .SendOptions.DestPort = Val(destport)
           .Level = level
         End With
         Me.AddOutSMSToOutBox(TOutSms)

@@ -386,9 +386,8 @@ Partial Public Class FrmMain
                         msg.Subject = subject
                         numbers(j) = numbers(j).Replace("""", "")
                         Dim num As String = numbers(j)
-                        ' An entry that was only quotes is empty here, so this line throws;
-                        ' the Catch then ends reading the rest of the file. Numbers collected
-                        ' before that are still sent.
+                        ' An entry that was only quotes is empty here, and is skipped.
+                        If num = "" Then Continue For
                         If CountryCodeStr <> "" AndAlso num.Substring(0, 1) = "0" Then num = num.Substring(1)
                         If num.Length > CountryCodeStr.Length Then
                             If num.Substring(0, CountryCodeStr.Length) = CountryCodeStr Then
@@ -403,7 +402,7 @@ Partial Public Class FrmMain
                     Next j
                 Next i
             Catch ex As Exception
-
+                MsgBox(ex.Message)
             End Try
 
         End If
@@ -704,6 +703,7 @@ Partial Public Class FrmMain
 
         ' Mono's inherited row style carries no font; the grid's own font stands in.
         e.Graphics.DrawString(rowHeaderText, If(e.InheritedRowStyle.Font, CType(sender, DataGridView).Font), brush, CSng(e.RowBounds.Location.X + 10), CSng((e.RowBounds.Location.Y + 5)))
+        brush.Dispose()
     End Sub
 #End Region
 

@@ -60,7 +60,7 @@ Partial Public Class FrmMain
                 ' The stored day is zero-based, so "00" means the 1st and "01" means the 2nd.
                 Dim selday As Integer = CInt(pobjs(2)) + 1
 
-                If Now.Minute = starttime.Minute And Now.Hour = starttime.Hour And (item.LastRunTime.Year = 1900 Or Now.Day <> item.LastRunTime.Day) Then
+                If Now.Minute = starttime.Minute And Now.Hour = starttime.Hour And (item.LastRunTime.Year = 1900 Or Now.Date <> item.LastRunTime.Date) Then
                     ' A day past the month's end sends on the last day instead. For example, day
                     ' 31 in a 30-day month sends on the 30th, and in February on the 28th or 29th.
                     If selday > DateTime.DaysInMonth(Now.Year, Now.Month) Then
@@ -167,7 +167,7 @@ Partial Public Class FrmMain
                         item.ToGroup = ToGroup
                         item.Subject = Subject
                         item.Msg = Msg
-                        item.Opts = Opts
+                        item.SenderID = Opts
                         If item.schOptions <> schOptions Then
                             ' A changed schedule string resets LastRunTime to the "never run"
                             ' value, so the new timing starts fresh and a finished send-once item

@@ -106,4 +106,45 @@ Public Class SendingTests
         ' The text is escaped once, in the request, also after the resend from the Outbox.
         Assert.Contains("to=91722222222" & vbTab & "sender=me" & vbTab & "message=50% & more+ #1 ~^ m5=c5", File.ReadAllText(LogPath))
     End Sub
+
+    ''' <summary>
+    ''' An entry of a number file that is only quotes is skipped, and a file that can't be read is
+    ''' pointed out.
+    ''' </summary>
+    <Fact>
+    Public Sub NumberFileSendsEachNumberOrSaysWhyNot()
+        StartGateway(10)
+        Dim NumberFile As String = Path.GetTempFileName
+        File.WriteAllText(NumberFile, """"",0733333333" & vbLf & "0744444444")
+        Window.SendSMSToOutBox(NumberFile, "", "0", "From file", "me")
+        WaitFor(Function() File.ReadAllText(LogPath).Contains("to=91744444444"))
+        Assert.Contains("to=91733333333" & vbTab & "sender=me" & vbTab & "message=From file", File.ReadAllText(LogPath))
+        Assert.Contains("to=91744444444" & vbTab & "sender=me" & vbTab & "message=From file", File.ReadAllText(LogPath))
+
+        File.Delete(NumberFile)
+        Assert.True(StartupTests.SaysSomething(Sub() Window.SendSMSToOutBox(NumberFile, "", "0", "From file", "me")))
+    End Sub
+
+    ''' <summary>
+    ''' The schedules of the window's own schedule thread: an edited one goes out with its new
+    ''' sender, and a monthly one that sent on this day in another month sends again. Each is set to
+    ''' the current minute, not too near its end.
+    ''' </summary>
+    <Fact>
+    Public Sub SchedulesSendWithTheEditedSenderAndEachMonth()
+        StartGateway(10)
+        WaitFor(Function() Now.Second < 45)
+        Window.AddToScheduleGrid("edited", "", "0731111111;", "0", "Edited", "old", "", "0;2000-01-01 00:00")
+        Window.SaveScheduleItem("edited", "", "0731111111;", "0", "Edited", "new", "", "0;" & Format(Now, "yyyy-MM-dd HH:mm"))
+        WaitFor(Function() File.ReadAllText(LogPath).Contains("message=Edited"))
+        Assert.Contains("to=91731111111" & vbTab & "sender=new" & vbTab & "message=Edited", File.ReadAllText(LogPath))
+
+        WaitFor(Function() Now.Second < 45)
+        Window.AddToScheduleGrid("monthly", "", "0732222222;", "0", "Monthly", "me", "", "2;2000-01-01 " & Format(Now.AddHours(1), "HH:mm") & ";00")
+        Dim Item As ScheduleRecord = CType(GetType(FrmMain).GetField("ScheduleList", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Window), Dictionary(Of String, ScheduleRecord))("monthly")
+        Item.LastRunTime = New DateTime(Now.Year - 1, 12, Now.Day, Now.Hour, Now.Minute, 0)
+        Item.schOptions = "2;2000-01-01 " & Format(Now, "HH:mm") & ";" & Format(Now.Day - 1, "00")
+        WaitFor(Function() File.ReadAllText(LogPath).Contains("message=Monthly"))
+        Assert.Contains("to=91732222222" & vbTab & "sender=me" & vbTab & "message=Monthly", File.ReadAllText(LogPath))
+    End Sub
 End Class

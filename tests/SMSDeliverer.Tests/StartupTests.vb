@@ -35,6 +35,38 @@ Public Class StartupTests
     End Sub
 
     ''' <summary>
+    ''' The command line's exit closes the main window as Exit does, so saves still pending keep
+    ''' it open and are pointed out.
+    ''' </summary>
+    <Fact>
+    Public Sub ExitCommandWaitsForPendingSaves()
+        Using Frm As New FrmMain
+            Frm.Handle.ToString()
+            GetType(FrmMain).GetField("ExistUnsaveItems", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(Frm, True)
+            Assert.True(SaysSomething(Sub() Frm.ProcessPars(New String() {"exit"})))
+            Assert.False(Frm.IsDisposed)
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Runs Act on the test's thread, closing each message box it shows from a timer; True if it
+    ''' showed one.
+    ''' </summary>
+    Friend Shared Function SaysSomething(ByVal Act As Action) As Boolean
+        Dim Said As Boolean = False
+        Using Closer As New Timer With {.Interval = 300}
+            AddHandler Closer.Tick, Sub()
+                                        For Each Open As Form In Application.OpenForms.Cast(Of Form).ToList
+                                            If Open.Modal Then Said = True : Open.DialogResult = DialogResult.OK
+                                        Next
+                                    End Sub
+            Closer.Start()
+            Act()
+        End Using
+        Return Said
+    End Function
+
+    ''' <summary>
     ''' The non-string resources go through System.Resources.Extensions: FrmMain's icon and image
     ''' list (an image for each of the seven keys its designer names), as its designer reads them,
     ''' and My.Resources' images.
