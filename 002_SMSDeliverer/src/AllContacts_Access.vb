@@ -160,18 +160,7 @@ Public Class AllContacts_Access
             LocalDB.LocalDbHelper.ExecuteNonQuery(mysql, myarrpara)
             ' Added only after the batch has run. If it throws, the group and its members never
             ' reach Groups and GrpCons.
-            For i = 0 To AddMemberIDs.Count - 1
-                If Not GrpCons.ContainsKey(Grp.GroupId) Then
-                    GrpCons.Add(Grp.GroupId, New List(Of String))
-                End If
-
-                GrpCons(Grp.GroupId).Add(AddMemberIDs(i))
-            Next
-            For i = 0 To DelMemberIDs.Count - 1
-                If GrpCons.ContainsKey(Grp.GroupId) Then
-                    GrpCons(Grp.GroupId).Remove(DelMemberIDs(i))
-                End If
-            Next
+            ChangeMembers(Grp.GroupId, AddMemberIDs, DelMemberIDs)
             Groups.Add(Grp.GroupName.ToLower, Grp)
             Return True
         Catch ex As Exception
@@ -180,6 +169,23 @@ Public Class AllContacts_Access
         End Try
  
     End Function
+
+    ''' <summary>
+    ''' The group's cached member list after its batch has run: AddMemberIDs appended, DelMemberIDs removed.
+    ''' </summary>
+    Private Sub ChangeMembers(ByVal GroupId As String, ByVal AddMemberIDs As List(Of String), ByVal DelMemberIDs As List(Of String))
+        For i = 0 To AddMemberIDs.Count - 1
+            If Not GrpCons.ContainsKey(GroupId) Then
+                GrpCons.Add(GroupId, New List(Of String))
+            End If
+            GrpCons(GroupId).Add(AddMemberIDs(i))
+        Next
+        For i = 0 To DelMemberIDs.Count - 1
+            If GrpCons.ContainsKey(GroupId) Then
+                GrpCons(GroupId).Remove(DelMemberIDs(i))
+            End If
+        Next
+    End Sub
 
     ''' <summary>
     ''' Group row updates use DestGroup.GroupId, but membership changes use SrcGroup.GroupId.
@@ -240,17 +246,7 @@ Public Class AllContacts_Access
                     .Memo = DestGroup.Memo
                 End With
             End If
-            For i = 0 To AddMemberIDs.Count - 1
-                If Not GrpCons.ContainsKey(SrcGroup.GroupId) Then
-                    GrpCons.Add(SrcGroup.GroupId, New List(Of String))
-                End If
-                GrpCons(SrcGroup.GroupId).Add(AddMemberIDs(i))
-            Next
-            For i = 0 To DelMemberIDs.Count - 1
-                If GrpCons.ContainsKey(SrcGroup.GroupId) Then
-                    GrpCons(SrcGroup.GroupId).Remove(DelMemberIDs(i))
-                End If
-            Next
+            ChangeMembers(SrcGroup.GroupId, AddMemberIDs, DelMemberIDs)
             Return True
         Catch ex As Exception
             errInfo = ex.Message

@@ -131,15 +131,7 @@ Public Class AllContacts_SQL
             Modpublic.LocalDB.LocalDbHelper.ExecuteNonQuery(cmds, pars)
 
             ' The group and its members are cached only after the batch call returned.
-            For i = 0 To AddMemberIDs.Count - 1
-                If Not Me.GrpCons.ContainsKey(Grp.GroupId) Then Me.GrpCons.Add(Grp.GroupId, New List(Of String))
-                Me.GrpCons.Item(Grp.GroupId).Add(AddMemberIDs(i))
-            Next
-            For i = 0 To DelMemberIDs.Count - 1
-                If Me.GrpCons.ContainsKey(Grp.GroupId) Then
-                    Me.GrpCons.Item(Grp.GroupId).Remove(DelMemberIDs(i))
-                End If
-            Next
+            ChangeMembers(Grp.GroupId, AddMemberIDs, DelMemberIDs)
             Me.Groups.Add(Grp.GroupName.ToLower, Grp)
             Return True
         Catch ex As Exception
@@ -147,6 +139,21 @@ Public Class AllContacts_SQL
             Return False
         End Try
     End Function
+    ''' <summary>
+    ''' The group's cached member list after its batch has run: AddMemberIDs appended, DelMemberIDs removed.
+    ''' </summary>
+    Private Sub ChangeMembers(GroupId As String, AddMemberIDs As List(Of String), DelMemberIDs As List(Of String))
+        For i = 0 To AddMemberIDs.Count - 1
+            If Not Me.GrpCons.ContainsKey(GroupId) Then Me.GrpCons.Add(GroupId, New List(Of String))
+            Me.GrpCons.Item(GroupId).Add(AddMemberIDs(i))
+        Next
+        For i = 0 To DelMemberIDs.Count - 1
+            If Me.GrpCons.ContainsKey(GroupId) Then
+                Me.GrpCons.Item(GroupId).Remove(DelMemberIDs(i))
+            End If
+        Next
+    End Sub
+
     ''' <summary>
     ''' SrcGroup and DestGroup are expected to share GroupId: the update uses DestGroup's id, the
     ''' membership rows use SrcGroup's.
@@ -199,15 +206,7 @@ Public Class AllContacts_SQL
                     .Memo = DestGroup.Memo
                 End With
             End If
-            For i = 0 To AddMemberIDs.Count - 1
-                If Not Me.GrpCons.ContainsKey(SrcGroup.GroupId) Then Me.GrpCons.Add(SrcGroup.GroupId, New List(Of String))
-                Me.GrpCons.Item(SrcGroup.GroupId).Add(AddMemberIDs(i))
-            Next
-            For i = 0 To DelMemberIDs.Count - 1
-                If Me.GrpCons.ContainsKey(SrcGroup.GroupId) Then
-                    Me.GrpCons.Item(SrcGroup.GroupId).Remove(DelMemberIDs(i))
-                End If
-            Next
+            ChangeMembers(SrcGroup.GroupId, AddMemberIDs, DelMemberIDs)
 
             Return True
         Catch ex As Exception
