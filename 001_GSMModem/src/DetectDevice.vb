@@ -61,7 +61,7 @@ Public Class DetectDevice
     End Sub
     Public Shared Function DetectComport(ByVal ComportName As String) As DetectDevice
         Dim Dev As New DetectDevice
-        Dim Lordenex As GSMModem = Nothing
+        Dim Modem As GSMModem = Nothing
         Dim ResultString As String = ""
         Dim ResultCodeString As String = ""
         Try
@@ -69,27 +69,27 @@ Public Class DetectDevice
             With Dev
                 .COMPort = ComportName
                 .BaudRate = 115200
-                ' Open Lordenex
-                If Lordenex IsNot Nothing Then
-                    Lordenex.ClosePort()
-                    Lordenex = Nothing
+                ' Open Modem
+                If Modem IsNot Nothing Then
+                    Modem.ClosePort()
+                    Modem = Nothing
                 End If
-                Lordenex = New GSMModem(.COMPort, 115200)
-                If Lordenex.OpenPort = False Then
+                Modem = New GSMModem(.COMPort, 115200)
+                If Modem.OpenPort = False Then
                     .Status = "Can not open COM port"
                     ' Each throw only skips the remaining queries; the exception is swallowed and
                     ' Status carries the reason.
                     Throw New Exception("err")
                 End If
                 ' Detect Modem
-                If Not Lordenex.InitModem(ResultString, _
+                If Not Modem.InitModem(ResultString, _
                     ResultCodeString) Then
 
 
                     ' Change Baud
-                    Lordenex.ChangeBaud(9600)
+                    Modem.ChangeBaud(9600)
                     .BaudRate = 9600
-                    If Not Lordenex.InitModem(ResultString, ResultCodeString) Then
+                    If Not Modem.InitModem(ResultString, ResultCodeString) Then
                         .Status = ResultCodeString
                         ' On failure at both speeds the stored rate goes back to the default, not
                         ' 9600.
@@ -98,28 +98,28 @@ Public Class DetectDevice
                     End If
                 End If
                 ' Get Modem Brand
-                If Lordenex.GetBrand(ResultString, ResultCodeString) Then
+                If Modem.GetBrand(ResultString, ResultCodeString) Then
                     .Brand = ResultString
                 Else
                     .Status = ResultCodeString
                     Throw New Exception("err")
                 End If
                 ' Get Modem Model
-                If Lordenex.GetModel(ResultString, ResultCodeString) Then
+                If Modem.GetModel(ResultString, ResultCodeString) Then
                     .Model = ResultString
                 Else
                     .Status = ResultCodeString
                     Throw New Exception("err")
                 End If
                 ' Get Modem IMEI
-                If Lordenex.GetIMEI(ResultString, ResultCodeString) Then
+                If Modem.GetIMEI(ResultString, ResultCodeString) Then
                     .IMEI = ResultString
                 Else
                     .Status = ResultCodeString
                     Throw New Exception("err")
                 End If
                 ' Get Modem Battery
-                If Lordenex.GetBattery(ResultString, ResultCodeString) Then
+                If Modem.GetBattery(ResultString, ResultCodeString) Then
                     Dim ParamList() As String = ResultString.Split(","c)
                     If ParamList.Length = 2 Then
                         ' A reply such as "+CBC: 0,85" yields 85; any reply without exactly two
@@ -131,7 +131,7 @@ Public Class DetectDevice
                     Throw New Exception("err")
                 End If
                 ' Get Modem Signal
-                If Lordenex.GetSignal(ResultString, ResultCodeString) Then
+                If Modem.GetSignal(ResultString, ResultCodeString) Then
                     Dim ParamList() As String = ResultString.Split(","c)
                     If ParamList.Length = 2 Then
                         ' A reply such as "+CSQ: 21,0" yields 21, and 99 (signal unknown) is
@@ -144,7 +144,7 @@ Public Class DetectDevice
                     Throw New Exception("err")
                 End If
                 ' Get AT+CNMI status
-                If Lordenex.GetSMSEnabled(ResultString, ResultCodeString) Then
+                If Modem.GetSMSEnabled(ResultString, ResultCodeString) Then
                     ' SMS reading and MMS are optional, so a failed query clears the flag instead
                     ' of aborting detection.
                     .SMSReadEnable = True
@@ -152,13 +152,13 @@ Public Class DetectDevice
                     .SMSReadEnable = False
                 End If
                 ' Get AT+CMMSINIT status
-                If Lordenex.GetMMSEnabled(ResultString, ResultCodeString) Then
+                If Modem.GetMMSEnabled(ResultString, ResultCodeString) Then
                     .MMSEnable = True
                 Else
                     .MMSEnable = False
                 End If
                 ' Get AT+CSCA --> SMSC
-                If Lordenex.GetSMSC(ResultString, ResultCodeString) Then
+                If Modem.GetSMSC(ResultString, ResultCodeString) Then
                     ' The offset 8 skips the prefix and opening quote, so '+CSCA: "+123456",145'
                     ' becomes '+123456",145'; the first comma field then drops its closing quote,
                     ' giving +123456.
@@ -182,8 +182,8 @@ Public Class DetectDevice
         End If
         ' Reached after success or failure, so the port is always closed before FinishedDetect is
         ' raised.
-        Lordenex.ClosePort()
-        Lordenex = Nothing
+        Modem.ClosePort()
+        Modem = Nothing
         GC.Collect()
         RaiseEvent FinishedDetect(Dev)
         Return Dev
