@@ -16,10 +16,10 @@ Public Class GSMModem
     Private _StopRun As Boolean = False
     Public Property LastReadWriteTime As DateTime
 
-    Public Sub New(ByVal SerialPort As String, ByVal BaudRate As Integer)
+    Public Sub New(ByVal PortName As String, ByVal BaudRate As Integer)
         _com = New SerialPort()
         With _com
-            .PortName = SerialPort
+            .PortName = PortName
             .BaudRate = BaudRate
             .Parity = Ports.Parity.None
             .DataBits = 8
@@ -35,7 +35,7 @@ Public Class GSMModem
         ' arrive in between stay in the driver buffer.
         _com.ReceivedBytesThreshold = 1
         _com.Open()
-        AddHandler _com.DataReceived, New SerialDataReceivedEventHandler(AddressOf onDataReceived)
+        AddHandler _com.DataReceived, AddressOf onDataReceived
         thd_Build = New Thread(AddressOf BuildRecData)
         thd_Build.IsBackground = True
         thd_Build.Start()
@@ -53,7 +53,7 @@ Public Class GSMModem
 
         End Try
     End Sub
-    Private Sub onDataReceived(ByVal sender As [Object], ByVal e As SerialDataReceivedEventArgs)
+    Private Sub onDataReceived(ByVal sender As Object, ByVal e As SerialDataReceivedEventArgs)
         Dim Recdata As String = ""
         Recdata = _com.ReadExisting()
         LastReadWriteTime = Now
@@ -206,10 +206,10 @@ Public Class GSMModem
                 End If
                 ' The loop sleeps 50 ms only once per pass, so each pass handles at most one line.
                 Thread.Sleep(50)
-            Catch tt As Exception
+            Catch ex As Exception
                 ' A parse error is only logged. The loop keeps running until StopRun sets
                 ' _StopRun.
-                Debug.WriteLine("build thread error:" & tt.Message)
+                Debug.WriteLine("build thread error:" & ex.Message)
             End Try
         End While
     End Sub
@@ -221,7 +221,6 @@ Public Class GSMModem
     Private Function SendATCmd(ByVal cmd As String, Optional ByVal TrueRep As String = vbCrLf & "OK", Optional ByVal FalseRep As String = "ERROR", Optional ByVal timeout As Integer = 2, Optional ByRef errinfo As String = "", Optional ByVal Retrytimes As Integer = 0) As Boolean
         LastReadWriteTime = Now
         SyncLock LockObject
-            Dim errorstr As String = ""
             For index As Integer = 0 To Retrytimes
                 Try
 
@@ -253,10 +252,10 @@ Public Class GSMModem
                         Thread.Sleep(50)
                     End While
                     Throw New Exception("GSM MODEM RESPONSE TIMEOUT")
-                Catch aaa As UnauthorizedAccessException
+                Catch ex As UnauthorizedAccessException
                     ' A port error does not set errinfo; it is reported only through
                     ' COMPortInvalid, and the next attempt follows.
-                    RaiseEvent COMPortInvalid(_com.PortName, aaa.Message)
+                    RaiseEvent COMPortInvalid(_com.PortName, ex.Message)
                 Catch ee As Exception
                     errinfo = ee.Message
                 End Try
@@ -282,7 +281,6 @@ Public Class GSMModem
     Private Function SendATCmd(ByVal cmdList As List(Of CmdCollection), Optional ByRef errinfo As String = "") As Boolean
         LastReadWriteTime = Now
         SyncLock LockObject
-            Dim errorstr As String = ""
             Try
                 For index As Integer = 0 To cmdList.Count - 1
                     Dim currCmd As CmdCollection = cmdList(index)
@@ -324,8 +322,8 @@ SEND_SUCCEFUL:
                     End If
                 Next
                 Return True
-            Catch aaa As UnauthorizedAccessException
-                RaiseEvent COMPortInvalid(_com.PortName, aaa.Message)
+            Catch ex As UnauthorizedAccessException
+                RaiseEvent COMPortInvalid(_com.PortName, ex.Message)
                 Return False
             Catch ee As Exception
                 errinfo = ee.Message
