@@ -23,8 +23,8 @@ Public Class GSMDevice
     Public Property COMPort As String
     Public Property BaudRate As Integer
     Public Sub New(ByVal pCOMPort As String, ByVal pBaudRate As Integer)
-        _COMPort = pCOMPort
-        _BaudRate = pBaudRate
+        COMPort = pCOMPort
+        BaudRate = pBaudRate
     End Sub
 
     Public Sub PushOneSMS(ByVal SMS As OutGoingSMS)
@@ -167,13 +167,11 @@ Public Class GSMDevice
         Dim info As GSMEnDecoder.SMS.SMSPARTS = GSMEnDecoder.SMS.PDUDecoding(pduCode)
         Dim msg As String = ""
         If info.UDHI Then
-            Dim TotalNo As Integer
             For n As Integer = 0 To info.UDH.Length - 1
                 ' IEI 0 is the concatenation header: IED(1) is the total part count and IED(2)
                 ' this part's number. The reference byte IED(0) is not used, so parts are grouped
                 ' by sender only.
                 If info.UDH(n).IEI = 0 AndAlso info.UDH(n).IED IsNot Nothing AndAlso info.UDH(n).IED.Length >= 3 Then
-                    TotalNo = info.UDH(n).IED(1)
                     If LongSms.ContainsKey(info.OA) Then
 
                         ' A repeated part number emits what is collected so far as one message,

@@ -69,7 +69,6 @@ Public Class OutGoingSMS
 
     Sub New()
 
-        ' Sets the backing field of ID to a new GUID string.
-        _ID = Guid.NewGuid().ToString
+        ID = Guid.NewGuid().ToString
     End Sub
 End Class
