@@ -42,11 +42,10 @@ Public Class FrmDeviceList
         Dim COMPortNameList() As String = System.IO.Ports.SerialPort.GetPortNames()
         ' The default string sort is not numeric, so "COM10" comes before "COM2".
         System.Array.Sort(COMPortNameList)
-        Dim rowIndex As Integer
         Dim row As DataGridViewRow
         For I As Integer = 0 To COMPortNameList.Length - 1
             ' Rows(I) is the row just added only if the grid is empty before the loop.
-            rowIndex = DataGridView1.Rows.Add
+            DataGridView1.Rows.Add()
             row = DataGridView1.Rows(I)
             With row
 
@@ -73,10 +72,9 @@ Public Class FrmDeviceList
     End Sub
 
     Private Sub FillGridByDevList(ByVal devlist As List(Of DetectDevice))
-        Dim rowIndex As Integer
         Dim row As DataGridViewRow
         For I As Integer = 0 To devlist.Count - 1
-            rowIndex = DataGridView1.Rows.Add
+            DataGridView1.Rows.Add()
             row = DataGridView1.Rows(I)
             With row
                 .Cells("check").Value = False
@@ -137,9 +135,7 @@ Public Class FrmDeviceList
     Private Sub DataGridView1_RowPostPaint(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowPostPaintEventArgs) Handles DataGridView1.RowPostPaint
         Dim brush As New SolidBrush(DataGridView1.RowHeadersDefaultCellStyle.ForeColor)
         Dim headerText As String
-        Dim index As Integer = 0
-        index = (e.RowIndex + 1)
-        headerText = index.ToString()
+        headerText = (e.RowIndex + 1).ToString()
         ' The 1-based row number is drawn in the row header, so row 0 shows "1"; the offsets are
         ' in pixels from the row's top-left corner.
         ' Mono's inherited row style carries no font; the grid's own font stands in.

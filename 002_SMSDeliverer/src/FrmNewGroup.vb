@@ -279,9 +279,7 @@ Public Class FrmNewGroup
     Private Sub DGridAllMembers_RowPostPaint(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowPostPaintEventArgs) Handles DGridAllMembers.RowPostPaint, DGridGrpMembers.RowPostPaint
         Dim row_number As String
         Dim myBrush As New SolidBrush(DirectCast(sender, DataGridView).RowHeadersDefaultCellStyle.ForeColor)
-        Dim i As Integer = 0
-        i = e.RowIndex + 1
-        row_number = i.ToString
+        row_number = (e.RowIndex + 1).ToString
         ' Mono's inherited row style carries no font; the grid's own font stands in.
         e.Graphics.DrawString(row_number, If(e.InheritedRowStyle.Font, CType(sender, DataGridView).Font), myBrush, e.RowBounds.Location.X + 13, e.RowBounds.Location.Y + 5)
         myBrush.Dispose()

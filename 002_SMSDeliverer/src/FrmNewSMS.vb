@@ -361,7 +361,6 @@ Public Class FrmNewSMS
     '计算短信条数
     Private Sub CalSMSCount()
         Dim clen As Integer
-        Dim slen As Integer
         Dim encCnt As Integer
         Dim bt As String
         If TxtSubject.Text <> "" Then
@@ -472,8 +471,7 @@ Public Class FrmNewSMS
     Private Sub SendSMSToDraft()
         Dim ID As String
         If CurID = "" Then
-            Dim gid As Guid = Guid.NewGuid
-            ID = gid.ToString
+            ID = Guid.NewGuid.ToString
         Else
             ID = CurID
         End If

@@ -50,11 +50,9 @@ Public Class FrmSpecConForEmail
     End Sub
     Private Sub SaveGrpForEmailtoDb(ByVal pList As List(Of String))
         Dim SqlL As New List(Of String)
-        Dim tmpsql As String
         Dim ParameterL As New List(Of Object())
         For i As Integer = 0 To pList.Count - 1
-            tmpsql = "update groups set sendemail=true where groupid='" & LocalDB.AllContacts.Groups(pList(i).ToLower).GroupId & "'"
-            SqlL.Add(tmpsql)
+            SqlL.Add("update groups set sendemail=true where groupid='" & LocalDB.AllContacts.Groups(pList(i).ToLower).GroupId & "'")
             ' One Nothing is added per statement so ParameterL stays the same length as SqlL.
             ParameterL.Add(Nothing)
         Next
@@ -84,11 +82,9 @@ Public Class FrmSpecConForEmail
     End Sub
     Private Sub DelGrpForEmailToDb(ByVal pList As List(Of Integer))
         Dim SqlL As New List(Of String)
-        Dim tmpsql As String
         Dim ParameterL As New List(Of Object())
         For i As Integer = 0 To pList.Count - 1
-            tmpsql = "update groups set sendemail=false where groupid='" & LocalDB.AllContacts.Groups(LstGroup.Items(pList(i)).ToLower).GroupId & "'"
-            SqlL.Add(tmpsql)
+            SqlL.Add("update groups set sendemail=false where groupid='" & LocalDB.AllContacts.Groups(LstGroup.Items(pList(i)).ToLower).GroupId & "'")
             ParameterL.Add(Nothing)
         Next
         LocalDB.LocalDbHelper.ExecuteNonQuery(SqlL, ParameterL)
@@ -129,11 +125,9 @@ Public Class FrmSpecConForEmail
     End Sub
     Private Sub SaveContForEmailtoDb(ByVal pList As List(Of String))
         Dim SqlL As New List(Of String)
-        Dim tmpsql As String
         Dim ParameterL As New List(Of Object())
         For i As Integer = 0 To pList.Count - 1
-            tmpsql = "update contacts set sendemail=true where conid='" & LocalDB.AllContacts.Contacts(pList(i).ToLower).ContractID & "'"
-            SqlL.Add(tmpsql)
+            SqlL.Add("update contacts set sendemail=true where conid='" & LocalDB.AllContacts.Contacts(pList(i).ToLower).ContractID & "'")
             ParameterL.Add(Nothing)
         Next
         LocalDB.LocalDbHelper.ExecuteNonQuery(SqlL, ParameterL)
@@ -159,11 +153,9 @@ Public Class FrmSpecConForEmail
     End Sub
     Private Sub DelContForEmailToDb(ByVal pList As List(Of Integer))
         Dim SqlL As New List(Of String)
-        Dim tmpsql As String
         Dim ParameterL As New List(Of Object())
         For i As Integer = 0 To pList.Count - 1
-            tmpsql = "update contacts set sendemail=false where conid='" & LocalDB.AllContacts.Contacts(Lstcont.Items(pList(i)).ToLower).ContractID & "'"
-            SqlL.Add(tmpsql)
+            SqlL.Add("update contacts set sendemail=false where conid='" & LocalDB.AllContacts.Contacts(Lstcont.Items(pList(i)).ToLower).ContractID & "'")
             ParameterL.Add(Nothing)
         Next
         LocalDB.LocalDbHelper.ExecuteNonQuery(SqlL, ParameterL)

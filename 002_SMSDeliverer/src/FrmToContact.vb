@@ -93,11 +93,9 @@ Public Class FrmToContact
     End Sub
     Private Sub DGrid_RowPostPaint(ByVal sender As Object, ByVal e As DataGridViewRowPostPaintEventArgs) Handles DGrid.RowPostPaint
 
-        Dim sb As New SolidBrush(CType(CType(sender, DataGridView).RowHeadersDefaultCellStyle.ForeColor, System.Drawing.Color))
-        Dim records As System.Int32 = 0
+        Dim sb As New SolidBrush(CType(sender, DataGridView).RowHeadersDefaultCellStyle.ForeColor)
         ' The row header shows a 1-based row number.
-        records = e.RowIndex + 1
-        Dim str As String = records.ToString()
+        Dim str As String = (e.RowIndex + 1).ToString()
 
         ' Mono's inherited row style carries no font; the grid's own font stands in.
         e.Graphics.DrawString(str, If(e.InheritedRowStyle.Font, CType(sender, DataGridView).Font), sb, e.RowBounds.Location.X + 13, e.RowBounds.Location.Y + 5)

@@ -30,22 +30,19 @@ Partial Class MyApplication
         For Each arg As String In My.Application.CommandLineArgs
             pars &= arg & vbCr
         Next
-        Dim st1 As String = "WindowsForms10.Window.8.app.0.378734a"
-        Dim st2 As String = "SMS Deliverer"
         ' A nonzero handle means a window with this class and title already exists, so another
         ' copy is running.
-        Dim intptr As Integer = FindWindow(st1, st2)
+        Dim intptr As Integer = FindWindow("WindowsForms10.Window.8.app.0.378734a", "SMS Deliverer")
         If intptr > 0 Then
 
             ' Byte length in the system's default code page, which can differ from the character
             ' count for non-ASCII text.
             Dim pData As Byte() = System.Text.Encoding.Default.GetBytes(pars)
 
-            Dim cbData As Integer = pData.Length
             Dim copydata As New ModAPI.COPYDATASTRUCT()
             copydata.dwData = 100
             copydata.lpData = pars
-            copydata.cbData = cbData + 1
+            copydata.cbData = pData.Length + 1
             ModAPI.SendMessage(intptr, 74, 0, copydata)
 
             ' End quits this process at once, so a second launch never saves settings, installs
@@ -95,7 +92,7 @@ Partial Class MyApplication
         System.IO.File.Copy(OldDB & "\db.mdb", My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData & _
                             "\db.mdb", True)
 
-        Dim NewUserConfig() As String = New String() {}
+        Dim NewUserConfig() As String
         ' Spaces in the company name become underscores, and all subfolders are searched for one
         ' named exactly the version.
         NewUserConfig = Directory.GetDirectories(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData) & "\" & _
@@ -103,7 +100,7 @@ Partial Class MyApplication
 
         If NewUserConfig.Length = 0 Then Return False
 
-        Dim OldUserConfig() As String = New String() {}
+        Dim OldUserConfig() As String
         OldUserConfig = Directory.GetDirectories(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData) & "\" & _
                                              My.Application.Info.CompanyName.Replace(" ", "_"), Ver, IO.SearchOption.AllDirectories)
 
