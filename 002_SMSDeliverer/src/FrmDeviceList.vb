@@ -327,7 +327,7 @@ Public Class FrmDeviceList
             End If
         Next
         Dim newcom() As String = System.IO.Ports.SerialPort.GetPortNames
-        Dim DevListAdd As New List(Of String)
+        Dim DevListRemove As New List(Of String)
 
         ' DevList entries whose port is no longer present are collected first and removed
         ' afterwards, because removing while enumerating Values would throw.
@@ -338,12 +338,12 @@ Public Class FrmDeviceList
                 End If
             Next
             If I = newcom.Length Then
-                DevListAdd.Add(dev.COMPort)
+                DevListRemove.Add(dev.COMPort)
             End If
         Next
-        For I = 0 To DevListAdd.Count - 1
-            DetectDevice.DevList(DevListAdd(I)) = Nothing
-            DetectDevice.DevList.Remove(DevListAdd(I))
+        For I = 0 To DevListRemove.Count - 1
+            DetectDevice.DevList(DevListRemove(I)) = Nothing
+            DetectDevice.DevList.Remove(DevListRemove(I))
         Next
         FrmMain.FillPhoneList()
         ' The choice comes back at the next start through FrmMain.BackSelectedDev.

@@ -134,19 +134,19 @@ Public Class FrmNewGroup
                 .GroupName = Me.TxtName.Text
                 .Memo = Me.TxtMemo.Text
             End With
-            Dim strNewID As String = ""
+            Dim errInfo As String = ""
             Dim AddMem As New List(Of String)
             Dim DelMem As New List(Of String)
             CalMembers(SrcGrp.GroupId, AddMem, DelMem)
-            ' On failure the store returns its message in strNewID, which is then shown to the
+            ' On failure the store returns its message in errInfo, which is then shown to the
             ' user.
-            If LocalDB.AllContacts.AddGroup(SrcGrp, AddMem, DelMem, strNewID) Then
+            If LocalDB.AllContacts.AddGroup(SrcGrp, AddMem, DelMem, errInfo) Then
                 ' Owner must be a FrmAddress. Any exception raised here is caught below and only
                 ' shown as a message.
                 CType(Owner, FrmAddress).addGroup(SrcGrp)
                 MessageBox.Show("Add group success!", "Add Group", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Else
-                Throw New Exception(strNewID)
+                Throw New Exception(errInfo)
             End If
         Catch ex As Exception
             MessageBox.Show(ex.Message)
@@ -165,23 +165,23 @@ Public Class FrmNewGroup
                 Throw New Exception("Already exists same name group!")
             End If
 
-            Dim SrcGrp As New Group()
-            With SrcGrp
+            Dim DestGrp As New Group()
+            With DestGrp
                 .GroupId = Me.CurGroup.GroupId
                 .GroupName = Me.TxtName.Text
                 .Memo = Me.TxtMemo.Text
             End With
-            Dim strNewID As String = ""
+            Dim errInfo As String = ""
             Dim AddMem As New List(Of String)
             Dim DelMem As New List(Of String)
-            CalMembers(SrcGrp.GroupId, AddMem, DelMem)
-            If LocalDB.AllContacts.EditGroup(Me.CurGroup, SrcGrp, AddMem, DelMem, strNewID) Then
-                DirectCast(Owner, FrmAddress).EditGroup(SrcGrp)
+            CalMembers(DestGrp.GroupId, AddMem, DelMem)
+            If LocalDB.AllContacts.EditGroup(Me.CurGroup, DestGrp, AddMem, DelMem, errInfo) Then
+                DirectCast(Owner, FrmAddress).EditGroup(DestGrp)
                 MessageBox.Show("Group save success!", "Save", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 ' Only edit mode closes the dialog with OK.
                 DialogResult = DialogResult.OK
             Else
-                Throw New Exception(strNewID)
+                Throw New Exception(errInfo)
             End If
         Catch ex As Exception
             MessageBox.Show(ex.Message)

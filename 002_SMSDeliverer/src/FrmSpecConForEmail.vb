@@ -29,15 +29,15 @@ Public Class FrmSpecConForEmail
             ' An empty result means nothing was picked, and nothing is saved.
             If TxtTem.Text <> "" Then
                 ' RemoveEmptyEntries drops blanks, so "a;;b;" gives just "a" and "b".
-                Dim SplitedNumbers() As String = TxtTem.Text.Split(New Char() {";"c}, StringSplitOptions.RemoveEmptyEntries)
+                Dim SplitedNames() As String = TxtTem.Text.Split(New Char() {";"c}, StringSplitOptions.RemoveEmptyEntries)
 
                 Dim TmpList As New List(Of String)
-                For i As Integer = 0 To SplitedNumbers.Length - 1
+                For i As Integer = 0 To SplitedNames.Length - 1
                     ' The cache is keyed by lowercase name. Names already flagged are skipped so
                     ' the list never shows the same name twice.
-                    If LocalDB.AllContacts.Groups(SplitedNumbers(i).ToLower).SendEmail = False Then
+                    If LocalDB.AllContacts.Groups(SplitedNames(i).ToLower).SendEmail = False Then
                         ' The name keeps its own case for display. Only the lookup uses lowercase.
-                        TmpList.Add(SplitedNumbers(i))
+                        TmpList.Add(SplitedNames(i))
                     End If
                 Next
                 SaveGrpForEmailtoDb(TmpList)
@@ -108,11 +108,11 @@ Public Class FrmSpecConForEmail
             End Using
 
             If TxtTem.Text <> "" Then
-                Dim SplitedNumbers() As String = TxtTem.Text.Split(New Char() {";"c}, StringSplitOptions.RemoveEmptyEntries)
+                Dim SplitedNames() As String = TxtTem.Text.Split(New Char() {";"c}, StringSplitOptions.RemoveEmptyEntries)
                 Dim TmpList As New List(Of String)
-                For i As Integer = 0 To SplitedNumbers.Length - 1
-                    If LocalDB.AllContacts.Contacts(SplitedNumbers(i).ToLower).SendEmail = False Then
-                        TmpList.Add(SplitedNumbers(i))
+                For i As Integer = 0 To SplitedNames.Length - 1
+                    If LocalDB.AllContacts.Contacts(SplitedNames(i).ToLower).SendEmail = False Then
+                        TmpList.Add(SplitedNames(i))
                     End If
                 Next
                 SaveContForEmailtoDb(TmpList)

@@ -32,8 +32,8 @@ Partial Class MyApplication
         Next
         ' A nonzero handle means a window with this class and title already exists, so another
         ' copy is running.
-        Dim intptr As Integer = FindWindow("WindowsForms10.Window.8.app.0.378734a", "SMS Deliverer")
-        If intptr > 0 Then
+        Dim hWnd As Integer = FindWindow("WindowsForms10.Window.8.app.0.378734a", "SMS Deliverer")
+        If hWnd > 0 Then
 
             ' Byte length in the system's default code page, which can differ from the character
             ' count for non-ASCII text.
@@ -43,11 +43,11 @@ Partial Class MyApplication
             copydata.dwData = 100
             copydata.lpData = pars
             copydata.cbData = pData.Length + 1
-            ModAPI.SendMessage(intptr, 74, 0, copydata)
+            ModAPI.SendMessage(hWnd, 74, 0, copydata)
 
             ' End quits this process at once, so a second launch never saves settings, installs
             ' the database or shows a form.
-            ModAPI.ShowWindow(intptr, 3)
+            ModAPI.ShowWindow(hWnd, 3)
             End
         End If
         My.Application.DoEvents()
