@@ -403,8 +403,8 @@ Public Class FrmNewSMS
 
     Private Sub ToolDelete_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolDelete.Click
         ' Sends Delete key down and up to whichever control has focus.
-        keybd_event(46, 0, 0, 0)
-        keybd_event(46, 0, KEYEVENTF_KEYUP, 0)
+        keybd_event(Keys.Delete, 0, 0, 0)
+        keybd_event(Keys.Delete, 0, KEYEVENTF_KEYUP, 0)
     End Sub
 
     ''' <summary>
