@@ -42,11 +42,10 @@ Public Class FrmDeviceList
         Dim COMPortNameList() As String = System.IO.Ports.SerialPort.GetPortNames()
         ' The default string sort is not numeric, so "COM10" comes before "COM2".
         System.Array.Sort(COMPortNameList)
-        Dim rowIndex As Integer
         Dim row As DataGridViewRow
         For I As Integer = 0 To COMPortNameList.Length - 1
             ' Rows(I) is the row just added only if the grid is empty before the loop.
-            rowIndex = DataGridView1.Rows.Add
+            DataGridView1.Rows.Add()
             row = DataGridView1.Rows(I)
             With row
 
@@ -73,10 +72,9 @@ Public Class FrmDeviceList
     End Sub
 
     Private Sub FillGridByDevList(ByVal devlist As List(Of DetectDevice))
-        Dim rowIndex As Integer
         Dim row As DataGridViewRow
         For I As Integer = 0 To devlist.Count - 1
-            rowIndex = DataGridView1.Rows.Add
+            DataGridView1.Rows.Add()
             row = DataGridView1.Rows(I)
             With row
                 .Cells("check").Value = False
@@ -137,9 +135,7 @@ Public Class FrmDeviceList
     Private Sub DataGridView1_RowPostPaint(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowPostPaintEventArgs) Handles DataGridView1.RowPostPaint
         Dim brush As New SolidBrush(DataGridView1.RowHeadersDefaultCellStyle.ForeColor)
         Dim headerText As String
-        Dim index As Integer = 0
-        index = (e.RowIndex + 1)
-        headerText = index.ToString()
+        headerText = (e.RowIndex + 1).ToString()
         ' The 1-based row number is drawn in the row header, so row 0 shows "1"; the offsets are
         ' in pixels from the row's top-left corner.
         ' Mono's inherited row style carries no font; the grid's own font stands in.
@@ -331,7 +327,7 @@ Public Class FrmDeviceList
             End If
         Next
         Dim newcom() As String = System.IO.Ports.SerialPort.GetPortNames
-        Dim DevListAdd As New List(Of String)
+        Dim DevListRemove As New List(Of String)
 
         ' DevList entries whose port is no longer present are collected first and removed
         ' afterwards, because removing while enumerating Values would throw.
@@ -342,12 +338,12 @@ Public Class FrmDeviceList
                 End If
             Next
             If I = newcom.Length Then
-                DevListAdd.Add(dev.COMPort)
+                DevListRemove.Add(dev.COMPort)
             End If
         Next
-        For I = 0 To DevListAdd.Count - 1
-            DetectDevice.DevList(DevListAdd(I)) = Nothing
-            DetectDevice.DevList.Remove(DevListAdd(I))
+        For I = 0 To DevListRemove.Count - 1
+            DetectDevice.DevList(DevListRemove(I)) = Nothing
+            DetectDevice.DevList.Remove(DevListRemove(I))
         Next
         FrmMain.FillPhoneList()
         ' The choice comes back at the next start through FrmMain.BackSelectedDev.

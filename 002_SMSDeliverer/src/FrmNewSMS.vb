@@ -361,7 +361,6 @@ Public Class FrmNewSMS
     '计算短信条数
     Private Sub CalSMSCount()
         Dim clen As Integer
-        Dim slen As Integer
         Dim encCnt As Integer
         Dim bt As String
         If TxtSubject.Text <> "" Then
@@ -404,8 +403,8 @@ Public Class FrmNewSMS
 
     Private Sub ToolDelete_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolDelete.Click
         ' Sends Delete key down and up to whichever control has focus.
-        keybd_event(46, 0, 0, 0)
-        keybd_event(46, 0, KEYEVENTF_KEYUP, 0)
+        keybd_event(Keys.Delete, 0, 0, 0)
+        keybd_event(Keys.Delete, 0, KEYEVENTF_KEYUP, 0)
     End Sub
 
     ''' <summary>
@@ -472,8 +471,7 @@ Public Class FrmNewSMS
     Private Sub SendSMSToDraft()
         Dim ID As String
         If CurID = "" Then
-            Dim gid As Guid = Guid.NewGuid
-            ID = gid.ToString
+            ID = Guid.NewGuid.ToString
         Else
             ID = CurID
         End If

@@ -29,15 +29,15 @@ Public Class FrmSpecConForEmail
             ' An empty result means nothing was picked, and nothing is saved.
             If TxtTem.Text <> "" Then
                 ' RemoveEmptyEntries drops blanks, so "a;;b;" gives just "a" and "b".
-                Dim SplitedNumbers() As String = TxtTem.Text.Split(New Char() {";"c}, StringSplitOptions.RemoveEmptyEntries)
+                Dim SplitedNames() As String = TxtTem.Text.Split(New Char() {";"c}, StringSplitOptions.RemoveEmptyEntries)
 
                 Dim TmpList As New List(Of String)
-                For i As Integer = 0 To SplitedNumbers.Length - 1
+                For i As Integer = 0 To SplitedNames.Length - 1
                     ' The cache is keyed by lowercase name. Names already flagged are skipped so
                     ' the list never shows the same name twice.
-                    If LocalDB.AllContacts.Groups(SplitedNumbers(i).ToLower).SendEmail = False Then
+                    If LocalDB.AllContacts.Groups(SplitedNames(i).ToLower).SendEmail = False Then
                         ' The name keeps its own case for display. Only the lookup uses lowercase.
-                        TmpList.Add(SplitedNumbers(i))
+                        TmpList.Add(SplitedNames(i))
                     End If
                 Next
                 SaveGrpForEmailtoDb(TmpList)
@@ -50,11 +50,9 @@ Public Class FrmSpecConForEmail
     End Sub
     Private Sub SaveGrpForEmailtoDb(ByVal pList As List(Of String))
         Dim SqlL As New List(Of String)
-        Dim tmpsql As String
         Dim ParameterL As New List(Of Object())
         For i As Integer = 0 To pList.Count - 1
-            tmpsql = "update groups set sendemail=true where groupid='" & LocalDB.AllContacts.Groups(pList(i).ToLower).GroupId & "'"
-            SqlL.Add(tmpsql)
+            SqlL.Add("update groups set sendemail=true where groupid='" & LocalDB.AllContacts.Groups(pList(i).ToLower).GroupId & "'")
             ' One Nothing is added per statement so ParameterL stays the same length as SqlL.
             ParameterL.Add(Nothing)
         Next
@@ -84,11 +82,9 @@ Public Class FrmSpecConForEmail
     End Sub
     Private Sub DelGrpForEmailToDb(ByVal pList As List(Of Integer))
         Dim SqlL As New List(Of String)
-        Dim tmpsql As String
         Dim ParameterL As New List(Of Object())
         For i As Integer = 0 To pList.Count - 1
-            tmpsql = "update groups set sendemail=false where groupid='" & LocalDB.AllContacts.Groups(LstGroup.Items(pList(i)).ToLower).GroupId & "'"
-            SqlL.Add(tmpsql)
+            SqlL.Add("update groups set sendemail=false where groupid='" & LocalDB.AllContacts.Groups(LstGroup.Items(pList(i)).ToLower).GroupId & "'")
             ParameterL.Add(Nothing)
         Next
         LocalDB.LocalDbHelper.ExecuteNonQuery(SqlL, ParameterL)
@@ -112,11 +108,11 @@ Public Class FrmSpecConForEmail
             End Using
 
             If TxtTem.Text <> "" Then
-                Dim SplitedNumbers() As String = TxtTem.Text.Split(New Char() {";"c}, StringSplitOptions.RemoveEmptyEntries)
+                Dim SplitedNames() As String = TxtTem.Text.Split(New Char() {";"c}, StringSplitOptions.RemoveEmptyEntries)
                 Dim TmpList As New List(Of String)
-                For i As Integer = 0 To SplitedNumbers.Length - 1
-                    If LocalDB.AllContacts.Contacts(SplitedNumbers(i).ToLower).SendEmail = False Then
-                        TmpList.Add(SplitedNumbers(i))
+                For i As Integer = 0 To SplitedNames.Length - 1
+                    If LocalDB.AllContacts.Contacts(SplitedNames(i).ToLower).SendEmail = False Then
+                        TmpList.Add(SplitedNames(i))
                     End If
                 Next
                 SaveContForEmailtoDb(TmpList)
@@ -129,11 +125,9 @@ Public Class FrmSpecConForEmail
     End Sub
     Private Sub SaveContForEmailtoDb(ByVal pList As List(Of String))
         Dim SqlL As New List(Of String)
-        Dim tmpsql As String
         Dim ParameterL As New List(Of Object())
         For i As Integer = 0 To pList.Count - 1
-            tmpsql = "update contacts set sendemail=true where conid='" & LocalDB.AllContacts.Contacts(pList(i).ToLower).ContractID & "'"
-            SqlL.Add(tmpsql)
+            SqlL.Add("update contacts set sendemail=true where conid='" & LocalDB.AllContacts.Contacts(pList(i).ToLower).ContractID & "'")
             ParameterL.Add(Nothing)
         Next
         LocalDB.LocalDbHelper.ExecuteNonQuery(SqlL, ParameterL)
@@ -159,11 +153,9 @@ Public Class FrmSpecConForEmail
     End Sub
     Private Sub DelContForEmailToDb(ByVal pList As List(Of Integer))
         Dim SqlL As New List(Of String)
-        Dim tmpsql As String
         Dim ParameterL As New List(Of Object())
         For i As Integer = 0 To pList.Count - 1
-            tmpsql = "update contacts set sendemail=false where conid='" & LocalDB.AllContacts.Contacts(Lstcont.Items(pList(i)).ToLower).ContractID & "'"
-            SqlL.Add(tmpsql)
+            SqlL.Add("update contacts set sendemail=false where conid='" & LocalDB.AllContacts.Contacts(Lstcont.Items(pList(i)).ToLower).ContractID & "'")
             ParameterL.Add(Nothing)
         Next
         LocalDB.LocalDbHelper.ExecuteNonQuery(SqlL, ParameterL)
