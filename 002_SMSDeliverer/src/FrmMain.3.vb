@@ -31,10 +31,10 @@ Partial Public Class FrmMain
       ' separated by CR. Empty pieces are dropped, so consecutive separators never produce blank
       ' arguments.
       Case 74  'ModAPI.WM_COPYDATA
-        Dim tpd As New ModAPI.COPYDATASTRUCT
-        tpd = m.GetLParam(tpd.GetType)
+        Dim copyData As New ModAPI.COPYDATASTRUCT
+        copyData = m.GetLParam(copyData.GetType)
 
-        Dim CMDpars As String() = tpd.lpData.Split(New Char() {CChar(vbCr)}, StringSplitOptions.RemoveEmptyEntries)
+        Dim CMDpars As String() = copyData.lpData.Split(New Char() {CChar(vbCr)}, StringSplitOptions.RemoveEmptyEntries)
 
         ' BeginInvoke defers the command until WndProc has returned, so the sending program's
         ' SendMessage does not wait for it. The array is wrapped in an Object array so it arrives

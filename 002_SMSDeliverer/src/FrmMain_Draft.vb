@@ -38,10 +38,10 @@ Partial Public Class FrmMain
 
     Private Sub DGridDraft_RowEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DGridDraft.RowEnter
         Dim TmpRow As DataGridViewRow
-        Dim rows As DataGridView = CType(sender, DataGridView)
+        Dim dg As DataGridView = CType(sender, DataGridView)
         ' The preview only refreshes while the Draft tab is showing, so rows entered during
         ' loading or on other tabs leave it alone.
-        If rows.Name = DGridDraft.Name And TabControl1.SelectedTab.Name = TabDraft.Name Then
+        If dg.Name = DGridDraft.Name And TabControl1.SelectedTab.Name = TabDraft.Name Then
             TmpRow = DGridDraft.Rows(e.RowIndex)
             ChangeUIByDraftRow(TmpRow.Cells("drafttogroup").Value & ";" & TmpRow.Cells("drafttocontact").Value, TmpRow.Cells("draftsubject").Value, _
                                TmpRow.Cells("draftmessage").Value, TmpRow.Cells("draftoption").Value)
@@ -66,9 +66,9 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub DGridDraft_RowsAdded(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowsAddedEventArgs) Handles DGridDraft.RowsAdded
-        Dim sl As Integer
-        sl = DGridDraft.Rows.Count
-        If sl > 0 Then
+        Dim cnt As Integer
+        cnt = DGridDraft.Rows.Count
+        If cnt > 0 Then
             ' The third child of the root node is the Draft folder. Its label shows the count only
             ' when there is at least one row.
             Me.Treefolder.Nodes.Item(0).Nodes.Item(2).Text = "Draft (" & DGridDraft.Rows.Count.ToString & ")"
@@ -78,9 +78,9 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub DGridDraft_RowsRemoved(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowsRemovedEventArgs) Handles DGridDraft.RowsRemoved
-        Dim slet As Integer
-        slet = DGridDraft.Rows.Count
-        If slet > 0 Then
+        Dim cnt As Integer
+        cnt = DGridDraft.Rows.Count
+        If cnt > 0 Then
             ' This is the same label rule as RowsAdded, so the count stays correct after deletes.
             Me.Treefolder.Nodes.Item(0).Nodes.Item(2).Text = "Draft (" & DGridDraft.Rows.Count.ToString & ")"
         Else

@@ -541,20 +541,20 @@ Partial Public Class FrmMain
 
         Dim s As Integer = Str.IndexOf("<")
         While s >= 0
-            Dim seaStart As Integer = Str.IndexOf("<", s + 1)
-            Dim sea As Integer = Str.IndexOf(">", s + 1)
+            Dim nextStart As Integer = Str.IndexOf("<", s + 1)
+            Dim tagEnd As Integer = Str.IndexOf(">", s + 1)
 
             ' When another "<" comes before the next ">", the start moves forward to it, so
             ' "a<<name>" replaces only "<name>" and keeps the first "<".
-            While seaStart > 0 And seaStart < sea
-                s = seaStart
-                seaStart = Str.IndexOf("<", s + 1)
-                sea = Str.IndexOf(">", s + 1)
+            While nextStart > 0 And nextStart < tagEnd
+                s = nextStart
+                nextStart = Str.IndexOf("<", s + 1)
+                tagEnd = Str.IndexOf(">", s + 1)
             End While
 
             ' A "<" with no ">" after it ends all replacement; the text after it is kept
             ' unchanged.
-            If sea > 0 Then
+            If tagEnd > 0 Then
                 Dim str1 As String
                 If s = 0 Then
                     str1 = ""
@@ -563,14 +563,14 @@ Partial Public Class FrmMain
                 End If
 
                 Dim str2 As String
-                If sea = Str.Length - 1 Then
+                If tagEnd = Str.Length - 1 Then
                     str2 = ""
                 Else
-                    str2 = Str.Substring(sea + 1)
+                    str2 = Str.Substring(tagEnd + 1)
                 End If
 
                 Dim strRes As String = ""
-                Dim subStr As String = Str.Substring(s, sea - s + 1).ToLower
+                Dim subStr As String = Str.Substring(s, tagEnd - s + 1).ToLower
                 If subStr = "<name>" Then
                     strRes = cont.Name
                 ElseIf subStr = "<phone>" Then
@@ -586,7 +586,7 @@ Partial Public Class FrmMain
                 ElseIf subStr = "<memo5>" Then
                     strRes = cont.Memo5
                 Else
-                    strRes = Str.Substring(s, sea - s + 1)
+                    strRes = Str.Substring(s, tagEnd - s + 1)
                 End If
 
                 Str = str1 & strRes & str2

@@ -114,14 +114,14 @@ Partial Public Class FrmMain
 
     Public Sub AddToScheduleGrid(ID As String, ToGroup As String, ToCont As String, Subject As String, Msg As String, Opts As String, Summary As String, schOptions As String)
         Dim Newrow As New DataGridViewRow
-        Dim LstTime As DateTime
+        Dim CreateTime As DateTime
         Dim item As ScheduleRecord
         SyncLock LockScheduleGrid
             ' This time is saved as the creation time. The last-send column starts empty, and the
             ' record keeps its 1900 LastRunTime until the first send.
-            LstTime = Now
-            SaveSchedule_Db(ID, ToGroup, ToCont, Subject, Msg, LstTime, Opts, Summary, schOptions, "Active")
-            Newrow.CreateCells(DGridSchedule, ID, ToGroup, ToCont, Subject, Msg, Format(LstTime, "yyyy-MM-dd HH:mm:ss"), "", Opts, Summary, schOptions, "Active")
+            CreateTime = Now
+            SaveSchedule_Db(ID, ToGroup, ToCont, Subject, Msg, CreateTime, Opts, Summary, schOptions, "Active")
+            Newrow.CreateCells(DGridSchedule, ID, ToGroup, ToCont, Subject, Msg, Format(CreateTime, "yyyy-MM-dd HH:mm:ss"), "", Opts, Summary, schOptions, "Active")
             DGridSchedule.Rows.Add(Newrow)
             item = New ScheduleRecord
             With item
