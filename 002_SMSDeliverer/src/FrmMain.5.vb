@@ -189,8 +189,6 @@ Partial Public Class FrmMain
         If Treefolder.Nodes(0).Nodes("inbox").Tag > 0 Then
             Treefolder.Nodes(0).Nodes("inbox").Text = "Inbox (" & Treefolder.Nodes(0).Nodes("inbox").Tag.ToString & " new)"
         End If
-        Dim row As DataGridViewRow
-        row = DGridInbox.Rows(e.RowIndex)
     End Sub
 
     ''' <summary>

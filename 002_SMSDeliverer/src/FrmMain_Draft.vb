@@ -51,9 +51,7 @@ Partial Public Class FrmMain
 
     '刷新草稿箱
     Private Sub ChangeUIByDraftRow(ByVal Name As String, ByVal subject As String, ByVal Msg As String, ByVal options As String)
-        Dim optionss() As String
         Dim Symbol As String = ""
-        optionss = Nothing
 
         LblFrom.Text = Name
         Lblsubject.Text = subject
@@ -289,7 +287,6 @@ Partial Public Class FrmMain
         dt = ds.Tables(0)
         Dim rows As New List(Of DataGridViewRow)
         For i = 0 To dt.Rows.Count - 1
-            Dim Name = LocalDb.AllContacts.GetContNamebyPhoneNo(dt.Rows(i).Item(1).ToString)
             Dim row As New DataGridViewRow()
             ' Draft rows show the raw togroup and tocontact values, not contact names.
             row.CreateCells(DGridDraft, dt.Rows(i).Item(0).ToString, _

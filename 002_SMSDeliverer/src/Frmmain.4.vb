@@ -615,7 +615,6 @@ Partial Public Class FrmMain
     ''' fits fewer characters per part.
     ''' </summary>
     Private Function CalSMSCount(ByVal sms As String, ByVal ForceUCS2 As Boolean) As Integer
-        Dim msgLength As Integer = sms.Length
         Dim smsCount As Integer
         Dim enDecoder As New GSMEnDecoder.SMS
         If Not ForceUCS2 Then If Not GSMEnDecoder.SMS.isGSMString(sms) Then ForceUCS2 = True

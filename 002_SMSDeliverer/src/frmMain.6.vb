@@ -77,8 +77,6 @@ Partial Public Class FrmMain
 
     Private Sub SendOneItem(item As ScheduleRecord)
         Debug.WriteLine("send a schedule record")
-        Dim Groups As String() = item.ToGroup.Split(New Char() {";"c}, StringSplitOptions.RemoveEmptyEntries)
-        Dim Conts As String() = item.ToCont.Split(New Char() {";"c}, StringSplitOptions.RemoveEmptyEntries)
 
         ' The message is queued first and the run time recorded after, so the record is marked as
         ' run only once the outbox call has returned.
