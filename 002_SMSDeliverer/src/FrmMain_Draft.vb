@@ -138,7 +138,7 @@ Partial Public Class FrmMain
 
         Dim rows As New List(Of DataGridViewRow)
         For i = 0 To dt.Rows.Count - 1
-            Dim Name = LocalDb.AllContacts.GetContNamebyPhoneNo(dt.Rows(i).Item(3)).ToString
+            Dim Name = LocalDb.AllContacts.GetContNamebyPhoneNo(dt.Rows(i).Item(3))
             Dim row As New DataGridViewRow()
             ' The cell values must follow the grid's column order: icon, readstat, encodingname,
             ' display name, message, rectime, fromcomport, id.

@@ -321,13 +321,11 @@ Partial Public Class FrmMain
                 End If
             Next j
 
-            Dim str As String = Detail
-
             Dim k As Integer
             For k = 0 To ToContList.Count - 1
                 Dim msg As New OutGoingSMS
                 msg.SenderId = opts
-                msg.SMSData = ReplaceVar(str, ToContList(k))
+                msg.SMSData = ReplaceVar(Detail, ToContList(k))
                 msg.Subject = subject
                 ' A contact or group member is sent to the contact's number; anything else is a number.
                 Dim num As String = If(LocalDB.AllContacts.Contacts.ContainsKey(ToContList(k).ToLower), LocalDB.AllContacts.Contacts(ToContList(k).ToLower).PhoneNo, ToContList(k))
@@ -615,12 +613,10 @@ Partial Public Class FrmMain
     ''' fits fewer characters per part.
     ''' </summary>
     Private Function CalSMSCount(ByVal sms As String, ByVal ForceUCS2 As Boolean) As Integer
-        Dim smsCount As Integer
         Dim enDecoder As New GSMEnDecoder.SMS
         If Not ForceUCS2 Then If Not GSMEnDecoder.SMS.isGSMString(sms) Then ForceUCS2 = True
-        smsCount = enDecoder.PDUEncoding("1234", "1234", sms, Nothing, _
+        Return enDecoder.PDUEncoding("1234", "1234", sms, Nothing, _
         IIf(ForceUCS2, GSMEnDecoder.SMS.EnumDCS.UCS2, GSMEnDecoder.SMS.EnumDCS.Default7Bit)).Length
-        Return smsCount
     End Function
     Private Sub DGridOutbox_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DGridOutbox.CellDoubleClick
         If DGridOutbox.SelectedRows.Count > 0 Then

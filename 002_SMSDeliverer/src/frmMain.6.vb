@@ -29,7 +29,7 @@ Partial Public Class FrmMain
                 starttime = pobjs(1)
                 ' Send-once fires only if the record has never run and the current minute equals
                 ' the start minute exactly. A minute that passes unchecked is not caught up later.
-                If item.LastRunTime.Year = "1900" And Now.Year = starttime.Year And Now.Month = starttime.Month And Now.Day = starttime.Day And Now.Hour = starttime.Hour And Now.Minute = starttime.Minute Then
+                If item.LastRunTime.Year = 1900 And Now.Year = starttime.Year And Now.Month = starttime.Month And Now.Day = starttime.Day And Now.Hour = starttime.Hour And Now.Minute = starttime.Minute Then
                     SendOneItem(item)
                     Exit Sub
                 End If
