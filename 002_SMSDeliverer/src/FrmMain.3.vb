@@ -85,7 +85,7 @@ Partial Public Class FrmMain
         Dim flash As Boolean = False
         Dim override As Boolean = False
         Dim destport As String = "0"
-        Dim level As GSMModem.OutGoingSMS.SendLevel = 0
+        Dim level As GSMModem.OutGoingSMS.SendLevel = OutGoingSMS.SendLevel.Normal
         If pars.Length > 1 Then
           RecNo = pars(1)
         Else
