@@ -321,13 +321,11 @@ Partial Public Class FrmMain
                 End If
             Next j
 
-            Dim str As String = Detail
-
             Dim k As Integer
             For k = 0 To ToContList.Count - 1
                 Dim msg As New OutGoingSMS
                 msg.SenderId = opts
-                msg.SMSData = ReplaceVar(str, ToContList(k))
+                msg.SMSData = ReplaceVar(Detail, ToContList(k))
                 msg.Subject = subject
                 ' A contact or group member is sent to the contact's number; anything else is a number.
                 Dim num As String = If(LocalDB.AllContacts.Contacts.ContainsKey(ToContList(k).ToLower), LocalDB.AllContacts.Contacts(ToContList(k).ToLower).PhoneNo, ToContList(k))
@@ -541,20 +539,20 @@ Partial Public Class FrmMain
 
         Dim s As Integer = Str.IndexOf("<")
         While s >= 0
-            Dim seaStart As Integer = Str.IndexOf("<", s + 1)
-            Dim sea As Integer = Str.IndexOf(">", s + 1)
+            Dim nextStart As Integer = Str.IndexOf("<", s + 1)
+            Dim tagEnd As Integer = Str.IndexOf(">", s + 1)
 
             ' When another "<" comes before the next ">", the start moves forward to it, so
             ' "a<<name>" replaces only "<name>" and keeps the first "<".
-            While seaStart > 0 And seaStart < sea
-                s = seaStart
-                seaStart = Str.IndexOf("<", s + 1)
-                sea = Str.IndexOf(">", s + 1)
+            While nextStart > 0 And nextStart < tagEnd
+                s = nextStart
+                nextStart = Str.IndexOf("<", s + 1)
+                tagEnd = Str.IndexOf(">", s + 1)
             End While
 
             ' A "<" with no ">" after it ends all replacement; the text after it is kept
             ' unchanged.
-            If sea > 0 Then
+            If tagEnd > 0 Then
                 Dim str1 As String
                 If s = 0 Then
                     str1 = ""
@@ -563,14 +561,14 @@ Partial Public Class FrmMain
                 End If
 
                 Dim str2 As String
-                If sea = Str.Length - 1 Then
+                If tagEnd = Str.Length - 1 Then
                     str2 = ""
                 Else
-                    str2 = Str.Substring(sea + 1)
+                    str2 = Str.Substring(tagEnd + 1)
                 End If
 
                 Dim strRes As String = ""
-                Dim subStr As String = Str.Substring(s, sea - s + 1).ToLower
+                Dim subStr As String = Str.Substring(s, tagEnd - s + 1).ToLower
                 If subStr = "<name>" Then
                     strRes = cont.Name
                 ElseIf subStr = "<phone>" Then
@@ -586,7 +584,7 @@ Partial Public Class FrmMain
                 ElseIf subStr = "<memo5>" Then
                     strRes = cont.Memo5
                 Else
-                    strRes = Str.Substring(s, sea - s + 1)
+                    strRes = Str.Substring(s, tagEnd - s + 1)
                 End If
 
                 Str = str1 & strRes & str2
@@ -615,13 +613,10 @@ Partial Public Class FrmMain
     ''' fits fewer characters per part.
     ''' </summary>
     Private Function CalSMSCount(ByVal sms As String, ByVal ForceUCS2 As Boolean) As Integer
-        Dim msgLength As Integer = sms.Length
-        Dim smsCount As Integer
         Dim enDecoder As New GSMEnDecoder.SMS
         If Not ForceUCS2 Then If Not GSMEnDecoder.SMS.isGSMString(sms) Then ForceUCS2 = True
-        smsCount = enDecoder.PDUEncoding("1234", "1234", sms, Nothing, _
+        Return enDecoder.PDUEncoding("1234", "1234", sms, Nothing, _
         IIf(ForceUCS2, GSMEnDecoder.SMS.EnumDCS.UCS2, GSMEnDecoder.SMS.EnumDCS.Default7Bit)).Length
-        Return smsCount
     End Function
     Private Sub DGridOutbox_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DGridOutbox.CellDoubleClick
         If DGridOutbox.SelectedRows.Count > 0 Then

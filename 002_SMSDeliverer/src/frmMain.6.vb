@@ -29,7 +29,7 @@ Partial Public Class FrmMain
                 starttime = pobjs(1)
                 ' Send-once fires only if the record has never run and the current minute equals
                 ' the start minute exactly. A minute that passes unchecked is not caught up later.
-                If item.LastRunTime.Year = "1900" And Now.Year = starttime.Year And Now.Month = starttime.Month And Now.Day = starttime.Day And Now.Hour = starttime.Hour And Now.Minute = starttime.Minute Then
+                If item.LastRunTime.Year = 1900 And Now.Year = starttime.Year And Now.Month = starttime.Month And Now.Day = starttime.Day And Now.Hour = starttime.Hour And Now.Minute = starttime.Minute Then
                     SendOneItem(item)
                     Exit Sub
                 End If
@@ -77,8 +77,6 @@ Partial Public Class FrmMain
 
     Private Sub SendOneItem(item As ScheduleRecord)
         Debug.WriteLine("send a schedule record")
-        Dim Groups As String() = item.ToGroup.Split(New Char() {";"c}, StringSplitOptions.RemoveEmptyEntries)
-        Dim Conts As String() = item.ToCont.Split(New Char() {";"c}, StringSplitOptions.RemoveEmptyEntries)
 
         ' The message is queued first and the run time recorded after, so the record is marked as
         ' run only once the outbox call has returned.
@@ -114,14 +112,14 @@ Partial Public Class FrmMain
 
     Public Sub AddToScheduleGrid(ID As String, ToGroup As String, ToCont As String, Subject As String, Msg As String, Opts As String, Summary As String, schOptions As String)
         Dim Newrow As New DataGridViewRow
-        Dim LstTime As DateTime
+        Dim CreateTime As DateTime
         Dim item As ScheduleRecord
         SyncLock LockScheduleGrid
             ' This time is saved as the creation time. The last-send column starts empty, and the
             ' record keeps its 1900 LastRunTime until the first send.
-            LstTime = Now
-            SaveSchedule_Db(ID, ToGroup, ToCont, Subject, Msg, LstTime, Opts, Summary, schOptions, "Active")
-            Newrow.CreateCells(DGridSchedule, ID, ToGroup, ToCont, Subject, Msg, Format(LstTime, "yyyy-MM-dd HH:mm:ss"), "", Opts, Summary, schOptions, "Active")
+            CreateTime = Now
+            SaveSchedule_Db(ID, ToGroup, ToCont, Subject, Msg, CreateTime, Opts, Summary, schOptions, "Active")
+            Newrow.CreateCells(DGridSchedule, ID, ToGroup, ToCont, Subject, Msg, Format(CreateTime, "yyyy-MM-dd HH:mm:ss"), "", Opts, Summary, schOptions, "Active")
             DGridSchedule.Rows.Add(Newrow)
             item = New ScheduleRecord
             With item
