@@ -123,7 +123,6 @@ Public Class RequestWorker
             Dim responseStream As IO.Stream = state.response.GetResponseStream
             state.responseStream = responseStream
 
-            Dim iarRead As IAsyncResult =
             responseStream.BeginRead(state.bufferRead, 0, BUFFER_SIZE,
                 AddressOf ReadCallBack, state)
 
@@ -151,7 +150,6 @@ Public Class RequestWorker
             If read > 0 Then
                 myRequestState.requestData.Append(Encoding.Default.GetString _
                      (myRequestState.bufferRead, 0, read))
-                Dim asynchronousResult As IAsyncResult =
                 responseStream.BeginRead(myRequestState.bufferRead, 0, BUFFER_SIZE,
                     AddressOf ReadCallBack, myRequestState)
                 Return

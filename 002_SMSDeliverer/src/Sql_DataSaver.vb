@@ -73,8 +73,6 @@ Public Class Sql_DataSaver
     Public Function InitDatabase(ByVal SQLStr As String) As Boolean Implements DataSaver.InitDatabase
         Dim jsqlStr As String = SQLStr.Replace("GO" & vbNewLine, ";")
 
-        Dim strList As New List(Of String)
-
 
         ' Every piece between semicolons runs as its own command. A semicolon anywhere in the text
         ' starts a new piece; an empty piece (after a last GO, or between two GOs) is skipped.
