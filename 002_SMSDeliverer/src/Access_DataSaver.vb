@@ -601,8 +601,6 @@ Public Class Access_DataSaver
 
 
     Public Function GetKIO(ByVal StartTime As Date, ByVal EndTime As Date) As DataSet Implements DataSaver.GetKIO
-        Dim ds As DataSet
-
         Dim cmdString As String
         Dim par(1) As OleDbParameter
 
@@ -618,14 +616,11 @@ Public Class Access_DataSaver
         par(1).Value = EndTime
 
 
-        ds = LocalDbHelper.ExecuteDataset(cmdString, par)
-        Return ds
+        Return LocalDbHelper.ExecuteDataset(cmdString, par)
 
     End Function
 
     Public Function GetRecMsg(ByVal Starttime As Date, ByVal endtime As Date) As DataSet Implements DataSaver.GetRecMsg
-
-        Dim ds As DataSet
 
         Dim cmdString As String
         Dim par(1) As OleDbParameter
@@ -641,8 +636,7 @@ Public Class Access_DataSaver
         par(1) = New OleDbParameter("@endtime", OleDbType.Date)
         par(1).Value = endtime
 
-        ds = LocalDbHelper.ExecuteDataset(cmdString, par)
-        Return ds
+        Return LocalDbHelper.ExecuteDataset(cmdString, par)
     End Function
 
     Public Function GetSentRec(ByVal StartTime As Date, ByVal EndTime As Date) As DataSet Implements DataSaver.GetSentRec
@@ -700,8 +694,6 @@ Public Class Access_DataSaver
 
     Public Function GetSentMsg(ByVal Starttime As Date, ByVal endtime As Date) As DataSet Implements DataSaver.GetSentMsg
 
-        Dim ds As DataSet
-
         Dim cmdString As String
         Dim par(1) As OleDbParameter
 
@@ -715,8 +707,7 @@ Public Class Access_DataSaver
         par(1) = New OleDbParameter("@endtime", OleDbType.Date)
         par(1).Value = endtime
 
-        ds = LocalDbHelper.ExecuteDataset(cmdString, par)
-        Return ds
+        Return LocalDbHelper.ExecuteDataset(cmdString, par)
 
     End Function
 End Class

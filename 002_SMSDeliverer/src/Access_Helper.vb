@@ -103,8 +103,7 @@ Public Class Access_Helper
         Dim conn = GetDbConnection()
         Try
             PrepareCommand(cmd, conn, cmdText, p)
-            Dim odr = cmd.ExecuteReader(CommandBehavior.CloseConnection)
-            Return odr
+            Return cmd.ExecuteReader(CommandBehavior.CloseConnection)
         Catch ex As Exception
             conn.Close()
             Throw

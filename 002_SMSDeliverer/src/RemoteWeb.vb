@@ -95,8 +95,7 @@ Public Class RemoteWeb
         If Index1 < 0 Then Return ""
         Dim Index2 As Integer = Str.IndexOf(";", Index1 + 11)
         If Index2 < 0 Then Return ""
-        Dim balance As String = Str.Substring(Index1 + 11, Index2 - (Index1 + 11))
-        Return balance
+        Return Str.Substring(Index1 + 11, Index2 - (Index1 + 11))
     End Function
 
     Public Function SendAuthVerify() As Boolean

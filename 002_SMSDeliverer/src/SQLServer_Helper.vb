@@ -98,8 +98,7 @@ Public Class SQLServer_Helper
         Dim conn = GetDbConnection()
         Try
             PrepareCommand(cmd, conn, cmdText, p)
-            Dim odr = cmd.ExecuteReader(CommandBehavior.CloseConnection)
-            Return odr
+            Return cmd.ExecuteReader(CommandBehavior.CloseConnection)
         Catch ex As Exception
             conn.Close()
             Throw

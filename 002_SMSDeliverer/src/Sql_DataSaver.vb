@@ -611,9 +611,7 @@ Public Class Sql_DataSaver
         pars(1).Value = EndTime
 
 
-        Dim ds As DataSet = LocalDbHelper.ExecuteDataset(cmdText, pars)
-
-        Return ds
+        Return LocalDbHelper.ExecuteDataset(cmdText, pars)
 
     End Function
 
@@ -629,9 +627,7 @@ Public Class Sql_DataSaver
         pars(1).Value = endtime
 
 
-        Dim ds As DataSet = LocalDbHelper.ExecuteDataset(cmdText, pars)
-
-        Return ds
+        Return LocalDbHelper.ExecuteDataset(cmdText, pars)
 
     End Function
 
@@ -689,9 +685,7 @@ Public Class Sql_DataSaver
         pars(1).Value = endtime
 
 
-        Dim ds As DataSet = LocalDbHelper.ExecuteDataset(cmdText, pars)
-
-        Return ds
+        Return LocalDbHelper.ExecuteDataset(cmdText, pars)
 
     End Function
 
