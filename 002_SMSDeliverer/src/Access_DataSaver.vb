@@ -673,7 +673,7 @@ Public Class Access_DataSaver
         ds1 = LocalDbHelper.ExecuteDataset(cmdString, par)
 
 
-        Dim DT1 As New DataTable
+        Dim DT1 As DataTable
 
 
         ' A DataTable can belong to only one DataSet, so a copy is added instead of ds1's own

@@ -660,7 +660,7 @@ Public Class Sql_DataSaver
         Dim ds2 As DataSet = LocalDbHelper.ExecuteDataset(cmdText, pars)
 
 
-        Dim dt As New DataTable
+        Dim dt As DataTable
         ' A DataTable can belong to only one DataSet, so the inbox table is copied before being
         ' added to ds.
         dt = ds2.Tables(0).Copy
