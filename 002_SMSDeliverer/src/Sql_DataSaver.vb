@@ -19,9 +19,9 @@ Public Class Sql_DataSaver
         _SqlHelper = New SQLServer_Helper(ConStr)
         _ad = New SqlDataAdapter("select * from autoreply", ConStr)
         ' Building the command builder attaches it to _ad and gives the adapter its insert, update
-        ' and delete commands for autoreply, so it is needed even though __scb is never read.
+        ' and delete commands for autoreply, so it is needed even though cb is never read.
         ' Update and delete need a primary key on autoreply.
-        Dim __scb As New SqlCommandBuilder(_ad)
+        Dim cb As New SqlCommandBuilder(_ad)
         ' Fill then gives the table autoreply's primary key, so that a second fill refreshes rows.
         _ad.MissingSchemaAction = MissingSchemaAction.AddWithKey
 
