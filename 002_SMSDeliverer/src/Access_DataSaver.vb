@@ -600,7 +600,7 @@ Public Class Access_DataSaver
     End Sub
 
 
-    Public Function GetKIO(ByVal StartTime As Date, ByVal EndTime As Date) As DataSet Implements DataSaver.GetKIO
+    Public Function GetKOI(ByVal StartTime As Date, ByVal EndTime As Date) As DataSet Implements DataSaver.GetKOI
         Dim cmdString As String
         Dim par(1) As OleDbParameter
 

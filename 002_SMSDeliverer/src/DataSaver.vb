@@ -45,7 +45,7 @@ Public Interface DataSaver
     ''' <summary>
     ''' The report queries below each take a start and end time and return a DataSet.
     ''' </summary>
-    Function GetKIO(ByVal StartTime As Date, ByVal EndTime As Date) As DataSet
+    Function GetKOI(ByVal StartTime As Date, ByVal EndTime As Date) As DataSet
     Function GetRecMsg(ByVal StartTime As Date, ByVal EndTime As Date) As DataSet
     Function GetSentRec(ByVal StartTime As Date, ByVal EndTime As Date) As DataSet
     Function GetSentMsg(ByVal StartTime As Date, ByVal EndTime As Date) As DataSet

@@ -600,7 +600,7 @@ Public Class Sql_DataSaver
     ''' <summary>
     ''' Both ends of the range are inclusive, and the result holds the message text only.
     ''' </summary>
-    Public Function GetKIO(ByVal StartTime As DateTime, ByVal EndTime As DateTime) As System.Data.DataSet Implements DataSaver.GetKIO
+    Public Function GetKOI(ByVal StartTime As DateTime, ByVal EndTime As DateTime) As System.Data.DataSet Implements DataSaver.GetKOI
 
         Dim cmdText As String = "select message from inbox where rectime>=@starttime and rectime<=@endtime"
         Dim pars(1) As SqlParameter

@@ -33,7 +33,7 @@ Public Class ClsKOI
         Dim StartTime = CType(arguments(0), Date)
         Dim EndTime = CType(arguments(1), Date)
         Try
-            e.Result = LocalDB.GetKIO(StartTime, EndTime)
+            e.Result = LocalDB.GetKOI(StartTime, EndTime)
         Finally
             _WorkerThread = Nothing
         End Try
