@@ -600,9 +600,7 @@ Public Class Access_DataSaver
     End Sub
 
 
-    Public Function GetKIO(ByVal StartTime As Date, ByVal EndTime As Date) As DataSet Implements DataSaver.GetKIO
-        Dim ds As DataSet
-
+    Public Function GetKOI(ByVal StartTime As Date, ByVal EndTime As Date) As DataSet Implements DataSaver.GetKOI
         Dim cmdString As String
         Dim par(1) As OleDbParameter
 
@@ -618,14 +616,11 @@ Public Class Access_DataSaver
         par(1).Value = EndTime
 
 
-        ds = LocalDbHelper.ExecuteDataset(cmdString, par)
-        Return ds
+        Return LocalDbHelper.ExecuteDataset(cmdString, par)
 
     End Function
 
     Public Function GetRecMsg(ByVal Starttime As Date, ByVal endtime As Date) As DataSet Implements DataSaver.GetRecMsg
-
-        Dim ds As DataSet
 
         Dim cmdString As String
         Dim par(1) As OleDbParameter
@@ -641,8 +636,7 @@ Public Class Access_DataSaver
         par(1) = New OleDbParameter("@endtime", OleDbType.Date)
         par(1).Value = endtime
 
-        ds = LocalDbHelper.ExecuteDataset(cmdString, par)
-        Return ds
+        Return LocalDbHelper.ExecuteDataset(cmdString, par)
     End Function
 
     Public Function GetSentRec(ByVal StartTime As Date, ByVal EndTime As Date) As DataSet Implements DataSaver.GetSentRec
@@ -679,7 +673,7 @@ Public Class Access_DataSaver
         ds1 = LocalDbHelper.ExecuteDataset(cmdString, par)
 
 
-        Dim DT1 As New DataTable
+        Dim DT1 As DataTable
 
 
         ' A DataTable can belong to only one DataSet, so a copy is added instead of ds1's own
@@ -700,8 +694,6 @@ Public Class Access_DataSaver
 
     Public Function GetSentMsg(ByVal Starttime As Date, ByVal endtime As Date) As DataSet Implements DataSaver.GetSentMsg
 
-        Dim ds As DataSet
-
         Dim cmdString As String
         Dim par(1) As OleDbParameter
 
@@ -715,8 +707,7 @@ Public Class Access_DataSaver
         par(1) = New OleDbParameter("@endtime", OleDbType.Date)
         par(1).Value = endtime
 
-        ds = LocalDbHelper.ExecuteDataset(cmdString, par)
-        Return ds
+        Return LocalDbHelper.ExecuteDataset(cmdString, par)
 
     End Function
 End Class

@@ -19,9 +19,9 @@ Public Class Sql_DataSaver
         _SqlHelper = New SQLServer_Helper(ConStr)
         _ad = New SqlDataAdapter("select * from autoreply", ConStr)
         ' Building the command builder attaches it to _ad and gives the adapter its insert, update
-        ' and delete commands for autoreply, so it is needed even though __scb is never read.
+        ' and delete commands for autoreply, so it is needed even though cb is never read.
         ' Update and delete need a primary key on autoreply.
-        Dim __scb As New SqlCommandBuilder(_ad)
+        Dim cb As New SqlCommandBuilder(_ad)
         ' Fill then gives the table autoreply's primary key, so that a second fill refreshes rows.
         _ad.MissingSchemaAction = MissingSchemaAction.AddWithKey
 
@@ -72,8 +72,6 @@ Public Class Sql_DataSaver
     ''' </summary>
     Public Function InitDatabase(ByVal SQLStr As String) As Boolean Implements DataSaver.InitDatabase
         Dim jsqlStr As String = SQLStr.Replace("GO" & vbNewLine, ";")
-
-        Dim strList As New List(Of String)
 
 
         ' Every piece between semicolons runs as its own command. A semicolon anywhere in the text
@@ -602,7 +600,7 @@ Public Class Sql_DataSaver
     ''' <summary>
     ''' Both ends of the range are inclusive, and the result holds the message text only.
     ''' </summary>
-    Public Function GetKIO(ByVal StartTime As DateTime, ByVal EndTime As DateTime) As System.Data.DataSet Implements DataSaver.GetKIO
+    Public Function GetKOI(ByVal StartTime As DateTime, ByVal EndTime As DateTime) As System.Data.DataSet Implements DataSaver.GetKOI
 
         Dim cmdText As String = "select message from inbox where rectime>=@starttime and rectime<=@endtime"
         Dim pars(1) As SqlParameter
@@ -613,9 +611,7 @@ Public Class Sql_DataSaver
         pars(1).Value = EndTime
 
 
-        Dim ds As DataSet = LocalDbHelper.ExecuteDataset(cmdText, pars)
-
-        Return ds
+        Return LocalDbHelper.ExecuteDataset(cmdText, pars)
 
     End Function
 
@@ -631,9 +627,7 @@ Public Class Sql_DataSaver
         pars(1).Value = endtime
 
 
-        Dim ds As DataSet = LocalDbHelper.ExecuteDataset(cmdText, pars)
-
-        Return ds
+        Return LocalDbHelper.ExecuteDataset(cmdText, pars)
 
     End Function
 
@@ -666,7 +660,7 @@ Public Class Sql_DataSaver
         Dim ds2 As DataSet = LocalDbHelper.ExecuteDataset(cmdText, pars)
 
 
-        Dim dt As New DataTable
+        Dim dt As DataTable
         ' A DataTable can belong to only one DataSet, so the inbox table is copied before being
         ' added to ds.
         dt = ds2.Tables(0).Copy
@@ -691,9 +685,7 @@ Public Class Sql_DataSaver
         pars(1).Value = endtime
 
 
-        Dim ds As DataSet = LocalDbHelper.ExecuteDataset(cmdText, pars)
-
-        Return ds
+        Return LocalDbHelper.ExecuteDataset(cmdText, pars)
 
     End Function
 
