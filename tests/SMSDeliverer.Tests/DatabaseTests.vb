@@ -116,7 +116,7 @@ Public MustInherit Class DatabaseTests
         LocalDB.Save()
         Dim Day0 As Date = T0.Date, Day2 As Date = T0.Date.AddDays(2)
 
-        Assert.Equal(New Object() {"price", "cost"}, From r As DataRow In LocalDB.GetKIO(Day0, Day2).Tables(0).Rows Select r(0))
+        Assert.Equal(New Object() {"price", "cost"}, From r As DataRow In LocalDB.GetKOI(Day0, Day2).Tables(0).Rows Select r(0))
         Dim rec As DataTable = LocalDB.GetRecMsg(Day0, Day2).Tables(0)
         Assert.Equal(2, rec.Rows.Count)
         Assert.Equal("Ann", rec.Select("fromno='+41791234567'")(0)("conname"))
