@@ -15,7 +15,7 @@ Partial Public Class FrmMain
     Friend WithEvents SentOption As DataGridViewTextBoxColumn
     Friend WithEvents ToolStripStatusLabel1 As ToolStripStatusLabel
     Friend WithEvents TLblLastRec As ToolStripStatusLabel
-    Friend WithEvents TLblLastRecfdsds As ToolStripStatusLabel
+    Friend WithEvents TLblLastRecSpacer As ToolStripStatusLabel
     Friend WithEvents ToolStripStatusLabel4 As ToolStripStatusLabel
     Friend WithEvents TLblLastSend As ToolStripStatusLabel
     Friend WithEvents TLblRegister As ToolStripStatusLabel

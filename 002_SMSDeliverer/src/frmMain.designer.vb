@@ -25,7 +25,7 @@ Partial Class FrmMain
         Me.StatusStrip1 = New System.Windows.Forms.StatusStrip()
         Me.ToolStripStatusLabel1 = New System.Windows.Forms.ToolStripStatusLabel()
         Me.TLblLastRec = New System.Windows.Forms.ToolStripStatusLabel()
-        Me.TLblLastRecfdsds = New System.Windows.Forms.ToolStripStatusLabel()
+        Me.TLblLastRecSpacer = New System.Windows.Forms.ToolStripStatusLabel()
         Me.ToolStripStatusLabel4 = New System.Windows.Forms.ToolStripStatusLabel()
         Me.TLblLastSend = New System.Windows.Forms.ToolStripStatusLabel()
         Me.TLblRegister = New System.Windows.Forms.ToolStripStatusLabel()
@@ -309,7 +309,7 @@ Partial Class FrmMain
         '
         Me.StatusStrip1.Dock = System.Windows.Forms.DockStyle.None
         Me.StatusStrip1.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.StatusStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripStatusLabel1, Me.TLblLastRec, Me.TLblLastRecfdsds, Me.ToolStripStatusLabel4, Me.TLblLastSend, Me.TLblRegister})
+        Me.StatusStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripStatusLabel1, Me.TLblLastRec, Me.TLblLastRecSpacer, Me.ToolStripStatusLabel4, Me.TLblLastSend, Me.TLblRegister})
         Me.StatusStrip1.Location = New System.Drawing.Point(0, 0)
         Me.StatusStrip1.Name = "StatusStrip1"
         Me.StatusStrip1.Size = New System.Drawing.Size(1053, 22)
@@ -329,11 +329,11 @@ Partial Class FrmMain
         Me.TLblLastRec.Size = New System.Drawing.Size(200, 17)
         Me.TLblLastRec.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
-        'TLblLastRecfdsds
+        'TLblLastRecSpacer
         '
-        Me.TLblLastRecfdsds.AutoSize = False
-        Me.TLblLastRecfdsds.Name = "TLblLastRecfdsds"
-        Me.TLblLastRecfdsds.Size = New System.Drawing.Size(126, 17)
+        Me.TLblLastRecSpacer.AutoSize = False
+        Me.TLblLastRecSpacer.Name = "TLblLastRecSpacer"
+        Me.TLblLastRecSpacer.Size = New System.Drawing.Size(126, 17)
         '
         'ToolStripStatusLabel4
         '
